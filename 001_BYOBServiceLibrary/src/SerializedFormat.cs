@@ -1,0 +1,11 @@
+namespace BYOBServiceLibrary
+{
+    /// <summary>
+    /// Values are set explicitly, so stored numbers keep their meaning if members are reordered.
+    /// </summary>
+    public enum SerializedFormat
+    {
+        Binary = 0,
+        Document = 1
+    }
+}

@@ -1,0 +1,4 @@
+Partial Class formDefaultValues
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class formDefaultValues
+    Inherits System.Windows.Forms.Form
+
+
+End Class

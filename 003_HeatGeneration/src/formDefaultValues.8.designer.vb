@@ -1,0 +1,4 @@
+Partial Public Class formDefaultValues
+    Inherits System.Windows.Forms.Form
+
+End Class

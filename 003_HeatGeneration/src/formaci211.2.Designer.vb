@@ -1,0 +1,67 @@
+Partial Class formaci211
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblfashweight3 As System.Windows.Forms.Label
+    Friend WithEvents lblfashweight2 As System.Windows.Forms.Label
+    Friend WithEvents lblfashweight1 As System.Windows.Forms.Label
+    Friend WithEvents lblslagweight3 As System.Windows.Forms.Label
+    Friend WithEvents lblslagweight2 As System.Windows.Forms.Label
+    Friend WithEvents lblslagweight1 As System.Windows.Forms.Label
+    Friend WithEvents lblsilicaweight3 As System.Windows.Forms.Label
+    Friend WithEvents lblsilicaweight2 As System.Windows.Forms.Label
+    Friend WithEvents lblsilicaweight1 As System.Windows.Forms.Label
+    Friend WithEvents lbluffaweight3 As System.Windows.Forms.Label
+    Friend WithEvents lbluffaweight2 As System.Windows.Forms.Label
+    Friend WithEvents lbluffaweight1 As System.Windows.Forms.Label
+    Friend WithEvents lblcoarse3 As System.Windows.Forms.Label
+    Friend WithEvents lblcoarseweight2 As System.Windows.Forms.Label
+    Friend WithEvents lblcoarseweight1 As System.Windows.Forms.Label
+    Friend WithEvents lblfineweight3 As System.Windows.Forms.Label
+    Friend WithEvents lblfineweight2 As System.Windows.Forms.Label
+    Friend WithEvents lblfineweight1 As System.Windows.Forms.Label
+    Friend WithEvents lblcitation As System.Windows.Forms.Label
+    Friend WithEvents lbltypeAscale As System.Windows.Forms.Label
+    Friend WithEvents lblmidrangescale As System.Windows.Forms.Label
+    Friend WithEvents lbltypeF As System.Windows.Forms.Label
+    Friend WithEvents lblairscale As System.Windows.Forms.Label
+    Friend WithEvents lblotherscale As System.Windows.Forms.Label
+    Friend WithEvents lblmineralscale As System.Windows.Forms.Label
+    Friend WithEvents lblgradingscale As System.Windows.Forms.Label
+    Friend WithEvents lblaggshapescale As System.Windows.Forms.Label
+    Friend WithEvents tabsieve As System.Windows.Forms.TabPage
+    Friend WithEvents tabpower45 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdupdateaggregates As System.Windows.Forms.Button
+    Friend WithEvents fraaggregateproperties As System.Windows.Forms.GroupBox
+    Friend WithEvents nudsgfine As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblsgfine As System.Windows.Forms.Label
+    Friend WithEvents nudfineness As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblfineness As System.Windows.Forms.Label
+    Friend WithEvents lbldryroddedunit As System.Windows.Forms.Label
+    Friend WithEvents nuddryrodded As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblcoarsedryrodded As System.Windows.Forms.Label
+    Friend WithEvents nudsgcoarse As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblsgcoarse As System.Windows.Forms.Label
+    Friend WithEvents frasieveanalysis As System.Windows.Forms.GroupBox
+    Friend WithEvents nudsgcement As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblsgcement As System.Windows.Forms.Label
+    Friend WithEvents fragradingclassification As System.Windows.Forms.GroupBox
+    Friend WithEvents radpoint5 As System.Windows.Forms.RadioButton
+    Friend WithEvents radpoint75 As System.Windows.Forms.RadioButton
+    Friend WithEvents radone As System.Windows.Forms.RadioButton
+    Friend WithEvents radonepointfive As System.Windows.Forms.RadioButton
+    Friend WithEvents radtwo As System.Windows.Forms.RadioButton
+    Friend WithEvents radpoint375 As System.Windows.Forms.RadioButton
+    Friend WithEvents lblmaxsizeagg As System.Windows.Forms.Label
+    Friend WithEvents rad89 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad8 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad7 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad67 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad6 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad57 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad56 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad467 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+
+End Class
