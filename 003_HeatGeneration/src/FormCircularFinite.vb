@@ -67,7 +67,6 @@ Partial Public Class formcircularfinite
     ''' <summary>
     ''' This works out as 4 * 3 = 12.
     ''' </summary>
-    Const steelheightbetweencrossbraces As Double = 4 * 3
     Dim maxsolar As Double = 0
     Dim AST As Double
     Dim solarphi As Double

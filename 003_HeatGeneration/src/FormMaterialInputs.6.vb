@@ -20,7 +20,7 @@ Partial Public Class formmaterialinputs
     Public Sub calcna2(ByVal wcm As Double)
         Dim na2 As Double
         Dim densityConversion As Double
-        If formtoc.frmGeneral.unittype = formtoc.frmGeneral.unittypes.SI Then
+        If formtoc.frmGeneral.unittype = unittypeenum.SI Then
             densityConversion = 1
         Else
             densityConversion = 1

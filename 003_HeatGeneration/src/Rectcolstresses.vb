@@ -389,7 +389,7 @@ Public Class Rectcolstresses
             m1 = o - 1 ' base zero node number index 
             m3 = m1 + totalnoNodes 'minus
 
-            For location = 0 To 6
+            For location As Integer = 0 To 6
 
                 val = MyFunctions.Get_EqnCoefMatrix(Lambda(o - 1), Mu(o - 1), hx, hy) ' order: c,w,e,n,s => c
 
@@ -426,7 +426,7 @@ Public Class Rectcolstresses
             m1 = o - 1
             m3 = m1 + totalnoNodes 'minus
 
-            For location = 0 To 6
+            For location As Integer = 0 To 6
 
                 If location = 0 Or location = 5 Then Continue For ' left and right boundary points.
 
@@ -460,7 +460,7 @@ Public Class Rectcolstresses
             m3 = m1 + totalnoNodes 'minus
 
 
-            For location = 0 To 6
+            For location As Integer = 0 To 6
 
                 If location = 1 Or location = 6 Then Continue For ' left and right boundary points.
 
@@ -487,7 +487,7 @@ Public Class Rectcolstresses
             m1 = o - 1
             m3 = m1 + totalnoNodes 'minus
 
-            For location = 0 To 6
+            For location As Integer = 0 To 6
 
                 If location = 3 Or location = 5 Then Continue For ' left and right boundary points.
 
@@ -511,7 +511,7 @@ Public Class Rectcolstresses
             m1 = o - 1
             m3 = m1 + totalnoNodes 'minus
 
-            For location = 0 To 6
+            For location As Integer = 0 To 6
 
                 If location = 4 Or location = 6 Then Continue For ' left, right and top boundary points.
 
@@ -534,7 +534,7 @@ Public Class Rectcolstresses
         ' Node totalnoNodes-NUMCOLS+1 is row n, column 0.
         m3 = m1 + totalnoNodes 'minus
 
-        For location = 0 To 6
+        For location As Integer = 0 To 6
 
             If location = 1 Or location = 3 Or location = 5 Or location = 6 Then Continue For ' left, right and top boundary points.
 
@@ -557,7 +557,7 @@ Public Class Rectcolstresses
         m3 = m1 + totalnoNodes 'minus
 
 
-        For location = 0 To 6
+        For location As Integer = 0 To 6
 
             If location = 0 Or location = 3 Or location = 5 Then Continue For ' left, right and top boundary points.
 
@@ -579,7 +579,7 @@ Public Class Rectcolstresses
         ' Node 1 is row 0, column 0.
         m3 = m1 + totalnoNodes
 
-        For location = 0 To 6
+        For location As Integer = 0 To 6
 
             If location = 1 Or location = 4 Or location = 6 Then Continue For ' left, right and top boundary points.
 
@@ -602,7 +602,7 @@ Public Class Rectcolstresses
         m3 = m1 + totalnoNodes 'minus
 
 
-        For location = 0 To 6
+        For location As Integer = 0 To 6
 
             If location = 0 Or location = 4 Or location = 5 Or location = 6 Then Continue For ' left, right and top boundary points.
 

@@ -753,3 +753,11 @@ Partial Public Class formGeneral
     Friend WithEvents llblcolumbusoh As System.Windows.Forms.LinkLabel
 
 End Class
+
+''' <summary>
+''' The values of formGeneral.unittype: 0 is metric (SI), 1 is English.
+''' </summary>
+Public Enum unittypeenum
+    SI = 0
+    English = 1
+End Enum

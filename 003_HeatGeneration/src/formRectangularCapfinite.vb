@@ -121,13 +121,11 @@ Partial Public Class formRectangularCapfinite
 
    
     Public Wc As Double    'Amount of cement by weight
-    Private Const Cc As Double = 1140
     Public Ca As Double
 
     ''' <summary>
     ''' Specific heat of water in J/(kg K), the same SI basis as R and bolt.
     ''' </summary>
-    Private Const Cw As Double = 4187  'Amount of water, Heat Capac
     Public Ww As Double
     Public Wa As Double
     Public cement As Double
@@ -149,7 +147,6 @@ Partial Public Class formRectangularCapfinite
     Public Et As Double
     Private Const steelcrossbracingwidth As Double = 4
     Private Const steelcrossbracingheight As Double = 3.25
-    Private Const steelheightbetweencrossbraces As Double = 12
     Private maxsolar As Double = 0
     Private AST As Double
     Private solarphi As Double
@@ -172,7 +169,6 @@ Partial Public Class formRectangularCapfinite
     ''' Stefan-Boltzmann constant in W/(m² K⁴), so temperatures raised to the fourth power must be
     ''' absolute. For example, 300 K gives 5.67e-8 × 8.1e9 ≈ 459 W/m².
     ''' </summary>
-    Private Const bolt As Double = 0.0000000567
     Public watervaporpressure As Double
     Public humidity As Double
 

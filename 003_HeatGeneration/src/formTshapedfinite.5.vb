@@ -8,7 +8,6 @@ Partial Public Class formTshapedfinite
     ''' Stefan-Boltzmann constant. Every radiation term adds 273 to a stored temperature, so Ts,
     ''' Tsapp and oldT are in degrees Celsius.
     ''' </summary>
-    Const bolt As Double = 5.67E-08
 
     'Roughness parameters for diferent surfaces
 

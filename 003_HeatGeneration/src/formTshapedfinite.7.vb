@@ -7,7 +7,6 @@ Partial Public Class formTshapedfinite
     ''' <summary>
     ''' Used in showdata both as steps per hour and as the 12-hour spacing of the time axis ticks.
     ''' </summary>
-    Const steelheightbetweencrossbraces As Double = 12.0#
 
 
     ''' <summary>

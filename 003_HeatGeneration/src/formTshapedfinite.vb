@@ -72,23 +72,11 @@ Partial Public Class formTshapedfinite
     Private WithEvents backgroundCalculator As System.ComponentModel.BackgroundWorker
     Private calculationlabel As String
     Private changelabel As Boolean
-    Public y As Double
-    Public h As Double
-    Public w As Double
     Public waterdepth As Double
-    Public nodesizex As Double
-    Public nodesizey As Double
-    Public bottomcorner As Double
-    Public topcorner As Double
-    Public M As Double
-    Public N As Double
-    Public deltat As Double
     Public time As Integer
     Public totaltime As Double
     Public numtimes As Double
     Public starttime As Integer
-    Public timeform As Double
-    Public blanketcuretime As Double
     Public timetoblanketontop As Double
     Public timechartblanketontop As Double
     Public afterform As Double
@@ -97,7 +85,6 @@ Partial Public Class formTshapedfinite
     Public timechart As Double
     Public originaldeltat As Double
     Public aftertimestep As Double
-    Public timedelay As Double
     Public timechart2 As Double
     Public timeblanket As Double
     Public blankettimestep As Double
@@ -111,15 +98,6 @@ Partial Public Class formTshapedfinite
     Dim afterremoval As Double
     Dim afterblanket As Double
     Dim formthicknessfornodespacing As Double
-    Public kbottomform As Double
-    Public kconc As Double
-    Public cpsideform As Double
-    Public cpbottomform As Double
-    Public rowsideform As Double
-    Public rowbottomform As Double
-    Public rowconc As Double
-    Public formbottomthick As Double
-    Public formsidethick As Double
     Public blanketk As Double
     Public blanketthick As Double
     Public blanketrow As Double
@@ -134,9 +112,6 @@ Partial Public Class formTshapedfinite
     Public Beta As Double
     Public Tau As Double
     Public alphau As Double
-    Public Wc As Double
-    Public Ww As Double
-    Public Wa As Double
     Public Ca As Double 'J/kg K 'specific heat of aggregates
     Public cement As Double
     Public flyc As Double
@@ -175,7 +150,6 @@ Partial Public Class formTshapedfinite
     Public Tsapp As Double
     Public solar As Double
     Public wind As Double
-    Const bolt As Double = 5.67E-08 'Boltzman constant W/m2K
     Public watervaporpressure As Double
     Public humidity As Double
     Public airemmisivity As Double
@@ -193,8 +167,6 @@ Partial Public Class formTshapedfinite
     ''' Visual Basic array bounds are inclusive, so (5, 5) gives indices 0 to 5 in each dimension,
     ''' 36 elements in all.
     ''' </summary>
-    Public deltax(5, 5) As Double
-    Public deltay(5, 5) As Double
     Public dx(5, 5) As Double
     Public dy(5, 5) As Double
     Public xlocation(5, 5) As Double
@@ -211,7 +183,6 @@ Partial Public Class formTshapedfinite
     ''' <summary>
     ''' Six entries, indices 0 to 5.
     ''' </summary>
-    Public Tinf(5) As Double  'temperature of all the nodes
     ''' <summary>
     ''' Declared without bounds, so it stays Nothing until it is sized with ReDim; indexing it
     ''' before then throws NullReferenceException.
@@ -220,24 +191,15 @@ Partial Public Class formTshapedfinite
     'equations to calculate solar intensity
     Public k(5, 5) As Double    'thermal conductivity values for all the nodes
     Public Cp(5, 5) As Double  'specificheat values for all the nodes
-    Public a0(5, 5) As Double  'area of the N, S, E, W faces
-    Public a1(5, 5) As Double  'length of diagonal across the control volume
-    Public ap(5, 5) As Double  'area of the N, S, E, W faces
-    Public ap1(5, 5) As Double 'specific heat value times density times area divided by time
     Public te(5, 5) As Double  'summation part of the Qdot function *deltax*deltay*density*specificheat*temperature
     Public sumte(5, 5) As Double  'the 7 you add together to get total area (q) for the node
     Public oldte(5, 5) As Double  'the old temperature value
     Public alpha(5, 5) As Double  'temperature improvement
     Public Qtotal(5, 5) As Double  'value for "q" to be added to (ap* last temp)
     Public Qlast(5, 5) As Double  'value control volume temes thermal conductivity times alpha
-    Public s(5, 5) As Double  'value of solid. right now I left out any variables and only have numbers
-    Public q(5, 5) As Double  'value of area, again now I left out variables with different m and n values
     ''' <summary>
     ''' The third index also runs 0 to 5, giving 6 x 6 x 6 = 216 values.
     ''' </summary>
-    Public T(5, 5, 5) As Double  'current iteration's specified node temperature at a time
-    Public oldT(5, 5) As Double  'the ending temperature value
-    Public newT(5, 5) As Double  'the starting temperature value
     Public row(5, 5) As Double  'unit weight of the control volume
     Public Ccef As Double
     Public freshtemp As Double

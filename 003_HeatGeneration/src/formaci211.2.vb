@@ -37,7 +37,7 @@ Partial Public Class formaci211
     ''' Both bounds are inclusive, so this is 8 by 17 values (indices 0–7 and 0–16), 136 cells in
     ''' all.
     ''' </summary>
-    Dim aggregatesieve(7, 16) As Double
+    Public aggregatesieve(7, 16) As Double
     Dim optimizegradation As Boolean = False
     ''' <summary>
     ''' A DataGridView row or column index is never -1, so this start value means no cell position

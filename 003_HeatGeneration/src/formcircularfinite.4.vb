@@ -3,7 +3,6 @@ Option Explicit On
 Imports scsc = System.ComponentModel
 Imports scc = System.Collections
 Imports sw = System.Windows
-Imports ms = Microsoft.VisualBasic
 Imports System.Math
 Imports sd = System.Drawing
 

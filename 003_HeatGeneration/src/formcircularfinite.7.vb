@@ -1,7 +1,6 @@
 Partial Public Class formcircularfinite
     Inherits System.Windows.Forms.Form
 
-    Const steelheightbetweencrossbraces As Double = 12
 
     ''' <summary>
     ''' Paints the chloride profile for frame timertime on the animation tab as filled concentric

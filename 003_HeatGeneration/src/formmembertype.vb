@@ -816,7 +816,7 @@ Public Class formmembertype
             formtoc.frmGeneral.optmetric.Checked = False
             formtoc.frmGeneral.optenglish.Checked = True
         Else
-            If formtoc.frmGeneral.unittype = unittypeenum.metric Then
+            If formtoc.frmGeneral.unittype = unittypeenum.SI Then
                 formtoc.frmGeneral.optmetric.Checked = True
                 formtoc.frmGeneral.optenglish.Checked = False
             End If

@@ -8,7 +8,6 @@ Partial Public Class formprecasttypeIV
     ''' <summary>
     ''' Stefan-Boltzmann constant, in W/m2K4, for the radiation terms.
     ''' </summary>
-    Private Const bolt As Double = 0.0000000567
 
 
     ''' <summary>

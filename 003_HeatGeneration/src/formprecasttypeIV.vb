@@ -112,9 +112,7 @@ Partial Public Class formprecasttypeIV
     ''' Cement and water heat capacities are fixed here, while Ca for aggregate is set per mix. All
     ''' three are in joules/(kg*K).
     ''' </summary>
-    Const Cc As Double = 1140 'Heat Capacity of Cement (joules/(kg*K))
     Public Ca As Double 'Heat Capacity of Aggregate (joules/(kg*K))
-    Const Cw As Double = 4187 'Heat Capacity of Water (joules/(kg*K))
     Public cement As Double
     Public flyc As Double
     Public flyf As Double
@@ -132,7 +130,6 @@ Partial Public Class formprecasttypeIV
     ''' The units are W/(m^2*K^4), so any radiation term using this needs absolute temperatures in
     ''' kelvin, not the Celsius of Tr.
     ''' </summary>
-    Const bolt As Double = 0.0000000567 'Stefan Boltzman's Constant (W/(m^2*K^4))
     Dim cloudcoverfraction As Double
     Public humidity As Double
     Public steelviewfactor As Double

@@ -7,7 +7,6 @@ Partial Public Class formrectcolumnfinite
     Inherits System.Windows.Forms.Form
 
 
-    Const steelheightbetweencrossbraces = 12#
 
     Sub testB3drying()
         ' Time runs in 5-minute steps, 12 per hour, so totaltime * 24 * 12 is the last step index;

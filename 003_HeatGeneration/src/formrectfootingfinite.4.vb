@@ -3,7 +3,6 @@ Imports System.ComponentModel
 Partial Public Class formrectfootingfinite
     Inherits System.Windows.Forms.Form
 
-    Private Const steelheightbetweencrossbraces As Double = 12
 
     Public Sub stopthreadcalculate()
 

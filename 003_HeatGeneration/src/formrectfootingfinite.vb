@@ -68,7 +68,6 @@ Partial Public Class formrectfootingfinite
     ''' This is the Stefan–Boltzmann constant in W/(m²·K⁴), so it applies only to kelvin
     ''' temperatures. For example, a surface at 20 °C (293.15 K) gives 5.67e-8 × 293.15⁴ ≈ 419 W/m².
     ''' </summary>
-    Private Const bolt As Double = 0.0000000567
     Private cloudcoverfraction As Double
     Public humidity As Double
     Public steelviewfactor As Double
@@ -92,7 +91,6 @@ Partial Public Class formrectfootingfinite
 
     Private Const steelcrossbracingwidth As Double = 4.0
     Private Const steelcrossbracingheight As Double = 3.25
-    Private Const steelheightbetweencrossbraces As Double = 12.0
 
     Private solarshadedornot As Double
     Public startdate As Integer

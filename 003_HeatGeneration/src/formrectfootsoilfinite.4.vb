@@ -14,7 +14,7 @@ Partial Public Class formrectfootsoilfinite
 
         Dim fct As Double
 
-        For k = 1 To numtimesteps
+        For k As Integer = 1 To numtimesteps
             For i = 2 To numrows
                 For j = 1 To numcols - 1
 
@@ -44,7 +44,7 @@ Partial Public Class formrectfootsoilfinite
 
         Dim fct As Double
 
-        For k = 1 To numtimesteps
+        For k As Integer = 1 To numtimesteps
             For i = 2 To numrows
                 For j = 1 To numcols - 1
                     If k > totaltime * 12 * 24 Then
@@ -67,7 +67,7 @@ Partial Public Class formrectfootsoilfinite
 
         Dim principlestresses(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
 
-        For k = 1 To numtimesteps
+        For k As Integer = 1 To numtimesteps
             For i = 2 To numrows
                 For j = 1 To numcols - 1
 
@@ -88,7 +88,7 @@ Partial Public Class formrectfootsoilfinite
 
         Dim localprincipletostrength(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
 
-        For k = 1 To numtimesteps
+        For k As Integer = 1 To numtimesteps
             For i = 2 To numrows
                 For j = 1 To numcols - 1
 
@@ -117,7 +117,7 @@ Partial Public Class formrectfootsoilfinite
         ' crackingrisk(k) becomes the largest positive ratio over rows 2 to numrows - 1 at step k,
         ' or 0 if none is positive. highestcrackingrisk is the maximum over all steps.
         ' crackingrisk needs at least numtimesteps + 1 entries.
-        For k = 1 To numtimesteps
+        For k As Integer = 1 To numtimesteps
             localprincipletostrength = 0
             crackingrisk(k) = 0
             For i = 2 To numrows - 1

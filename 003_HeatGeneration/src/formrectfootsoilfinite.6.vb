@@ -25,7 +25,7 @@ Partial Public Class formrectfootsoilfinite
 
         Dim slope As Single
         Dim offset As Double
-        If formtoc.frmGeneral.unittype = ConcreteThermal.UnitType.English Then
+        If formtoc.frmGeneral.unittype = unittypeenum.English Then
             slope = 9 / 5
             offset = 32
             chtthermocouple.chartareas(0).AxisY.title = "Temperature °F"

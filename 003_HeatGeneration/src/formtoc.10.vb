@@ -153,7 +153,7 @@ Partial Public Class formtoc
         ' A NumericUpDown rejects a Value outside Minimum..Maximum. For English units the maximum
         ' is raised before the value is assigned. For SI the value is read first and the limit is
         ' lowered afterwards. The SI limit is 15000 psi × 0.0068948 ≈ 103.42 MPa.
-        If frmGeneral.unittype = UnitType.English Then
+        If frmGeneral.unittype = unittypeenum.English Then
             frmmechanicalproperties.nudfult.Maximum = 15000
             Input(1, frmmechanicalproperties.nudfult.Value)
         Else
@@ -200,7 +200,7 @@ Partial Public Class formtoc
         Input(1, rvalue)
         ' The stored value is used as is for SI. For English units it is divided by 12, so a
         ' stored 24 becomes 2. The converted value must fall inside the limits above.
-        If frmGeneral.unittype = UnitType.SI Then
+        If frmGeneral.unittype = unittypeenum.SI Then
             frmconstructioninputs.nudrvalue.Value = rvalue
             frmconstructioninputs.nudformRvalue.Value = rvalue
         Else

@@ -1,6 +1,5 @@
 Option Explicit On
 Imports System
-Imports System.Windows
 Imports System.Windows.Forms
 Imports Microsoft
 Imports Microsoft.VisualBasic
