@@ -354,8 +354,8 @@ namespace BYOBServiceInputSets
 
         public List<ClExposureClass> get_ClOptionsforCity(string location)
         {
-            // Expects "City, State"; text without ", " makes cityState[1] throw before the try
-            // block, so the exception reaches the caller.
+            // Expects "State, City" as MemberDescript.projectLocation holds it; text without ", "
+            // makes cityState[1] throw before the try block, so the exception reaches the caller.
             TextReader clfile = new StreamReader(Application.StartupPath + @"\Weather Files\chloride service life data.dat");
 
             clfile.ReadLine();
@@ -365,19 +365,19 @@ namespace BYOBServiceInputSets
             string[] cityStateDelimiter = {", "};
 
             var cityState = location.Split(cityStateDelimiter, StringSplitOptions.RemoveEmptyEntries);
-            var city = cityState[0];
-            var state = cityState[1];
+            var state = cityState[0];
+            var city = cityState[1];
             var currentClVals = new string[]
                 {"1", "2", "3", "3", "3", "3", "3", "3", "9", "3", "3", "3", "3", "3"};
             try
             {
-                // Scans rows until both city and state match. If none match, ReadLine returns null
-                // at end of file, Split throws, and the empty catch returns whatever has been
-                // collected, which is then an empty list.
+                // Scans rows until both state (column 0) and city (column 1) match. If none match,
+                // ReadLine returns null at end of file, Split throws, and the empty catch returns
+                // whatever has been collected, which is then an empty list.
                 do
                 {
                     currentClVals = clfile.ReadLine().Split(delimiters, StringSplitOptions.RemoveEmptyEntries);
-                } while (!(city == currentClVals[0] & state == currentClVals[1]));
+                } while (!(state == currentClVals[0] & city == currentClVals[1]));
 
                 // Coastal rows add four fixed classes ahead of the file-based ones, so list
                 // indexes shift by four compared with inland cities.

@@ -20,9 +20,9 @@ namespace BYOBServiceInputSets
         /// calls made before the first load do not fail.
         /// </summary>
         public double[,,] Concentration = new double[1, 1, 1];
-        private double[] Depth = new double[1];
-        private double[] animation_Values = new double[1];
-        private double TotalDepth;
+        protected double[] Depth = new double[1];
+        protected double[] animation_Values = new double[1];
+        protected double TotalDepth;
         public int Time;
         public double maxConc;
         public double timetoCorrosion;
@@ -216,7 +216,7 @@ namespace BYOBServiceInputSets
         #endregion
 
         #region "Show Deck"
-        public void showdeck(Graphics ControlGraphics)
+        public virtual void showdeck(Graphics ControlGraphics)
         {
             //Here, we only need the units for conversions rather than names or values.
             UnitConversion unitriffle = new UnitConversion();
@@ -353,7 +353,7 @@ namespace BYOBServiceInputSets
         /// Four bars sit at the top, left, bottom and right of the section, inset from the edge by
         /// the cover.
         /// </summary>
-        private void showSteel(Graphics ControlGraphics)
+        protected virtual void showSteel(Graphics ControlGraphics)
         {
             UnitConversion unitriffle = new UnitConversion();
 

@@ -58,8 +58,8 @@ namespace BYOBServiceInputSets
                 ClPics.Add(clpics[j]);
             }
             bool bOk = false;
-            metricSelected = listme.unitSystem.metric;
-            ClpercentSelected = listme.unitSystem.Cl;
+            metricSelected = listme.unitSystem.metricselected;
+            ClpercentSelected = listme.unitSystem.ClPercentSelected;
             // Units must be assigned before the tables are built, because setMemberType reads
             // unitme.lengthtype for its column headers.
             unitme.assign_Units(metricSelected, ClpercentSelected);
@@ -67,7 +67,7 @@ namespace BYOBServiceInputSets
             iTextSharp.text.Rectangle tmpSize = DoCvtToPageSize(menShowPaperSize);
 
             // step 1: creation of a document-object
-            Document document = new Document(PageSize.LETTER);
+            Document document = new Document(PageSize.Letter);
             try
             {
                 // step 2: we create a writer that listens to the document
@@ -194,8 +194,9 @@ namespace BYOBServiceInputSets
                         // only once.
                         Bitmap combinedBitmap = Combine(new List<Bitmap> { WeatherPics[i], ClPics[i] });
 
-                        ImageFormat Bmp = ImageFormat.Bmp;
-                        iTextSharp.text.Image imageWeahter = iTextSharp.text.Image.GetInstance(new Bitmap(combinedBitmap), Bmp);
+                        MemoryStream png = new MemoryStream();
+                        combinedBitmap.Save(png, ImageFormat.Png);
+                        iTextSharp.text.Image imageWeahter = iTextSharp.text.Image.GetInstance(png.ToArray());
                         // Keeps the aspect ratio within the text width and 200 pt of height. A 900
                         // x 300 image on Letter with 36 pt margins has 540 pt to fit. The factor
                         // is min(540/900, 200/300) = 0.6, giving 540 x 180.
@@ -403,7 +404,7 @@ namespace BYOBServiceInputSets
                 for (int i = 0; i < recordCount; i++)
                 {
                     dataPassed[i + 1, 0] = listMe.DeckList[i].Proj.analysisName;
-                    dataPassed[i + 1, 1] = listMe.DeckList[i].Proj.description;
+                    dataPassed[i + 1, 1] = listMe.DeckList[i].Proj.analysisDescription;
                     dataPassed[i + 1, 2] = listMe.DeckList[i].Concrete.W_to_cm.getpercent().ToString();
                     // Lists only entries with a positive percentage, each as "(type-percent%) "
                     // with a trailing space, joined in list order.
@@ -443,7 +444,7 @@ namespace BYOBServiceInputSets
                 for (int i = 0; i < recordCount; i++)
                 {
                     dataPassed[i + 1, 0] = listMe.DeckList[i].Proj.analysisName;
-                    switch (listMe.DeckList[i].description.member_type)
+                    switch ((cMemberType)listMe.DeckList[i].description.memberType)
                     {
                         case cMemberType.CONC_DECK_MEMBER_TYPE: { dataPassed[i + 1, 1] = "Deck/Wall"; break; }
                         case cMemberType.CONC_CIRC_REINF_CONC_COL_MEMBER_TYPE: { dataPassed[i + 1, 1] = "Circ. Column"; break; }
@@ -460,7 +461,7 @@ namespace BYOBServiceInputSets
                     // otherwise.
                     dataPassed[i + 1, 2] = Math.Round(converter.ConvertToEnglish(metricSelected, "length", listMe.DeckList[i].description.meshme.Dimensions.coord[0]) / 1000, showDigits).ToString();
                     dataPassed[i + 1, 3] = Math.Round(converter.ConvertToEnglish(metricSelected, "length", listMe.DeckList[i].description.cover) / 1000, showDigits).ToString();
-                    dataPassed[i + 1, 4] = listMe.DeckList[i].description.Location.ToString();
+                    dataPassed[i + 1, 4] = listMe.DeckList[i].description.projectLocation;
                 }
             }
 
@@ -480,8 +481,8 @@ namespace BYOBServiceInputSets
             if (document != null)
             {
                 // add in some meta information
-                document.AddTitle(listMe.descript.Name);
-                document.AddSubject(listMe.descript.description);
+                document.AddTitle(listMe.descript.analysisName);
+                document.AddSubject(listMe.descript.analysisDescription);
                 document.AddCreator("BYOBService");
                 document.AddAuthor(listMe.descript.Engineer);
 
@@ -507,7 +508,7 @@ namespace BYOBServiceInputSets
             {
                 case PaperSize.LegalUS:
                     {
-                        tmpSize = PageSize.LEGAL;
+                        tmpSize = PageSize.Legal;
                         break;
                     }
                 case PaperSize.A4:
@@ -517,7 +518,7 @@ namespace BYOBServiceInputSets
                     }
                 default:
                     {
-                        tmpSize = PageSize.LETTER;
+                        tmpSize = PageSize.Letter;
                         break;
                     }
             }

@@ -12,6 +12,17 @@ namespace BYOBServiceInputsSets
     public class BridgeDeck
     {
         /// <summary>
+        /// Member types in the order of MemberDescript.memberType: 0 deck/wall, 1 rectangular
+        /// column, 2 circular column.
+        /// </summary>
+        public enum cMemberType
+        {
+            CONC_DECK_MEMBER_TYPE,
+            CONC_RECT_REINF_CONC_COL_MEMBER_TYPE,
+            CONC_CIRC_REINF_CONC_COL_MEMBER_TYPE
+        }
+
+        /// <summary>
         /// Constructor for the BridgeDeck using parameters, primarily used for individual deck assignment from preexisting value in a new or copied deck
         /// </summary>
         /// <param name="proj"></param>

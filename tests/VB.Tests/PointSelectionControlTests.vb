@@ -1,0 +1,66 @@
+''' <summary>
+''' A point placed on the member picture, by a click or by typed distances, is reported to the host
+''' in metres. Needs a display (run under xvfb-run).
+''' </summary>
+Public Class PointSelectionControlTests
+    Private ReadOnly raised As New List(Of Object())
+
+    ''' <summary>Set up as the bent cap result form does: units, then sizes in metres, then the type.</summary>
+    Private Function BentCap(units As String) As PointSelectionControl
+        Dim control As New PointSelectionControl
+        control.selectunits(units)
+        control.Coeff_columnWidthLarge = 2.62
+        control.Coeff_columnHeightLarge = 1.88
+        control.selectComboBox("Rectangular Bent Cap")
+        AddHandler control.UpdatePoint, Sub(x, y, core, metric) raised.Add({x, y, core, metric})
+        Return control
+    End Function
+
+    <Fact>
+    Public Sub ClickOnTheBentCapRaisesUpdatePoint()
+        Dim control = BentCap("Metric")
+        Assert.Equal(New Size(519, 378), control.bmpmember.Size)
+        control.selectcore = True
+        control.imageClicked(385, 180)          ' 100 px right of the middle, 94 px down
+        control.imageClicked(100, 100)          ' outside the member: ignored
+        Assert.Single(raised)
+        Assert.Equal(1.0, raised(0)(0), 6)
+        Assert.Equal(0.94, raised(0)(1), 6)
+        Assert.True(raised(0)(2))
+    End Sub
+
+    <Fact>
+    Public Sub TypedEdgeRaisesUpdatePointInMetres()
+        Dim control = BentCap("English")
+        control.valueentered(3.28083989501, 1.64041994751, "right", "down", True)
+        Assert.Single(raised)
+        Assert.Equal(1.0, raised(0)(0), 5)
+        Assert.Equal(0.5, raised(0)(1), 5)
+        Assert.False(raised(0)(2))
+        Assert.False(raised(0)(3))
+    End Sub
+
+    <Fact>
+    Public Sub ClickOnTheCircularColumnRaisesUpdatePointCircle()
+        Dim control As New PointSelectionControl With {.Coeff_columnWidthLarge = 1.03}
+        control.selectComboBox("Circular Column")
+        AddHandler control.UpdatePointCircle, Sub(r, core, metric) raised.Add({r, core})
+        control.selectedge = True
+        control.imageClicked(303 - 50, 211)     ' 50 px from the centre
+        Assert.Single(raised)
+        Assert.Equal(0.5, raised(0)(0), 6)
+        Assert.False(raised(0)(1))
+    End Sub
+
+    <Fact>
+    Public Sub ThermocoupleExportWritesTheTemperatures()
+        Dim control = BentCap("Metric")
+        Dim file = IO.Path.GetTempFileName()
+        control.exportthermocoupleexcel({0, 30.0, 31.456, 0}, {0, 20.0, 22.0, 0}, file)
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.Equal("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)", lines(2))
+        Assert.Equal({"0.08", "30", "20", "10"}, lines(3).Split(vbTab))
+        Assert.Equal({"0.17", "31.46", "22", "9.46"}, lines(4).Split(vbTab))
+    End Sub
+End Class
