@@ -69,7 +69,7 @@ Partial Public Class formDefaultValues
         ' stored whole.
         Dim locationParts() As String = Split(cboprojectlocation.Text, ".")
         formtoc.frmGeneral.deflocation = locationParts(0)
-        formtoc.frmGeneral.defduration = cboanalysisduration.Text
+        formtoc.frmGeneral.defduration = Val(cboanalysisduration.Text)
         formtoc.frmGeneral.deftime = cboplacementtime.Text
     End Sub
     ''' <summary>

@@ -2,8 +2,8 @@ Public Class diffusion1D
 
     Dim D1D() As Double                     'diffusionsniveau 1D array
     Dim a01D() As Double                    'verdelingsfunctie 1D array
-    Dim dx1D() As Double                    'verdelingsfunctie 1D array
-    Dim deltax1D() As Double                'knolafstand 1D array
+    Public dx1D() As Double                 'verdelingsfunctie 1D array
+    Public deltax1D() As Double             'knolafstand 1D array
     Public depthnode() As Double            'diepte van de node
     Public Conc1D(,) As Double              'concentratie per opgeslagen tijdstap en node 1D array
     Dim topsurfaceC1D As Double             'evolutiefunctie indringing oppervlak
@@ -216,17 +216,19 @@ Public Class diffusion1D
     End Sub
 
     Private Sub calcsurfaceconcentration1d(ByVal i As Integer)
-        Dim Uinitial, TUacc, Tt, TUzero As Double
-        Uinitial = 23           '23 KWh/m3 maximum heat of concrete
-        TUacc = 3.8             '3.8 days until everything is reacted EN 206
-        TUzero = 28             '28  start point
-        Tt = (i * 365) / numtimestepsperyear1D - TUzero
+        Dim Tt, maxCs, buildup As Double
+        ' Exposure starts at 28 days. The surface builds up towards the maximum surface
+        ' concentration of the corrosion inputs, at once in the splash zone, as in diffusion2D.
+        Tt = (i * 365) / numtimestepsperyear1D - 28
+        maxCs = CDbl(formtoc.frmcorrosioninputs.nudmaxCs.Value)
+        buildup = CDbl(formtoc.frmcorrosioninputs.nudbuildupconstant.Value)
 
-        ' The value rises by about 6.18 per year and reaches the cap of 23 exactly when the
-        ' simulation time reaches 3.8 years (1387 days).
-        topsurfaceC1D = (Uinitial / (TUacc - TUzero / 365)) * (Tt / 365)                            'top surface U
-
-        If topsurfaceC1D > 23 Then topsurfaceC1D = 23       'Uinitial
+        If formtoc.frmcorrosioninputs.cboexposureclass.Text = "Splash Zone" Then
+            topsurfaceC1D = maxCs
+        Else
+            topsurfaceC1D = maxCs * (buildup * Tt / 365 / (1 + buildup * Tt / 365))
+        End If
+        If topsurfaceC1D > maxCs Then topsurfaceC1D = maxCs
         ' The value stays 0 through the first 28 days.
         If Tt <= 0 Then topsurfaceC1D = 0
     End Sub
@@ -301,13 +303,14 @@ Public Class diffusion1D
     Public Sub calctimetostartofcorrosion(ByVal Clthreshhold As Double, ByVal conctimesteps As Integer)
 
         Dim conctimestepcounter As Integer
-        timetocorrosioninitiation = 0
+        ' Never passing the threshold within the life cycle is shown as longer than it.
+        timetocorrosioninitiation = 10000
         conctimestepcounter = 0
 
         While conctimestepcounter < conctimesteps
 
             conctimestepcounter += 1
-            ' Index 0 is never tested. The result stays 0 if the threshold is never passed.
+            ' Index 0 is never tested.
             If steelCl(conctimestepcounter) > Clthreshhold Then
                 ' For example, row 30 of 500 with a life cycle of 50 gives 3.0. Math.Round rounds
                 ' a midpoint to even.

@@ -232,11 +232,10 @@ Partial Public Class formDefaultValues
     End Sub
 
     ''' <summary>
-    ''' There is no Handles clause, so this runs only if it is attached with AddHandler. The a unit
-    ''' reads "Psi" in both branches. Only the b unit changes, taking the per-degree form for every
-    ''' choice other than "Equivalent Age".
+    ''' The a unit reads "Psi" in both branches. Only the b unit changes, taking the per-degree form
+    ''' for every choice other than "Equivalent Age".
     ''' </summary>
-    Private Sub cbomaturity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbomaturity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbomaturity.SelectedIndexChanged
         If cbomaturity.Text = "Equivalent Age" Then
             lblaunit.Text = "Psi"
             lblbunit.Text = "Psi / Hr"
@@ -483,23 +482,19 @@ Partial Public Class formDefaultValues
         nudtypeVNa2O.Text = nudtypeVNa2O.Text & vbLf
     End Sub
 
-    ''' <summary>
-    ''' This handler and the next three have no Handles clause, so they run only if attached with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub nudQ_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudQ_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudQ.Leave
         nudQ.Text = nudQ.Text & vbLf
     End Sub
 
-    Private Sub nudTr_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudTr_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTr.Leave
         nudTr.Text = nudTr.Text & vbLf
     End Sub
 
-    Private Sub nuda_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nuda_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nuda.Leave
         nuda.Text = nuda.Text & vbLf
     End Sub
 
-    Private Sub nudb_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudb.Leave
         nudb.Text = nudb.Text & vbLf
     End Sub
 

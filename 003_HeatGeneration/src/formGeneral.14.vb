@@ -259,7 +259,7 @@ Partial Public Class formGeneral
 
 
 
-    Private Sub cboplacementtime_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboplacementtime_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboplacementtime.SelectedIndexChanged
         ' The fresh temperature is recalculated from ambient only for a new file, and not while
         ' changeweather is set.
         If Not formtoc.frmenvironment.changeweather And formtoc.frmmembertype.startnewfile Then
@@ -339,7 +339,7 @@ Partial Public Class formGeneral
     ''' time. Example: duration 7, blanket time 5 gives 7 × 24 − 1 − 5 = 162. It acts only while
     ''' changecorrosioninputsnow is True.
     ''' </summary>
-    Private Sub nudtempduration_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudtempduration_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudtempduration.ValueChanged
         If changecorrosioninputsnow Then
             ' Sets changeweather, which cboplacementtime_SelectedIndexChanged tests before it
             ' recalculates the fresh temperature.

@@ -5,7 +5,7 @@ Imports System.Math
 Partial Public Class formGeneral
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdnext_Click(sender As Object, e As EventArgs)
+    Private Sub cmdnext_Click(sender As Object, e As EventArgs) Handles cmdnext.Click
         Dim shapechoice As Integer
 
         ' The shape choice is read before either form is shown, and the matching radio button is
@@ -60,7 +60,7 @@ Partial Public Class formGeneral
         Me.Hide()
     End Sub
 
-    Private Sub frmGeneral_closing(sender As Object, e As CancelEventArgs)
+    Private Sub frmGeneral_closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         ' While programclose is True, a close request is cancelled and the form is hidden, so it
         ' can be shown again with its values. Otherwise the close goes ahead.
         If programclose Then
@@ -70,7 +70,7 @@ Partial Public Class formGeneral
     End Sub
 #Region "form load"
 
-    Private Sub frmGeneral_Load(sender As Object, e As EventArgs)
+    Private Sub frmGeneral_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Item order fixes SelectedIndex: 0 = 50%, 1 = 75%, 2 = 95%.
         cboreliability.Items.Add("50%")
         cboreliability.Items.Add("75%")
@@ -110,7 +110,7 @@ Partial Public Class formGeneral
 #End Region
 #Region "Radio Buttons for Units"
 
-    Private Sub optenglish_Click(sender As Object, e As EventArgs)
+    Private Sub optenglish_Click(sender As Object, e As EventArgs) Handles optenglish.Click
         Dim answer As MsgBoxResult
         Dim dayindex As Integer
         ' The prompt only appears when changeunits is set and the current system is Metric. Cancel
@@ -166,10 +166,11 @@ Partial Public Class formGeneral
 
     End Sub
 
-    Private Sub cboprojectlocation_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboprojectlocation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboprojectlocation.SelectedIndexChanged
         ' When the flag is set, weather is marked for regeneration. Corrosion inputs are then
         ' reread from file, marine inputs are added and surface constants are assigned, in that
-        ' order.
+        ' order. The entry is "ST, City", so the state box follows the part before ", ".
+        cbostate.Text = Split(cboprojectlocation.Text, ", ")(0)
         If changecorrosioninputsnow Then
             formtoc.frmenvironment.changeweather = True
             formtoc.frmcorrosioninputs.getcorrosioninputsfromfile()
@@ -178,7 +179,7 @@ Partial Public Class formGeneral
         End If
     End Sub
 
-    Private Sub optmetric_Click(sender As Object, e As EventArgs)
+    Private Sub optmetric_Click(sender As Object, e As EventArgs) Handles optmetric.Click
         Dim answer As MsgBoxResult
         Dim dayindex As Integer
         If formtoc.frmGeneral.changeunits Then
@@ -231,12 +232,12 @@ Partial Public Class formGeneral
 
 #Region "weather"
 
-    Private Sub MonthCalendar1_DateChanged(sender As Object, e As DateRangeEventArgs)
+    Private Sub MonthCalendar1_DateChanged(sender As Object, e As DateRangeEventArgs) Handles MonthCalendar1.DateChanged
         ' A new date means the weather data must be generated again.
         formtoc.frmenvironment.changeweather = True
     End Sub
 
-    Private Sub cboanalysisduration_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboanalysisduration_SelectedIndexChanged(sender As Object, e As EventArgs) Handles nudtempduration.ValueChanged
         formtoc.frmenvironment.changeweather = True
     End Sub
 #End Region

@@ -153,8 +153,8 @@ Partial Public Class formGeneral
     ''' <summary>
     ''' Each click handler writes a fixed station name into cboprojectlocation.Text. When the
     ''' combo's list holds an item with exactly that text, the ComboBox setter also selects it and
-    ''' raises the usual change events. Unlike the "ST, City" keys of the *links subs, the text
-    ''' written here carries no state prefix.
+    ''' raises the usual change events. The Iowa and Texas handlers write the "ST, City" entry that
+    ''' the list, the weather file names and the chloride data use; the others write the bare name.
     ''' </summary>
     Private Sub llblanchorage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblanchorage.LinkClicked
         ' The text is written as is and is not checked against the combo's items.
@@ -483,28 +483,28 @@ Partial Public Class formGeneral
 
     End Sub
 
-    Private Sub llblames_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Ames"
+    Private Sub llblames_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblames.LinkClicked
+        cboprojectlocation.Text = "IA, Ames"
 
     End Sub
 
-    Private Sub llbldavenport_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Davenport"
+    Private Sub llbldavenport_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbldavenport.LinkClicked
+        cboprojectlocation.Text = "IA, Davenport"
 
     End Sub
 
-    Private Sub llblcedarrapids_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Cedar Rapids"
+    Private Sub llblcedarrapids_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblcedarrapids.LinkClicked
+        cboprojectlocation.Text = "IA, Cedar Rapids"
 
     End Sub
 
-    Private Sub llblbrulingtonia_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Burlington"
+    Private Sub llblbrulingtonia_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblburlingtonia.LinkClicked
+        cboprojectlocation.Text = "IA, Burlington"
 
     End Sub
 
     Private Sub llbldesmoines_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llbldesmoines.LinkClicked
-        cboprojectlocation.Text = "Des Moines"
+        cboprojectlocation.Text = "IA, Des Moines"
 
     End Sub
 

@@ -414,72 +414,72 @@ Partial Public Class formGeneral
         cboprojectlocation.Text = "Sheridan"
     End Sub
 
-    Private Sub llblelpaso_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "El Paso"
+    Private Sub llblelpaso_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblelpaso.LinkClicked
+        cboprojectlocation.Text = "TX, El Paso"
     End Sub
 
-    Private Sub llblmidland_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Midland"
+    Private Sub llblmidland_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblmidland.LinkClicked
+        cboprojectlocation.Text = "TX, Midland"
     End Sub
 
-    Private Sub llbllubbock_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Lubbock"
+    Private Sub llbllubbock_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbllubbock.LinkClicked
+        cboprojectlocation.Text = "TX, Lubbock"
     End Sub
 
-    Private Sub llblamarillo_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Amarillo"
+    Private Sub llblamarillo_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblamarillo.LinkClicked
+        cboprojectlocation.Text = "TX, Amarillo"
     End Sub
 
-    Private Sub llblwichitafalls_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Wichita Falls"
+    Private Sub llblwichitafalls_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblwichitafalls.LinkClicked
+        cboprojectlocation.Text = "TX, Wichita Falls"
     End Sub
 
-    Private Sub llblabilene_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Abilene"
+    Private Sub llblabilene_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblabilene.LinkClicked
+        cboprojectlocation.Text = "TX, Abilene"
     End Sub
 
-    Private Sub llblsanangelo_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "San Angelo"
+    Private Sub llblsanangelo_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblsanangelo.LinkClicked
+        cboprojectlocation.Text = "TX, San Angelo"
     End Sub
 
-    Private Sub llblfortworth_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Fort Worth"
+    Private Sub llblfortworth_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblfortworth.LinkClicked
+        cboprojectlocation.Text = "TX, Fort Worth"
     End Sub
 
-    Private Sub llblwaco_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Waco"
+    Private Sub llblwaco_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblwaco.LinkClicked
+        cboprojectlocation.Text = "TX, Waco"
     End Sub
 
-    Private Sub llbllufkin_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Lufkin"
+    Private Sub llbllufkin_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbllufkin.LinkClicked
+        cboprojectlocation.Text = "TX, Lufkin"
     End Sub
 
-    Private Sub llblaustin_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Austin"
+    Private Sub llblaustin_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblaustin.LinkClicked
+        cboprojectlocation.Text = "TX, Austin"
     End Sub
 
-    Private Sub llblsanantonio_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "San Antonio"
+    Private Sub llblsanantonio_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblsanantonio.LinkClicked
+        cboprojectlocation.Text = "TX, San Antonio"
     End Sub
 
-    Private Sub llblvictoria_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Victoria"
+    Private Sub llblvictoria_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblvictoria.LinkClicked
+        cboprojectlocation.Text = "TX, Victoria"
     End Sub
 
-    Private Sub llblcorpuschristi_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Corpus Christi"
+    Private Sub llblcorpuschristi_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblcorpuschristi.LinkClicked
+        cboprojectlocation.Text = "TX, Corpus Christi"
     End Sub
 
-    Private Sub llblhouston_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Houston"
+    Private Sub llblhouston_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblhouston.LinkClicked
+        cboprojectlocation.Text = "TX, Houston"
     End Sub
 
-    Private Sub llblportarthur_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Port Arthur"
+    Private Sub llblportarthur_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblportarthur.LinkClicked
+        cboprojectlocation.Text = "TX, Port Arthur"
     End Sub
 
-    Private Sub llblbrownsville_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        cboprojectlocation.Text = "Brownsville"
+    Private Sub llblbrownsville_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblbrownsville.LinkClicked
+        cboprojectlocation.Text = "TX, Brownsville"
     End Sub
 
     ''' <summary>

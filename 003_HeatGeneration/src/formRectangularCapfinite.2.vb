@@ -553,6 +553,7 @@ Partial Public Class formRectangularCapfinite
     End Sub
 
     Private Sub formRectangularCapfinite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler delaytimer.Elapsed, AddressOf ondelaytimer
         corepoint = formtoc.frmGeneral.deffrmRectCapFiniteCorePoint
         edgepoint = formtoc.frmGeneral.deffrmRectCapFiniteEdgePoint
     End Sub

@@ -698,9 +698,9 @@ Partial Public Class formcorrosioninputs
 
     End Sub
 
-    Private Sub dginitialCl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dginitialCl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dginitialCl.TextChanged
     End Sub
-    Private Sub dginitialCl_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dginitialCl_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dginitialCl.CurrentCellChanged
         lastEditedRowinitialCl = -1
         lastEditedColinitialCl = -1
     End Sub
@@ -911,14 +911,14 @@ Partial Public Class formcorrosioninputs
             End If
             str = chloridedata.ReadLine 'Each row of array are inputs from the initialization file for specific city
 
-            ' Rows are read until both the state and the location match. At end of file ReadLine
+            ' Rows are read until "state, location" matches the location entry. At end of file ReadLine
             ' returns Nothing and Split yields one empty field. StrArray(1) then throws
             ' IndexOutOfRangeException, which the second Catch reports.
             Do
                 str = chloridedata.ReadLine 'Each row of array are inputs from the initialization file for specific city
                 StrArray = Split(str, ",") 'StrArray is the array of a row of inputs for specific city
                 counter = counter + 1
-            Loop Until StrArray(0) = frmGeneral.cbostate.Text And StrArray(1) = frmGeneral.cboprojectlocation.Text 'This searches down the rows of the data file for the city specified  by cbostate and cboprojectloc; when found, it exits the loop
+            Loop Until StrArray(0) & ", " & StrArray(1) = frmGeneral.cboprojectlocation.Text 'This searches down the rows of the data file for the "ST, City" entry in cboprojectlocation; when found, it exits the loop
 
             ' Surface concentrations in the file are percent of concrete. Dividing by 100 puts
             ' them on the same fraction basis as the marine constants (e.g. 0.008) and the steel

@@ -268,7 +268,7 @@ Public Class formmechanicalproperties
             equivageQ = txtQ.Text
         End If
     End Sub
-    Private Sub txtTr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTr.TextChanged
         If frmGeneral.checktext(txtTr.Text) Then
             equivageTr = 0
         Else

@@ -45,12 +45,11 @@ Public Class formmembertype
         ' the metric label.
         If formtoc.frmGeneral.unittype = unittypeenum.english Then formtoc.frmGeneral.rvalueunit = "hr-ft²-°F/BTU" Else formtoc.frmGeneral.rvalueunit = "m²-°C/W"
         Dim location() As String
-        ' deflocation must hold at least two parts separated by a comma and a space, state first.
-        ' A string without ", " yields a one-element array, and location(1) then throws
-        ' IndexOutOfRangeException. Parts after the second are ignored.
+        ' deflocation is the "ST, City" entry of the location list; the state box takes the part
+        ' before the comma and a space.
         location = Split(formtoc.frmGeneral.deflocation, ", ")
         formtoc.frmGeneral.cbostate.Text = location(0)
-        formtoc.frmGeneral.cboprojectlocation.Text = location(1)
+        formtoc.frmGeneral.cboprojectlocation.Text = formtoc.frmGeneral.deflocation
         formtoc.frmGeneral.nudtempduration.Value = formtoc.frmGeneral.defduration
         formtoc.frmGeneral.cboreliability.Text = formtoc.frmGeneral.defreliability
         formtoc.frmGeneral.cboplacementtime.Text = formtoc.frmGeneral.deftime

@@ -156,14 +156,14 @@ Partial Public Class formrectfootingfinite
             If hasblanket = True Then
 
 
-                Call calcfinitewithblanketonsides2d()
+                Call calcfinitewithblanketonsides2dwithsealslab()
 
 
             End If
 
             If hasblanket = False Then
 
-                Call calcfinitecuremethodwithoutblanket2d()
+                Call calcfinitecuremethodwithoutblanket2dwithsealslab()
 
             End If
             Call calculatechloridedata(backgroundCalculator2D)
@@ -906,7 +906,7 @@ Partial Public Class formrectfootingfinite
                 Call calca12dsealslab()
                 Call calcap2dsealslab()
                 Call calcteetc2dsealslabbeforefooting()
-                Call calcq2dsealslabbeforefootingbeforeblanket()
+                Call calcq2dbeforefootingafterblanket()
                 Call calctempaftercurebeforefooting2d()
                 time = time + 1
                 Call singlevariables()
@@ -1011,8 +1011,8 @@ Partial Public Class formrectfootingfinite
         cpform = blanketcp
         alphaform = afterconcabs
         emmform = afterconcemm
-        deltatconc = afterform
-        deltatform = afterform
+        deltatconc = blankettimestep
+        deltatform = blankettimestep
         Call constantarrays2dsealslab()
         If plasitconsidesafterremoval = True Then
             sideroughness = 1.0
@@ -1027,7 +1027,7 @@ Partial Public Class formrectfootingfinite
         Next i
         Call initializeap12dsealslab()
         If afterblanket <> 0.0 Then
-            For temp = 1 To CLng(Fix(CDec((afterform * 3600.0) / deltatconc))) Step 1
+            For temp = 1 To CLng(Fix(CDec((afterblanket * 3600.0) / deltatconc))) Step 1
                 Call calckandCp2dsealslab()
                 Call calca02dsealslab()
                 Call calca12dsealslab()

@@ -196,7 +196,7 @@ Partial Public Class formrectfootingfinite
     End Sub
 
     Public Sub hidexsection()
-
+        fraxsection2.Visible = False
     End Sub
 
     Public Sub listasr()

@@ -798,6 +798,10 @@ Partial Public Class formrectfootingfinite
 
         ReDim ylocation(M, 2)
         ReDim xlocation(M, 2)
+        ' The two result columns also get 2-D cell sizes for the charts, and oldT takes the side
+        ' column that the blanket stage resets.
+        ReDim deltax(M, 2), deltay(M, 2), dx(M, 2), dy(M, 2)
+        ReDim oldT(M + 1, N + 1)
 
 
         ReDim maturity(M + 1, N + 1, totaltime * 24 * 3600 / 300)

@@ -136,7 +136,7 @@ Partial Public Class formrectfootingfinite
                 End If
 
 
-                If bottomcorner = 1 And j < N Then 'steel form no shading no asphalt in seal slab area
+                If i = bottomcorner And j < N Then 'steel form no shading no asphalt in seal slab area
                     hricterm = emm * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ (-0.181)) * ((Math.Abs(oldT(i, j) - Ts)) ^ (0.266)) * ((1 + 2.8566 * wind) ^ (0.5))
                     hricterm = hricterm * toproughness
                     ' With the blanket on, the top face uses the blanket's absorptivity and

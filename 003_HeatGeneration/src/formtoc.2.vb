@@ -209,6 +209,8 @@ Partial Public Class formtoc
         ' Only acceptance of the agreement continues startup; any other result closes the program.
         Select Case finishedform.ShowDialog
             Case Windows.Forms.DialogResult.OK
+                ' Data files (weather files, defaultvalues.dat) are looked up under the start-up folder.
+                frmGeneral.appstartuppath = Application.StartupPath
 
                 ' Child forms get their MdiParent before initializeuserinputs shows them, so they
                 ' open inside this window rather than as separate top-level windows.

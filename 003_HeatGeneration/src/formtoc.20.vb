@@ -14,7 +14,7 @@ Partial Public Class formtoc
     ''' Each Input call reads the next field from file 1, so the order of calls here is the file
     ''' layout. Moving, adding or dropping one line shifts every value read after it.
     ''' </summary>
-    Sub openconstructioninputsversion3_2_1()
+    Sub openconstructioninputsversion2_2_1()
         Input(1, frmconstructioninputs.cboformcolor.Text)
         Input(1, frmconstructioninputs.cboformtype.Text)
         Input(1, frmconstructioninputs.removalage)
@@ -30,7 +30,7 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.radambienttemperature.Checked)
         Input(1, frmconstructioninputs.radmanualplacement.Checked)
         Input(1, frmconstructioninputs.placementtemp)
-        ' Kept so opentempinputsversion3_2_1 can put it back after the constituent temperatures
+        ' Kept so opentempinputsversion2_2_1 can put it back after the constituent temperatures
         ' are read. The saved placement temperature wins over whatever those reads leave in
         ' placementtemp.
         tempplacementtemp = frmconstructioninputs.placementtemp
@@ -73,9 +73,9 @@ Partial Public Class formtoc
 
     End Sub
     ''' <summary>
-    ''' Must run after openconstructioninputsversion3_2_1, which fills tempplacementtemp.
+    ''' Must run after openconstructioninputsversion2_2_1, which fills tempplacementtemp.
     ''' </summary>
-    Sub opentempinputsversion3_2_1()
+    Sub opentempinputsversion2_2_1()
         Input(1, frmtempinputs.cementtemp)
         Input(1, frmtempinputs.watertemp)
         Input(1, frmtempinputs.iceamount)
@@ -87,7 +87,7 @@ Partial Public Class formtoc
         Input(1, frmtempinputs.fineabsorption)
         frmconstructioninputs.placementtemp = tempplacementtemp
     End Sub
-    Sub openenvironmentinputsversion3_2_1()
+    Sub openenvironmentinputsversion2_2_1()
         Dim starty As Integer
         Dim i As Integer
         frmenvironment.calcweather()
@@ -178,7 +178,7 @@ Partial Public Class formtoc
 
 
     End Sub
-    Private Sub opencorrosioninputsversion3_2_1()
+    Private Sub opencorrosioninputsversion2_2_1()
         Dim depth As Integer
         Input(1, frmcorrosioninputs.chkmanualClthresshold.Checked)
         Input(1, frmcorrosioninputs.chkmanualClthresshold.Checked)

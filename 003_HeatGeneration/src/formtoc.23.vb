@@ -230,13 +230,13 @@ Partial Public Class formtoc
         sitemanagerwriter.WriteEndElement()
     End Sub
 
-    Public Sub exportforsitemanager()
+    Public Sub exportforsitemanager(ByVal sitemanagerfile As String)
         Dim xmlsettings As New System.Xml.XmlWriterSettings
         xmlsettings.Indent = True
         xmlsettings.NewLineOnAttributes = True
 
         'creates sitemanager export file
-        Using sitemanagerwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(filename, xmlsettings)
+        Using sitemanagerwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(sitemanagerfile, xmlsettings)
             Try
                 sitemanagerwriter.WriteStartElement("ConcreteWorks")
                 sitemanagerwriter.WriteComment("This is a ConcreteWorks File Version 1.1.0")

@@ -26,6 +26,8 @@ Partial Public Class formtoc
         Dim di As New IO.DirectoryInfo(startupplace & "\Weather Files")
         Dim diar1 As IO.FileInfo() = di.GetFiles("*.dat")
         Dim dri As IO.FileInfo
+        ' Only the map labels of stations whose file is found are shown.
+        frmGeneral.hidelinks()
         For Each dri In diar1
             'check if the file is already open.
             Try
@@ -60,6 +62,7 @@ Partial Public Class formtoc
                         frmGeneral.cbostate.Text = dummy
                     End If
                     frmGeneral.cboprojectlocation.Items.Add(currentweatherfile) 'add the city names to the drop down list 
+                    frmGeneral.showstatelinks(currentweatherfile, dummy)
                     Select Case currentweatherfile
                         Case "TX, Abilene"
                             frmGeneral.llblabilene.Visible = True
@@ -106,15 +109,15 @@ Partial Public Class formtoc
         Next dri
 
         ' Both branches show the last matching file found in the loop. For "TX, Waco", the state
-        ' box shows "TX" and the location box shows "Waco".
+        ' box shows "TX" and the location box shows "TX, Waco", the entry of the list.
         If frmGeneral.deflocation = "" Then 'if there is not a default location, take the last file in the directory as default
             currentweatherfilearray = Split(currentweatherfile, ", ")
             frmGeneral.cbostate.Text = currentweatherfilearray(0)
-            frmGeneral.cboprojectlocation.Text = currentweatherfilearray(1)
+            frmGeneral.cboprojectlocation.Text = currentweatherfile
         Else
             currentweatherfilearray = Split(currentweatherfile, ", ")
             frmGeneral.cbostate.Text = currentweatherfilearray(0)
-            frmGeneral.cboprojectlocation.Text = currentweatherfilearray(1)
+            frmGeneral.cboprojectlocation.Text = currentweatherfile
 
         End If
     End Sub
@@ -158,6 +161,9 @@ Partial Public Class formtoc
                 End If
                 If array(1) = "T Shaped Cap" Then
                     frmGeneral.tbentcap = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(name1)
+                End If
+                If array(1) = "Texas Map" Then
+                    frmGeneral.texasmap = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(name1)
                 End If
                 If array(1) = "ConcreteWorksheader" Then
                     frmGeneral.printheader = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(name1)

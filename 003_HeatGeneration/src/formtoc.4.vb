@@ -338,13 +338,13 @@ Partial Public Class formtoc
 		
         ' The loaders run in the same order the sections appear in the older file format. Each one
         ' reads on from where the previous one stopped, so this order must not change.
-        Call opengeneralinputsversion1()
-        Call openmembershapeinputsversion1()
-		Call openmixtureproportioninputsversion1()
-		Call openfrmaci211inputsversion1()
+        Call opengeneralinputsversion1_0_4()
+        Call openmembershapeinputsversion1_0_4()
+		Call openmixtureproportioninputsversion1_0_4()
+		Call openfrmaci211inputsversion1_0_4()
         Call openmaterialpropertiesinputsversion1()
-		Call openconstructioninputsversion1()
-		Call opentempinputsversion1()
+		Call openconstructioninputsversion1_0_4()
+		Call opentempinputsversion1_0_4()
 		Call openenvironmentinputsversion1()
 			
         ' The save button is enabled and shown only the first time a file is opened.

@@ -244,7 +244,7 @@ Public Class postprocessor
                 sp = "basic spec."
             Case "TxDOT 2004"
                 sp = "TxDOT 2004"
-            Case "Iowa 2018"
+            Case "Iowa DOT 2018"
                 sp = "Iowa 2018"
         End Select
         Return sp

@@ -1,0 +1,125 @@
+Partial Public Class formtoc
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Shows the workflow toolbar of the chosen member type (frmmembertype.membertypeid: 1 mass
+    ''' concrete, 2 bridge deck, 3 precast beam, 4 pavement) and hides the other three. It is also
+    ''' the start routine of threadshowmembertypes, so from another thread it runs again on the UI
+    ''' thread through Invoke.
+    ''' </summary>
+    Public Sub showmembertypes()
+        If Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(AddressOf showmembertypes))
+            Return
+        End If
+        toolBar1.Visible = (frmmembertype.membertypeid = 1)
+        toolBarbridgedeck.Visible = (frmmembertype.membertypeid = 2)
+        toolbarprecastbeams.Visible = (frmmembertype.membertypeid = 3)
+        toolbarpavements.Visible = (frmmembertype.membertypeid = 4)
+    End Sub
+
+    ''' <summary>
+    ''' New analysis: the member type choice comes first; its OK loads the defaults, shows the
+    ''' toolbar and opens the general inputs. "new" marks an analysis never saved, so Save asks for
+    ''' a file name.
+    ''' </summary>
+    Private Sub mnunew_Click(sender As Object, e As EventArgs) Handles mnunew.Click
+        formhide()
+        stopcalculationthreads()
+        filename = "new"
+        ToolBarButtonSave.Enabled = True
+        ToolBarButtonSave.Visible = True
+        frmGeneral.filebeenopened = True
+        frmmembertype.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Save, Save As and Print need an analysis, new or opened.
+    ''' </summary>
+    Private Sub mnufile_Select(sender As Object, e As EventArgs) Handles mnufile.Select
+        mnusave.Enabled = frmGeneral.filebeenopened
+        mnusaveas.Enabled = frmGeneral.filebeenopened
+        mnuprint.Enabled = frmGeneral.filebeenopened
+    End Sub
+
+    ''' <summary>
+    ''' The pdf and SiteManager exports also need an analysis.
+    ''' </summary>
+    Private Sub mnuexportto_Click(sender As Object, e As EventArgs) Handles mnuexportto.Click
+        mnuexportpdf.Enabled = frmGeneral.filebeenopened
+        mnusitemanager.Enabled = frmGeneral.filebeenopened
+    End Sub
+
+    Private Sub mnuclose_Click(sender As Object, e As EventArgs) Handles mnuclose.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Bogue: cement phases from the oxide analysis (frabogue). Rietveld: measured phases
+    ''' (fraRietveld). Both frames sit at the same place on the material inputs form.
+    ''' </summary>
+    Private Sub mnuBogue_Click(sender As Object, e As EventArgs) Handles mnuBogue.Click
+        frmmaterialinputs.usebogueequations = True
+        frmmaterialinputs.frabogue.Visible = True
+        frmmaterialinputs.fraRietveld.Visible = False
+        mnuBogue.Checked = True
+        mnuRietveld.Checked = False
+    End Sub
+
+    Private Sub mnuRietveld_Click(sender As Object, e As EventArgs) Handles mnuRietveld.Click
+        frmmaterialinputs.usebogueequations = False
+        frmmaterialinputs.frabogue.Visible = False
+        frmmaterialinputs.fraRietveld.Visible = True
+        mnuBogue.Checked = False
+        mnuRietveld.Checked = True
+    End Sub
+
+    Private Sub mnubasicspecs_Click(sender As Object, e As EventArgs) Handles mnubasicspecs.Click
+        frmGeneral.specificationtouse = "basicspecs"
+        mnubasicspecs.Checked = True
+        mnuTxDOT2004.Checked = False
+        mnuIDOT2018.Checked = False
+    End Sub
+
+    Private Sub mnuTxDOT2004_Click(sender As Object, e As EventArgs) Handles mnuTxDOT2004.Click
+        frmGeneral.specificationtouse = "TxDOT 2004"
+        mnubasicspecs.Checked = False
+        mnuTxDOT2004.Checked = True
+        mnuIDOT2018.Checked = False
+    End Sub
+
+    ''' <summary>
+    ''' Also fills the Iowa DOT 2018 time-dependent limits on the core-to-surface temperature
+    ''' difference: rows of (hours after placement, limit in °C), drawn as steps of 20, 30, 40 and
+    ''' 50 °F for the first, second, third day and up to 7 days. IowaSpecs.IowaTempLimits applies
+    ''' each row's limit before its time and skips row 0.
+    ''' </summary>
+    Private Sub mnuIDOT2018_Click(sender As Object, e As EventArgs) Handles mnuIDOT2018.Click
+        frmGeneral.specificationtouse = "Iowa DOT 2018"
+        frmGeneral.iowatempdifflimits = New Double(,) {{0, 20 / 1.8}, {24, 20 / 1.8}, {24, 30 / 1.8}, {48, 30 / 1.8},
+                                                       {48, 40 / 1.8}, {72, 40 / 1.8}, {72, 50 / 1.8}, {168, 50 / 1.8}}
+        mnubasicspecs.Checked = False
+        mnuTxDOT2004.Checked = False
+        mnuIDOT2018.Checked = True
+    End Sub
+
+    Private Sub mnuaboutconcreteworks_Click(sender As Object, e As EventArgs) Handles mnuaboutconcreteworks.Click
+        MsgBox(My.Application.Info.ProductName & ControlChars.NewLine & "Version " & My.Application.Info.Version.ToString(3), MsgBoxStyle.Information, mnuaboutconcreteworks.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The manual is a text file beside the program. It opens in the system viewer; where there is
+    ''' none (Mono without xdg-open), it is shown in a read-only window.
+    ''' </summary>
+    Private Sub mnuusermanual_Click(sender As Object, e As EventArgs) Handles mnuusermanual.Click
+        Dim manual As String = IO.Path.Combine(Application.StartupPath, "User Manual.txt")
+        Try
+            Process.Start(manual)
+        Catch ex As System.ComponentModel.Win32Exception
+            Dim viewer As New Form With {.Text = "User Manual", .Size = New Size(800, 700)}
+            viewer.Controls.Add(New RichTextBox With {.Dock = DockStyle.Fill, .ReadOnly = True, .Text = IO.File.ReadAllText(manual)})
+            viewer.Show()
+        End Try
+    End Sub
+
+End Class

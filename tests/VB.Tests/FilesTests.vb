@@ -1,0 +1,175 @@
+''' <summary>
+''' Open, Save As, Change Defaults and Import Hydration Parameters through the program's own menu
+''' handlers on a formtoc and its shared input forms. The file dialogs are answered by pressing
+''' their Open or Save button with the path already in them.
+''' </summary>
+Public Class FilesTests
+    Private Shared ReadOnly toc As New HeatGeneration.formtoc
+    Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
+    Private Const flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    Private Shared Function tempfile(ByVal name As String) As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FilesTests")
+        IO.Directory.CreateDirectory(folder)
+        Dim path = IO.Path.Combine(folder, name)
+        IO.File.Delete(path)
+        Return path
+    End Function
+
+    ''' <summary>Runs a formtoc menu handler whose file dialog (open1 or save1) is answered with path.</summary>
+    Private Shared Sub menu(ByVal handler As String, ByVal dialog As String, ByVal path As String)
+        CType(GetType(HeatGeneration.formtoc).GetField(dialog, flags).GetValue(toc), FileDialog).FileName = path
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    answer.Stop()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                        press(f)
+                                    Next
+                                End Sub
+        answer.Start()
+        GetType(HeatGeneration.formtoc).GetMethod(handler, flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub press(ByVal parent As Control)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso (c.Text.Replace("&", "") = "Open" Or c.Text.Replace("&", "") = "Save") Then CType(c, Button).PerformClick() : Return
+            press(c)
+        Next
+    End Sub
+
+    ''' <summary>A New bridge deck analysis from the built-in defaults, as the member type OK starts it.</summary>
+    Private Shared Sub newanalysis()
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        HeatGeneration.formtoc.frmmembertype.Show()
+        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SavedAnalysisOpensWithEveryInputAndSavesTheSameFile()
+        newanalysis()
+        Dim mix = HeatGeneration.formtoc.frmprecastpanelmixproportions
+        general.cboreliability.Text = "95%"
+        HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent = 611
+        mix.chkdci.Checked = True
+        HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value = 3.5D
+        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 36
+        HeatGeneration.formtoc.frmtempinputs.iceamount = 12
+        HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked = True
+        Dim first = tempfile("first.dat"), second = tempfile("second.dat")
+        menu("mnusaveas_Click", "save1", first)
+        Assert.Equal("This is a ConcreteWorks File Version 2.2.1", IO.File.ReadLines(first).First())
+
+        general.cboreliability.Text = "50%"
+        HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent = 100
+        mix.chkdci.Checked = False
+        HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value = 6
+        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 10
+        HeatGeneration.formtoc.frmtempinputs.iceamount = 0
+        HeatGeneration.formtoc.frmcorrosioninputs.radnobarrier.Checked = True
+        menu("mnuopen_Click", "open1", first)
+        Assert.Equal("95%", general.cboreliability.Text)
+        Assert.Equal(611.0, HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent)
+        Assert.True(mix.chkdci.Checked)
+        Assert.Equal(3.5D, HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value)
+        Assert.Equal(36D, HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value)
+        Assert.Equal(12.0, HeatGeneration.formtoc.frmtempinputs.iceamount)
+        Assert.True(HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked)
+        Assert.Equal(2, HeatGeneration.formtoc.frmmembertype.membertypeid)
+
+        ' Every section read back in place: saving again gives the same file, line for line.
+        menu("mnusaveas_Click", "save1", second)
+        Assert.Equal(IO.File.ReadAllLines(first), IO.File.ReadAllLines(second))
+    End Sub
+
+    <Fact>
+    Public Sub OlderHeaderIsReadByItsOwnVersion()
+        newanalysis()
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        construction.cboformcolor.Text = "Green"
+        construction.cboformtype.Text = "Plywood"
+        construction.nudrvalue.Value = 0.5D
+        construction.cbocuremethodcolor.Text = "Yellow"
+        Dim saved = tempfile("saved.dat"), older = tempfile("older.dat")
+        menu("mnusaveas_Click", "save1", saved)
+
+        ' The 2.2.0 layout differs only in construction: one R-value (stored x12 in English units)
+        ' and no sealed-slab age.
+        Dim lines = IO.File.ReadAllLines(saved).ToList()
+        lines(0) = "This is a ConcreteWorks File Version 2.2.0"
+        Dim c = Enumerable.Range(0, lines.Count - 1).First(Function(i) lines(i) = "Green" And lines(i + 1) = "Plywood")
+        lines(c + 3) = "6"
+        lines.RemoveAt(c + 25)
+        lines.RemoveAt(c + 4)
+        IO.File.WriteAllLines(older, lines)
+
+        construction.nudrvalue.Value = 1
+        construction.cbocuremethodcolor.Text = "Black"
+        menu("mnuopen_Click", "open1", older)
+        Assert.Equal(0.5D, construction.nudrvalue.Value)
+        Assert.Equal(0.5D, construction.nudformRvalue.Value)
+        Assert.Equal("Yellow", construction.cbocuremethodcolor.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChangedDefaultsAreWrittenAndReadBackAndResetRestoresThem()
+        general.appstartuppath = tempfile("").TrimEnd(IO.Path.DirectorySeparatorChar)
+        IO.Directory.CreateDirectory(IO.Path.Combine(general.appstartuppath, "Weather Files"))
+        general.resetdefaults()
+        Dim defaults As New HeatGeneration.formDefaultValues
+        defaults.Show()
+        defaults.nudcement.Value = 600
+        defaults.cbolrwr.Text = "True"
+        defaults.nudplacementtemp.Value = 82
+        defaults.nudrectcolwidth.Value = 5
+        defaults.cbotemppointsperyear.Text = "24"
+        defaults.nudsteelcover.Value = 2.5D
+        defaults.cmdok.PerformClick()
+
+        general.resetdefaults()
+        general.loaddefaultvalues()
+        Assert.Equal(600.0, general.deffrmmixtureproportioninputscementcontent)
+        Assert.True(general.deffrmmixtureproportioninputschklowrangeChecked)
+        Assert.Equal(82.0, general.deffrmconstructioninputsplacementtemp)
+        Assert.Equal(5.0, general.deffrmrectangularcolumnrectcolwidth)
+        Assert.Equal(24, general.deffrmenvironmentcbotemppointsperyeartext)
+
+        ' The dialog shows the saved defaults; Reset puts the built-in ones back.
+        Dim again As New HeatGeneration.formDefaultValues
+        again.Show()
+        Assert.Equal(600D, again.nudcement.Value)
+        Assert.Equal(82D, again.nudplacementtemp.Value)
+        Assert.Equal("True", again.cbolrwr.Text)
+        again.cmdresetdefaults.PerformClick()
+        Assert.Equal(564D, again.nudcement.Value)
+        Assert.Equal("False", again.cbolrwr.Text)
+        again.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TrueOrFalseTakesOnlyTheExactTextTrue()
+        Dim defaults As New HeatGeneration.formDefaultValues
+        Assert.True(defaults.trueorfalse("True"))
+        Assert.False(defaults.trueorfalse("False"))
+        Assert.False(defaults.trueorfalse("true"))
+        Assert.False(defaults.trueorfalse(""))
+        Assert.Equal("True", defaults.trueorfalse2(defaults.trueorfalse("True")))
+    End Sub
+
+    <Fact>
+    Public Sub HydrationParameterFileSetsTheFiveParameters()
+        Dim materials = HeatGeneration.formtoc.frmmaterialinputs
+        Dim path = tempfile("hydration.txt")
+        IO.File.WriteAllText(path, "Heat of Hydration Parameters V. 1.0" & vbCrLf & "40000, 15.5" & vbCrLf & "0.9" & vbCrLf & "0.75" & vbCrLf & "480" & vbCrLf)
+        general.filebeenopened = True
+        materials.cbomanualhydration.Checked = False
+        menu("mnuHydrationParameters_Click", "open1", path)
+        Assert.Equal(40000.0, materials.actenergy)
+        Assert.Equal(15.5, materials.tau)
+        Assert.Equal(0.9, materials.beta)
+        Assert.Equal(0.75, materials.alpha)
+        Assert.Equal(480.0, materials.hu)
+        Assert.True(materials.cbomanualhydration.Checked)
+    End Sub
+End Class

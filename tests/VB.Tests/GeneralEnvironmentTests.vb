@@ -1,0 +1,123 @@
+' General Inputs and Environment Inputs: the input check, unit conversion, the weather built from a
+' shipped station file and manual edits. The forms are the program's shared instances.
+Public Class GeneralEnvironmentTests
+
+    Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
+    Private Shared ReadOnly environment As HeatGeneration.formenvironment = HeatGeneration.formtoc.frmenvironment
+
+    ' The input controls are Friend members of the program, so they are found by name.
+    Private Shared Function control(ByVal form As Form, ByVal name As String) As Object
+        Return form.Controls.Find(name, True)(0)
+    End Function
+
+    ' The hourly rows of a shipped station file: month, day, hour, solar, wind, temperature, RH, RH, cloud.
+    Private Shared Function stationrows(ByVal station As String) As Double()()
+        Return IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Weather Files", station & ".dat")).Skip(3).
+            Select(Function(line) line.Split(" "c).Select(Function(field) Val(field)).ToArray()).ToArray()
+    End Function
+
+    Private Shared Sub choose(ByVal station As String, ByVal start As Date, ByVal duration As Integer, ByVal units As Integer)
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        control(general, "cboprojectlocation").Text = station
+        control(general, "MonthCalendar1").SelectionStart = start
+        control(general, "nudtempduration").Value = duration
+        general.newunittype = units
+        control(environment, "chkmanualtemp").Checked = False
+        environment.calcweather()
+    End Sub
+
+    <Fact>
+    Public Sub CheckTextRejectsWhatIsNoPositiveNumber()
+        Assert.False(general.checktext("12.5"))
+        Assert.True(general.checktext("-3"))
+        Assert.False(general.checktextallownegative("-3"))
+        Assert.True(general.checktext(""))
+        Assert.True(general.checktext("1.2.3"))
+        Assert.True(general.checktext("12a"))
+    End Sub
+
+    <Fact>
+    Public Sub ConstructionTemperaturesConvertBothWays()
+        control(HeatGeneration.formtoc.frmconstructioninputs, "txtplacementtemp").Text = "20"
+        HeatGeneration.formtoc.frmtempinputs.cementtemp = 30
+        general.converttoenglish(1)
+        Assert.Equal("68", control(HeatGeneration.formtoc.frmconstructioninputs, "txtplacementtemp").Text)
+        Assert.Equal(86.0, HeatGeneration.formtoc.frmtempinputs.cementtemp)
+        general.converttometric(1)
+        Assert.Equal(20.0, HeatGeneration.formtoc.frmconstructioninputs.placementtemp)
+        Assert.Equal(30.0, HeatGeneration.formtoc.frmtempinputs.cementtemp)
+        general.changeunitlabelstoenglish()
+        Assert.Equal(1, general.unittype)
+        Assert.Equal("°F", general.unitdegree)
+        general.changeunitlabelstometric()
+        Assert.Equal("°C", general.unitdegree)
+    End Sub
+
+    <Fact>
+    Public Sub CalcweatherTakesTheStationFileForTheDates()
+        Dim rows = stationrows("TX, Houston")
+        choose("TX, Houston", New Date(2023, 7, 1), 3, 0)
+        Dim july1 = rows.Where(Function(r) r(0) = 7 And r(1) = 1).ToArray()
+        Assert.Equal(4, environment.days)
+        Assert.Equal(29.98, environment.latitude)
+        Assert.Equal(95.36, environment.longitude)
+        Assert.Equal(90.0, environment.LSM)
+        Assert.Equal(july1.Max(Function(r) r(5)), environment.newminandmaxes(1, 0, 0))
+        Assert.Equal(july1.Min(Function(r) r(5)), environment.newminandmaxes(1, 0, 1))
+        Assert.Equal(july1.Max(Function(r) r(3)), environment.newminandmaxes(0, 0, 0))
+        Assert.Equal(Math.Round(july1.Average(Function(r) r(8)) * 10, 1), environment.clouddata(0), 6)
+        For hour As Integer = 0 To 23
+            Assert.Equal(july1(hour)(5), environment.newweatherdata(hour, 1), 6)
+            Assert.Equal(july1(hour)(3), environment.newweatherdata(hour, 0), 6)
+        Next
+        ' 12 points a year: the 1st of each month, and the year closed by the first point again.
+        Assert.Equal(12, environment.Tconc.GetUpperBound(1))
+        Assert.Equal(32.0, environment.Tconc(0, 1))
+        Assert.Equal(Math.Round(rows.Take(24).Average(Function(r) r(5)), 1), environment.Tconc(1, 0), 6)
+        Assert.Same(environment.Tconc, environment.Tyearconc)
+        Assert.True(environment.tempdataok And environment.humiditydataok And environment.winddataok And environment.clouddataok)
+        ' The chloride data file has a row for the same "ST, City" entry.
+        HeatGeneration.formtoc.frmcorrosioninputs.getcorrosioninputsfromfile()
+        Assert.True(HeatGeneration.formcorrosioninputs.marineexposure)
+        Assert.Equal(0.001, HeatGeneration.formcorrosioninputs.ruralroadCs, 6)
+    End Sub
+
+    <Fact>
+    Public Sub EnglishUnitsShowFahrenheitButKeepHourlySI()
+        choose("IA, Des Moines", New Date(2023, 1, 10), 2, 0)
+        Dim maxC As Double = environment.newminandmaxes(1, 0, 0)
+        Dim hourly As Double = environment.newweatherdata(5, 1)
+        general.newunittype = 1
+        environment.reloadtempdata()
+        Assert.Equal(Math.Round(maxC * 1.8 + 32, 1), environment.newminandmaxes(1, 0, 0))
+        environment.gettempdatafromdatatable()
+        environment.recalcweatherdata(1, 1.8, 32)
+        Assert.True(Math.Abs(hourly - environment.newweatherdata(5, 1)) < 0.1)
+        general.newunittype = 0
+        environment.reloadtempdata()
+        Assert.Equal(maxC, environment.newminandmaxes(1, 0, 0))
+    End Sub
+
+    <Fact>
+    Public Sub ManualTemperaturesAreWhatTheAnalysisUses()
+        choose("TX, Austin", New Date(2023, 3, 5), 2, 0)
+        Dim stationmax As Double = environment.newminandmaxes(1, 1, 0)
+        control(environment, "chkmanualtemp").Checked = True
+        Dim table As System.Data.DataTable = control(environment, "dgtemp").DataSource
+        table.Rows(1)(1) = "40"
+        environment.gettempdatafromdatatable()
+        environment.recalcweatherdata(1, 1, 0)
+        Assert.Equal(40.0, environment.newminandmaxes(1, 1, 0))
+        Assert.Equal(40.0, Enumerable.Range(24, 24).Max(Function(h) environment.newweatherdata(h, 1)), 6)
+        ' A new weather build keeps the typed value while the box is checked.
+        environment.calcweather()
+        Assert.Equal(40.0, environment.newminandmaxes(1, 1, 0))
+        ' A cell left unchanged is not read back over the arrays.
+        environment.newminandmaxes(1, 0, 0) = 12.3
+        environment.gettempdatafromdatatable()
+        Assert.Equal(12.3, environment.newminandmaxes(1, 0, 0))
+        ' Unchecking puts the station values back.
+        control(environment, "chkmanualtemp").Checked = False
+        Assert.Equal(stationmax, environment.newminandmaxes(1, 1, 0))
+    End Sub
+End Class
