@@ -161,7 +161,7 @@ Partial Public Class form1Dresults
 
     Private Sub showClframe()
         Dim bottomsteel As Integer
-        If (timertime + 1) * animationsteps > conctimesteps Or Not conctimer.Enabled Then
+        If timertime * animationsteps > conctimesteps Or Not conctimer.Enabled Then
             conctimer.Enabled = False
             Exit Sub
         End If

@@ -173,9 +173,9 @@ Partial Public Class formDefaultValues
     ''' </summary>
     Private Sub setcorrosion()
         Dim conversionfinal As Double
-        ' Unlike the other setters, this takes the unit system from unittype on the shared
-        ' settings, not from cbounitsystem. Any value other than 1 is treated as metric.
-        If formtoc.frmGeneral.unittype = 1 Then 'english
+        ' The unit system is the default one that setgeneraldefaults has just stored. Any value
+        ' other than 1 is treated as metric.
+        If formtoc.frmGeneral.defunittype = 1 Then 'english
             conversionfinal = 1
         Else '2 metric
             conversionfinal = 25.4

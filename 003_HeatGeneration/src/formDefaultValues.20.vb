@@ -82,42 +82,42 @@ Partial Public Class formDefaultValues
             If .deffrmconstructioninputsradmanualtemp Then cbofreshconcretetemperature.Text = "User Defined"
             If .deffrmconstructioninputsradconstituenttemp Then cbofreshconcretetemperature.Text = "Constituent Materials"
             If .deffrmconstructioninputsradambienttemp Then cbofreshconcretetemperature.Text = "Ambient Temperature"
-            nudplacementtemp.Text = Math.Round(.deffrmconstructioninputsplacementtemp * unitF + unitC, 1)
+            nudplacementtemp.Value = Math.Round(.deffrmconstructioninputsplacementtemp * unitF + unitC, 1)
             cboformtype.Text = .deffrmconstructioninputscboformtypeText
             cboformcolor.Text = .deffrmconstructioninputscboformcolorText
-            nudwatertemp.Text = Math.Round(.deffrmconstructioninputsextwatertemp * unitF + unitC, 1)
-            nudsoiltemp.Text = Math.Round(.deffrmconstructioninputsextsoiltemp * unitF + unitC, 1)
+            nudwatertemp.Value = Math.Round(.deffrmconstructioninputsextwatertemp * unitF + unitC, 1)
+            nudsoiltemp.Value = Math.Round(.deffrmconstructioninputsextsoiltemp * unitF + unitC, 1)
             cbowhitecure.Text = trueorfalse2(.deffrmconstructioninputschkwhitecure)
             cbowetblanket.Text = trueorfalse2(.deffrmconstructioninputschkwetblanket)
             cboblackplastic.Text = trueorfalse2(.deffrmconstructioninputschkblackplastic)
             cbowhiteplastic.Text = trueorfalse2(.deffrmconstructioninputschkwhiteplastic)
             cbosubbase.Text = .deffrmconstructioninputscbosubbaseText
             cbocapbottom.Text = .deffrmconstructioninputscbocapbottomText
-            nudtimebetween.Text = .deffrmconstructioninputstxtdelay
-            nudblankettime.Text = .deffrmconstructioninputstxtblankettime
-            nudformremovalage.Text = .deffrmconstructioninputstxtremovalage
-            nudprecastformthickness.Text = .deffrmconstructioninputstxtformthickness
+            nudtimebetween.Value = .deffrmconstructioninputstxtdelay
+            nudblankettime.Value = .deffrmconstructioninputstxtblankettime
+            nudformremovalage.Value = .deffrmconstructioninputstxtremovalage
+            nudprecastformthickness.Value = .deffrmconstructioninputstxtformthickness
             cbowhiteplasticwithtopblanket.Text = trueorfalse2(.deffrmconstructioninputschkwhiteplasticwithtopblanket)
             cboblackplasticwithtopblanket.Text = trueorfalse2(.deffrmconstructioninputschkblackplasticwithtopblanket)
             cboformlinerwidth.Text = trueorfalse2(.deffrmconstructioninputschkformlinerwidth)
             cboformlinerdepth.Text = trueorfalse2(.deffrmconstructioninputschkformlinerdepth)
-            nudrvalue.Text = Math.Round(.deffrmconstructioninputsnudrvalue * cal, 2)
+            nudrvalue.Value = Math.Round(.deffrmconstructioninputsnudrvalue * cal, 2)
             cbofootingsidesshaded.Text = trueorfalse2(.deffrmconstructioninputschkfootingsidesshaded)
             bridgeblackplastic.Text = trueorfalse2(.deffrmconstructioninputschkblackbridgeplastic)
             bridgewhiteplastic.Text = trueorfalse2(.deffrmconstructioninputschkwhitebridgeplastic)
-            nudbridgeblankettime.Text = .deffrmconstructioninputsnudbridgeblankettime
-            nudblanketremovalage.Text = .deffrmconstructioninputsnudblanketremovalage
-            nudconcremovalage.Text = .deffrmconstructioninputsnudconcremovalage
+            nudbridgeblankettime.Value = .deffrmconstructioninputsnudbridgeblankettime
+            nudblanketremovalage.Value = .deffrmconstructioninputsnudblanketremovalage
+            nudconcremovalage.Value = .deffrmconstructioninputsnudconcremovalage
             cboprecastsubbase.Text = .deffrmconstructioninputscboprecastsubbase
-            nudprecastcuretime.Text = .deffrmconstructioninputsnudprecastcuretime
+            nudprecastcuretime.Value = .deffrmconstructioninputsnudprecastcuretime
             precastblackplastic.Text = trueorfalse2(.deffrmconstructioninputschkprecastblackplastic)
             precastwhiteplastic.Text = trueorfalse2(.deffrmconstructioninputschkprecastwhiteplastic)
             precastwetblanket.Text = trueorfalse2(.deffrmconstructioninputschkprecastblanket)
             precastblanketonsides.Text = trueorfalse2(.deffrmconstructioninputschkcureonsides)
             cbopavementcure.Text = .deffrmconstructioninputscbopavementcuretext
-            nudapplicationrate.Text = .deffrmconstructioninputsnudapplicationrate
-            nudtimedelay.Text = .deffrmconstructioninputsnudtimedelay
-            nudcureremoval.Text = .deffrmconstructioninputsnudcureremoval
+            nudapplicationrate.Value = .deffrmconstructioninputsnudapplicationrate
+            nudtimedelay.Value = .deffrmconstructioninputsnudtimedelay
+            nudcureremoval.Value = .deffrmconstructioninputsnudcureremoval
             cbocuremethodcolor.Text = .deffrmconstructioninputscbocuremethodcolortext
         End With
     End Sub
@@ -127,31 +127,31 @@ Partial Public Class formDefaultValues
     ''' </summary>
     Sub loadaci211inputs()
         With formtoc.frmGeneral
-            nudslump.Text = .deffrmaci211nudslump
-            nudaircontent.Text = .deffrmaci211nudair
-            nudspecifiedstrength.Text = .deffrmaci211nudspecifiedstrength
+            nudslump.Value = .deffrmaci211nudslump
+            nudaircontent.Value = .deffrmaci211nudair
+            nudspecifiedstrength.Value = .deffrmaci211nudspecifiedstrength
             cbonumberstddevtests.Text = .deffrmaci211cbonumberstddevtests
-            nudstandarddeviation.Text = .deffrmaci211nudstddev
+            nudstandarddeviation.Value = .deffrmaci211nudstddev
             cbogradation.Text = .deffrmaci211rad57
-            nudcfa.Text = .deffrmaci211percentcash
-            nudsgcfa.Text = .deffrmaci211sgcash
-            nudffa.Text = .deffrmaci211percentfash
-            nudsgffa.Text = .deffrmaci211sgfash
-            nudslag.Text = .deffrmaci211percentslag
-            nudsgslag.Text = .deffrmaci211sgslag
-            nudsilica.Text = .deffrmaci211percentsilica
-            nudsgsilica.Text = .deffrmaci211sgsilica
-            nuduffa.Text = .deffrmaci211percentuffa
-            nudsguffa.Text = .deffrmaci211sguffa
-            nudsgcement.Text = .deffrmaci211sgcement
-            nudsgcoarse.Text = .deffrmaci211sgcoarse
-            nudfineness.Text = .deffrmaci211fineness
-            nudsgfine.Text = .deffrmaci211sgfine
-            nudaireffect.Text = .deffrmaci211aireffect
-            nudaggshape.Text = .deffrmaci211aggregateshape
-            nudgrading.Text = .deffrmaci211combinedgrading
-            nudmineraladmixtures.Text = .deffrmaci211minerals
-            nudother.Text = .deffrmaci211other
+            nudcfa.Value = .deffrmaci211percentcash
+            nudsgcfa.Value = .deffrmaci211sgcash
+            nudffa.Value = .deffrmaci211percentfash
+            nudsgffa.Value = .deffrmaci211sgfash
+            nudslag.Value = .deffrmaci211percentslag
+            nudsgslag.Value = .deffrmaci211sgslag
+            nudsilica.Value = .deffrmaci211percentsilica
+            nudsgsilica.Value = .deffrmaci211sgsilica
+            nuduffa.Value = .deffrmaci211percentuffa
+            nudsguffa.Value = .deffrmaci211sguffa
+            nudsgcement.Value = .deffrmaci211sgcement
+            nudsgcoarse.Value = .deffrmaci211sgcoarse
+            nudfineness.Value = .deffrmaci211fineness
+            nudsgfine.Value = .deffrmaci211sgfine
+            nudaireffect.Value = .deffrmaci211aireffect
+            nudaggshape.Value = .deffrmaci211aggregateshape
+            nudgrading.Value = .deffrmaci211combinedgrading
+            nudmineraladmixtures.Value = .deffrmaci211minerals
+            nudother.Value = .deffrmaci211other
         End With
     End Sub
 
@@ -160,41 +160,40 @@ Partial Public Class formDefaultValues
     ''' </summary>
     Sub loadpanelaci211inputs()
         With formtoc.frmGeneral
-            nudpanelslump.Text = .deffrmprecastpanelaci211nudslump
-            nudpanelaircontent.Text = .deffrmprecastpanelaci211nudair
-            nudpanelspecifiedstrength.Text = .deffrmprecastpanelaci211nudspecifiedstrength
+            nudpanelslump.Value = .deffrmprecastpanelaci211nudslump
+            nudpanelaircontent.Value = .deffrmprecastpanelaci211nudair
+            nudpanelspecifiedstrength.Value = .deffrmprecastpanelaci211nudspecifiedstrength
             cbopanelnumberstddevtests.Text = .deffrmprecastpanelaci211cbonumberstddevtests
-            nudpanelstandarddeviation.Text = .deffrmprecastpanelaci211nudstddev
+            nudpanelstandarddeviation.Value = .deffrmprecastpanelaci211nudstddev
             cbopanelgradation.Text = .deffrmprecastpanelaci211rad57
-            nudpanelcfa.Text = .deffrmprecastpanelaci211percentcash
-            nudpanelsgcfa.Text = .deffrmprecastpanelaci211sgcash
-            nudpanelffa.Text = .deffrmprecastpanelaci211percentfash
-            nudpanelsgffa.Text = .deffrmprecastpanelaci211sgfash
-            nudpanelslag.Text = .deffrmprecastpanelaci211percentslag
-            nudpanelsgslag.Text = .deffrmprecastpanelaci211sgslag
-            nudpanelsilica.Text = .deffrmprecastpanelaci211percentsilica
-            nudpanelsgsilica.Text = .deffrmprecastpanelaci211sgsilica
-            nudpaneluffa.Text = .deffrmprecastpanelaci211percentuffa
-            nudpanelsguffa.Text = .deffrmprecastpanelaci211sguffa
-            nudpanelsgcement.Text = .deffrmprecastpanelaci211sgcement
-            nudpanelsgcoarse.Text = .deffrmprecastpanelaci211sgcoarse
-            nudpanelfineness.Text = .deffrmprecastpanelaci211fineness
-            nudpanelsgfine.Text = .deffrmprecastpanelaci211sgfine
-            nudpanelaireffect.Text = .deffrmprecastpanelaci211aireffect
-            nudpanelaggshape.Text = .deffrmprecastpanelaci211aggregateshape
-            nudpanelgrading.Text = .deffrmprecastpanelaci211combinedgrading
-            nudpanelmineraladmixtures.Text = .deffrmprecastpanelaci211minerals
-            nudpanelother.Text = .deffrmprecastpanelaci211other
+            nudpanelcfa.Value = .deffrmprecastpanelaci211percentcash
+            nudpanelsgcfa.Value = .deffrmprecastpanelaci211sgcash
+            nudpanelffa.Value = .deffrmprecastpanelaci211percentfash
+            nudpanelsgffa.Value = .deffrmprecastpanelaci211sgfash
+            nudpanelslag.Value = .deffrmprecastpanelaci211percentslag
+            nudpanelsgslag.Value = .deffrmprecastpanelaci211sgslag
+            nudpanelsilica.Value = .deffrmprecastpanelaci211percentsilica
+            nudpanelsgsilica.Value = .deffrmprecastpanelaci211sgsilica
+            nudpaneluffa.Value = .deffrmprecastpanelaci211percentuffa
+            nudpanelsguffa.Value = .deffrmprecastpanelaci211sguffa
+            nudpanelsgcement.Value = .deffrmprecastpanelaci211sgcement
+            nudpanelsgcoarse.Value = .deffrmprecastpanelaci211sgcoarse
+            nudpanelfineness.Value = .deffrmprecastpanelaci211fineness
+            nudpanelsgfine.Value = .deffrmprecastpanelaci211sgfine
+            nudpanelaireffect.Value = .deffrmprecastpanelaci211aireffect
+            nudpanelaggshape.Value = .deffrmprecastpanelaci211aggregateshape
+            nudpanelgrading.Value = .deffrmprecastpanelaci211combinedgrading
+            nudpanelmineraladmixtures.Value = .deffrmprecastpanelaci211minerals
+            nudpanelother.Value = .deffrmprecastpanelaci211other
         End With
     End Sub
 
     ''' <summary>
-    ''' Inverse of setcorrosion, with the same unit rule (frmGeneral.unittype; cover in inches on
-    ''' the form).
+    ''' Inverse of setcorrosion: a metric default cover is stored in mm and shown in inches.
     ''' </summary>
     Sub loadcorrosion()
         Dim conversionfinal As Double
-        If formtoc.frmGeneral.unittype = 1 Then
+        If formtoc.frmGeneral.defunittype = 1 Then
             conversionfinal = 1
         Else
             conversionfinal = 25.4
@@ -206,12 +205,12 @@ Partial Public Class formDefaultValues
             cboexposureclass.Text = .deffrmcorrosioninputsexposureclass
             cbotypetopmatsteel.Text = .deffrmcorrosioninputstypetopmatsteel
             cbotypebottommatsteel.Text = .deffrmcorrosioninputstypebottommatsteel
-            nudsteelcover.Text = .deffrmcorrosioninputssteelcover / conversionfinal
-            nudprecastage.Text = .deffrmcorrosioninputsnudprecastage
-            nudwarrantyperiod.Text = .deffrmcorrosioninputswarrantyperiod
-            nudmembranedegradation.Text = .deffrmcorrosioninputsmembranedegredation
-            nudsealerdegradation.Text = .deffrmcorrosioninputssealerdegredation
-            nudsealerreapplication.Text = .deffrmcorrosioninputssealerreapplication
+            nudsteelcover.Value = .deffrmcorrosioninputssteelcover / conversionfinal
+            nudprecastage.Value = .deffrmcorrosioninputsnudprecastage
+            nudwarrantyperiod.Value = .deffrmcorrosioninputswarrantyperiod
+            nudmembranedegradation.Value = .deffrmcorrosioninputsmembranedegredation
+            nudsealerdegradation.Value = .deffrmcorrosioninputssealerdegredation
+            nudsealerreapplication.Value = .deffrmcorrosioninputssealerreapplication
         End With
     End Sub
 
@@ -232,15 +231,15 @@ Partial Public Class formDefaultValues
             beanconvert = 0.5932764
         End If
         With formtoc.frmGeneral
-            nudcementtemp.Text = Math.Round(.deffrmtempinputscementtemp * tempconvert + tempadder, 1)
-            nudwatertemperature.Text = Math.Round(.deffrmtempinputswatertemp * tempconvert + tempadder, 1)
-            nudice.Text = Math.Round(.deffrmtempinputsiceamount / beanconvert, 1)
-            nudcoarsetemp.Text = Math.Round(.deffrmtempinputscoarsetemp * tempconvert + tempadder, 1)
-            nudfinetemp.Text = Math.Round(.deffrmtempinputsfinetemp * tempconvert + tempadder, 1)
-            nudcoarsemoisture.Text = .deffrmtempinputscoarsepercentmoist
-            nudfinemoisture.Text = .deffrmtempinputsfinepercentmoist
-            nudcoarseabsorption.Text = .deffrmtempinputscoarseabsorption
-            nudfineabsorption.Text = .deffrmtempinputsfineabsorption
+            nudcementtemp.Value = Math.Round(.deffrmtempinputscementtemp * tempconvert + tempadder, 1)
+            nudwatertemperature.Value = Math.Round(.deffrmtempinputswatertemp * tempconvert + tempadder, 1)
+            nudice.Value = Math.Round(.deffrmtempinputsiceamount / beanconvert, 1)
+            nudcoarsetemp.Value = Math.Round(.deffrmtempinputscoarsetemp * tempconvert + tempadder, 1)
+            nudfinetemp.Value = Math.Round(.deffrmtempinputsfinetemp * tempconvert + tempadder, 1)
+            nudcoarsemoisture.Value = .deffrmtempinputscoarsepercentmoist
+            nudfinemoisture.Value = .deffrmtempinputsfinepercentmoist
+            nudcoarseabsorption.Value = .deffrmtempinputscoarseabsorption
+            nudfineabsorption.Value = .deffrmtempinputsfineabsorption
         End With
     End Sub
 
@@ -250,7 +249,7 @@ Partial Public Class formDefaultValues
     Sub loadmaterialproperties()
         With formtoc.frmGeneral
             cbocementtype.Text = .deffrmmaterialinputscbocementtypeText
-            nudCO2.Text = .deffrmmaterialinputsnudCO2Text
+            nudCO2.Value = .deffrmmaterialinputsnudCO2Text
             cbocoarseaggtype.Text = .deffrmmaterialinputscbocoarseaggtypeText
             cbocoarse2aggtype.Text = .deffrmmaterialinputscbosecondcoarseaggtypeText
             cbocoarse3aggtype.Text = .deffrmmaterialinputscbothirdcoarseaggtypeText
@@ -273,18 +272,18 @@ Partial Public Class formDefaultValues
             btupoundconvert = 145.038
         End If
         With formtoc.frmGeneral
-            nudQ.Text = .deffrmmechanicalpropertiesQ * edeltaconvert
-            nudTr.Text = .deffrmmechanicalpropertiesTr * edeltaconvert
+            nudQ.Value = .deffrmmechanicalpropertiesQ * edeltaconvert
+            nudTr.Value = .deffrmmechanicalpropertiesTr * edeltaconvert
             cbomaturity.Text = .deffrmmechanicalpropertiesequivalentage
-            nuda.Text = .deffrmmechanicalpropertiesa * btupoundconvert
-            nudb.Text = .deffrmmechanicalpropertiesb * btupoundconvert / edeltaconvert
-            nudfult.Text = .deffrmmechanicalpropertiesnudfult * btupoundconvert
-            nudtaus.Text = .deffrmmechanicalpropertiesnudtaus
-            nudbetas.Text = .deffrmmechanicalpropertiesnudbetas
-            nudEmodcoeff.Text = .deffrmmechanicalpropertiesnudEmodcoeff
-            nudEmodexp.Text = .deffrmmechanicalpropertiesnudEmodexp
-            nudftcoeff.Text = .deffrmmechanicalpropertiesnudftcoeff
-            nudftexp.Text = .deffrmmechanicalpropertiesnudftexp
+            nuda.Value = .deffrmmechanicalpropertiesa * btupoundconvert
+            nudb.Value = .deffrmmechanicalpropertiesb * btupoundconvert / edeltaconvert
+            nudfult.Value = .deffrmmechanicalpropertiesnudfult * btupoundconvert
+            nudtaus.Value = .deffrmmechanicalpropertiesnudtaus
+            nudbetas.Value = .deffrmmechanicalpropertiesnudbetas
+            nudEmodcoeff.Value = .deffrmmechanicalpropertiesnudEmodcoeff
+            nudEmodexp.Value = .deffrmmechanicalpropertiesnudEmodexp
+            nudftcoeff.Value = .deffrmmechanicalpropertiesnudftcoeff
+            nudftexp.Value = .deffrmmechanicalpropertiesnudftexp
         End With
     End Sub
 

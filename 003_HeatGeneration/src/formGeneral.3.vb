@@ -237,7 +237,7 @@ Partial Public Class formGeneral
         formtoc.frmenvironment.changeweather = True
     End Sub
 
-    Private Sub cboanalysisduration_SelectedIndexChanged(sender As Object, e As EventArgs) Handles nudtempduration.ValueChanged
+    Private Sub cboanalysisduration_SelectedIndexChanged(sender As Object, e As EventArgs)
         formtoc.frmenvironment.changeweather = True
     End Sub
 #End Region

@@ -419,6 +419,8 @@ Partial Public Class formaci211
         plotseries(chtcoarseness, "Combined Aggregate", DataVisualization.Charting.SeriesChartType.Point, {coarsenessfactor(passingblend)}, {workabilityfactor(passingblend)})
         plotseries(chtcoarseness, "Zone II Middle", DataVisualization.Charting.SeriesChartType.Point, {60}, {35})
         chtcoarseness.ChartAreas(0).AxisX.Title = "Coarseness Factor"
+        chtcoarseness.ChartAreas(0).AxisX.Minimum = 0
+        chtcoarseness.ChartAreas(0).AxisX.Maximum = 100
         chtcoarseness.ChartAreas(0).AxisY.Title = "Workability Factor"
         chtcoarseness.Visible = True
         Return blend

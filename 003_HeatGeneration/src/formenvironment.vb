@@ -19,8 +19,11 @@ Public Class formenvironment
     Public newminandmaxes(,,) As Double
     ''' <summary>Daily cloud cover in percent.</summary>
     Public clouddata() As Double
-    ''' <summary>Hourly weather in SI from 1 am of the placement day: 0 solar, 1 air temperature, 2 relative humidity, 3 wind.</summary>
-    Public newweatherdata(,) As Double
+    ''' <summary>
+    ''' Hourly weather in SI from 1 am of the placement day: 0 solar, 1 air temperature, 2 relative
+    ''' humidity, 3 wind. Until the weather is built it holds the 61 days of the longest analysis.
+    ''' </summary>
+    Public newweatherdata(61 * 24, 3) As Double
     ''' <summary>Yearly temperature profile in °C: row 0 day of the year, row 1 daily mean temperature. The last column repeats the first a year later.</summary>
     Public Tconc(,) As Double
     Public latitude, longitude, LSM As Double
@@ -372,25 +375,40 @@ Public Class formenvironment
         showtable(dgyeartemp, {"Day of Year", "Temperature (" & tempunit() & ")"}, labels, yeartempvalues())
     End Sub
 
+    ''' <summary>
+    ''' Builds the weather first when the station, date or duration has changed since it was built.
+    ''' The save routines hold changeweather False while they read the tables.
+    ''' </summary>
+    Private Sub weatherinuse()
+        If changeweather Then
+            calcweather()
+            changeweather = False
+        End If
+    End Sub
+
     Public Sub gettempdatafromdatatable()
+        weatherinuse()
         Dim values(,) As Double = dayvalues(1, 2)
         tempdataok = readtable(dgtemp, values)
         If tempdataok Then setdayvalues(1, values)
     End Sub
 
     Public Sub gethumiditydatafromdatatable()
+        weatherinuse()
         Dim values(,) As Double = dayvalues(2, 2)
         humiditydataok = readtable(dghumidity, values)
         If humiditydataok Then setdayvalues(2, values)
     End Sub
 
     Public Sub getwinddatafromdatatable()
+        weatherinuse()
         Dim values(,) As Double = dayvalues(3, 1)
         winddataok = readtable(dgwind, values)
         If winddataok Then setdayvalues(3, values)
     End Sub
 
     Public Sub getclouddatafromdatatable()
+        weatherinuse()
         Dim values(,) As Double = cloudvalues()
         clouddataok = readtable(dgcloud, values)
         If clouddataok Then
@@ -405,6 +423,7 @@ Public Class formenvironment
     ''' sizes Tconc to it from the station file.
     ''' </summary>
     Public Sub getyeartempdatafromdatatable()
+        weatherinuse()
         Dim shown(,) As Double
         Dim values(,) As Double
         If Tconc Is Nothing OrElse Tconc.GetUpperBound(1) <> pointsperyear() Then

@@ -771,6 +771,7 @@ Public Class formmembertype
     ''' </summary>
     Private Sub newfile()
         formtoc.frmGeneral.changeunits = False
+        formtoc.frmGeneral.changecorrosioninputsnow = False
         newgeneralinputs()
         newmassconcretedimensions()
         newmixtureproportions()
@@ -790,6 +791,9 @@ Public Class formmembertype
         setdata()
         ' changeunits becomes True again only after setdata has filled the text boxes.
         formtoc.frmGeneral.changeunits = True
+        ' From here on a new location or duration on General Inputs marks the weather and
+        ' the chloride inputs for renewal.
+        formtoc.frmGeneral.changecorrosioninputsnow = True
         formtoc.frmenvironment.changetab = True
     End Sub
     ''' <summary>

@@ -38,7 +38,7 @@ Partial Public Class formrectfootingfinite
     ''' <summary>
     ''' deltax/deltay are the cell sizes and dx/dy the node-to-face distances. The edge concrete
     ''' nodes hold half cells; the form column is formthick wide, so this is rebuilt whenever the
-    ''' side layer changes. Locations are metres from the centreline and below the top.
+    ''' side layer changes. Locations are metres from the side face and below the top.
     ''' </summary>
     Public Sub constantarrays2d()
         Dim i, j As Integer
@@ -68,12 +68,12 @@ Partial Public Class formrectfootingfinite
 
     ''' <summary>
     ''' Node positions of rows 2 to lastrow and columns 1 to lastcol as sums of node-to-face
-    ''' distances.
+    ''' distances: x from the side face (column lastcol) inwards, y down from the top (row 2).
     ''' </summary>
     Private Sub calclocations2d(ByVal lastrow As Integer, ByVal lastcol As Integer)
         For i As Integer = 2 To lastrow
-            For j As Integer = 1 To lastcol
-                If j = 1 Then xlocation(i, j) = 0 Else xlocation(i, j) = xlocation(i, j - 1) + dx(i, j - 1) + dx(i, j)
+            For j As Integer = lastcol To 1 Step -1
+                If j = lastcol Then xlocation(i, j) = 0 Else xlocation(i, j) = xlocation(i, j + 1) + dx(i, j + 1) + dx(i, j)
                 If i = 2 Then ylocation(i, j) = 0 Else ylocation(i, j) = ylocation(i - 1, j) + dy(i - 1, j) + dy(i, j)
             Next
         Next

@@ -3,8 +3,8 @@ Partial Public Class formrectfootingfinite
 
     ' 1-D column through the footing: row 1 is the top blanket, rows 2 to concbottom concrete and
     ' rows concbottom + 1 to M soil, row M held at the soil temperature. Heat leaves through the
-    ' top only, so the side forms and side blankets do not enter; the results fill columns 1 and 2
-    ' of T (concside = 2), which stand for the centre and the side of the section.
+    ' top only, so the side forms and side blankets do not enter; the results fill every column of
+    ' T, and columns 1 and 2 (concside = 2) stand for the centre and the side of the section.
 
     ''' <summary>
     ''' Member sizes in metres, node sizes and soil depth (as formrectfootsoilfinite picks them) and
@@ -173,8 +173,9 @@ Partial Public Class formrectfootingfinite
         slot = chartslot()
         If slot < 0 Then Exit Sub
         For i = 1 To M
-            T(i, 1, slot) = oldT1d(i)
-            T(i, 2, slot) = oldT1d(i)
+            For j As Integer = 0 To 3
+                T(i, j, slot) = oldT1d(i)
+            Next
         Next
     End Sub
 
@@ -207,8 +208,9 @@ Partial Public Class formrectfootingfinite
                 oldT1d(i) = calcsoiltempprofile((i - concbottom) * nodesizey / 0.3048)
             End If
             newT1d(i) = oldT1d(i)
-            T(i, 1, 0) = oldT1d(i)
-            T(i, 2, 0) = oldT1d(i)
+            For j As Integer = 0 To 3
+                T(i, j, 0) = oldT1d(i)
+            Next
         Next
         Call calckandCp1d()
         Call initializeap11d()

@@ -45,13 +45,15 @@ Partial Public Class formrectfootingfinite
     ''' betas (equivalent age); without them the prompt label shows instead.
     ''' </summary>
     Public Sub showcalculations()
+        Dim nostrength As Boolean
         Call showdata()
         If formtoc.frmmechanicalproperties.radnursesaul.Checked Then
-            lblentercompstrength.Visible = (a = 0 Or b = 0)
+            nostrength = (a = 0 Or b = 0)
         Else
-            lblentercompstrength.Visible = (fcult = 0 Or taus = 0 Or betas = 0)
+            nostrength = (fcult = 0 Or taus = 0 Or betas = 0)
         End If
-        If Not lblentercompstrength.Visible Then Call showcompstrength()
+        lblentercompstrength.Visible = nostrength
+        If Not nostrength Then Call showcompstrength()
         chtmature.Show()
         Call showmaturity()
         cmdexportexcel.Enabled = True
@@ -294,8 +296,8 @@ Partial Public Class formrectfootingfinite
     End Sub
 
     ''' <summary>
-    ''' The picked point is in metres from the middle and down from the top; its temperature
-    ''' history is read from T for every 300 s slot.
+    ''' The picked point is measured from the middle and down from the top; GetTempFunction reads
+    ''' its temperature history from T for every 300 s slot.
     ''' </summary>
     Private Sub PointSelectionControl1_UpdatePoint(xPoint As Double, yPoint As Double, selectmycore As Boolean, Metric As Boolean) Handles PointSelectionControl1.UpdatePoint
         Dim gt As New UserControls.GetTempFunction(xPoint, yPoint, 0, T, xlocation, ylocation, True)
@@ -439,7 +441,7 @@ Partial Public Class formrectfootingfinite
         Dim linedata As String = "Time"
         Try
             FileOpen(4, filenamerectcol, OpenMode.Output)
-            PrintLine(4, "Distance is from the middle in the width direction/ from the top in the depth direction")
+            PrintLine(4, "Distance is from the side face in the width direction/ from the top in the depth direction")
             For i As Integer = 2 To concbottom
                 For j As Integer = 1 To concside
                     linedata = linedata & " " & CStr(Math.Round(xlocation(i, j), 2)) & "/" & CStr(Math.Round(ylocation(i, j), 2))
@@ -485,7 +487,7 @@ Partial Public Class formrectfootingfinite
         objExcel = CreateObject("Excel.application")
         objBook = objExcel.workbooks.add
         xlsheet = objBook.worksheets(1)
-        xlsheet.Cells(1, 1).value = "Distance is from the middle in the width direction/ from the top in the depth direction"
+        xlsheet.Cells(1, 1).value = "Distance is from the side face in the width direction/ from the top in the depth direction"
         xlsheet.Cells(2, 1).value = "Time"
         col = 2
         For i As Integer = 2 To concbottom

@@ -191,10 +191,9 @@ Partial Public Class formtoc
                     saves()
                 End If
             End If
-            ' Cleared before Close so that, if Closing is raised again, the save prompt is not
-            ' shown a second time.
+            ' Cleared so that, if Closing is raised again, the save prompt is not shown a second
+            ' time. The window is already closing, so no further Close is called.
             frmGeneral.filebeenopened = False
-            Me.Close()
         End If
         ' Closing is never cancelled, whatever the user answered.
         e.Cancel = False
@@ -211,6 +210,8 @@ Partial Public Class formtoc
             Case Windows.Forms.DialogResult.OK
                 ' Data files (weather files, defaultvalues.dat) are looked up under the start-up folder.
                 frmGeneral.appstartuppath = Application.StartupPath
+                ' While the program runs, closing an input or result window only hides it.
+                frmGeneral.programclose = True
 
                 ' Child forms get their MdiParent before initializeuserinputs shows them, so they
                 ' open inside this window rather than as separate top-level windows.

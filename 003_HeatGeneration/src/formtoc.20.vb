@@ -203,10 +203,15 @@ Partial Public Class formtoc
         ' The initial chloride profile is stored only for shape choices 7 to 10. It has
         ' numinitialdepthintervals + 1 entries, and other shapes have no such fields in the file.
         If frmshape.Choice = 7 Or frmshape.Choice = 8 Or frmshape.Choice = 9 Or frmshape.Choice = 10 Then
+            ' The count follows the deck thickness and interval just read, as when it was saved;
+            ' the form's own handlers skip this while no analysis is open yet.
+            frmcorrosioninputs.numinitialdepthintervals = CInt(Fix(frmdeckdimensions.nuddeckthickness.Value / frmcorrosioninputs.nudintervaldepth.Value) + 1)
+            ReDim frmcorrosioninputs.initialCl(2, frmcorrosioninputs.numinitialdepthintervals)
+            frmcorrosioninputs.resetinitialCl()
             For depth = 0 To frmcorrosioninputs.numinitialdepthintervals
                 Input(1, frmcorrosioninputs.initialCl(1, depth))
             Next
-            frmcorrosioninputs.GetTheTableinitialCl()
+            frmcorrosioninputs.reloadinitialCldata()
         End If
 
         Input(1, frmcorrosioninputs.radnobarrier.Checked)

@@ -336,6 +336,9 @@ Partial Public Class formtoc
                     ' The header must match this text exactly. Any other first item leaves every
                     ' hydration value unchanged, and the file is closed without a message.
                     If filecheck = "Heat of Hydration Parameters V. 1.0" Then
+                        ' Manual hydration is switched on first: while it is off, each value set
+                        ' below makes the material inputs recompute all five from the cement.
+                        frmmaterialinputs.cbomanualhydration.Checked = True
                         Input(1, frmmaterialinputs.actenergy)
                         tempactenergy = frmmaterialinputs.actenergy
                         ' Each value in the file must fit its control's Minimum and Maximum,
@@ -354,9 +357,6 @@ Partial Public Class formtoc
                         Input(1, frmmaterialinputs.hu)
                         temphu = frmmaterialinputs.hu
                         frmmaterialinputs.nudHu.Value = temphu
-                        ' Manual hydration is switched on only after all five values have been
-                        ' loaded, so a read that stops partway leaves this box as it was.
-                        frmmaterialinputs.cbomanualhydration.Checked = True
                     End If
                     FileClose(1)
                 Catch ex As IO.IOException

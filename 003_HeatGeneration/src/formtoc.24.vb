@@ -2,6 +2,13 @@ Partial Public Class formtoc
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The buttons of each workflow bar in the order InitializeMyToolBar adds them. The bars share
+    ''' their ToolBarButton objects; where a button sits in one bar only (Mono moves it to the bar it
+    ''' was added to last), showmembertypes puts the shown bar's buttons back.
+    ''' </summary>
+    Private barbuttons As New Dictionary(Of ToolBar, ToolBarButton())
+
+    ''' <summary>
     ''' Shows the workflow toolbar of the chosen member type (frmmembertype.membertypeid: 1 mass
     ''' concrete, 2 bridge deck, 3 precast beam, 4 pavement) and hides the other three. It is also
     ''' the start routine of threadshowmembertypes, so from another thread it runs again on the UI
@@ -12,10 +19,14 @@ Partial Public Class formtoc
             Me.Invoke(New MethodInvoker(AddressOf showmembertypes))
             Return
         End If
-        toolBar1.Visible = (frmmembertype.membertypeid = 1)
-        toolBarbridgedeck.Visible = (frmmembertype.membertypeid = 2)
-        toolbarprecastbeams.Visible = (frmmembertype.membertypeid = 3)
-        toolbarpavements.Visible = (frmmembertype.membertypeid = 4)
+        Dim bars() As ToolBar = {toolBar1, toolBarbridgedeck, toolbarprecastbeams, toolbarpavements}
+        For i = 0 To 3
+            If frmmembertype.membertypeid = i + 1 AndAlso bars(i).Buttons.Count <> barbuttons(bars(i)).Length Then
+                bars(i).Buttons.Clear()
+                bars(i).Buttons.AddRange(barbuttons(bars(i)))
+            End If
+            bars(i).Visible = (frmmembertype.membertypeid = i + 1)
+        Next
     End Sub
 
     ''' <summary>
@@ -104,7 +115,7 @@ Partial Public Class formtoc
     End Sub
 
     Private Sub mnuaboutconcreteworks_Click(sender As Object, e As EventArgs) Handles mnuaboutconcreteworks.Click
-        MsgBox(My.Application.Info.ProductName & ControlChars.NewLine & "Version " & My.Application.Info.Version.ToString(3), MsgBoxStyle.Information, mnuaboutconcreteworks.Text)
+        MsgBox(Me.Text & ControlChars.NewLine & "Version " & My.Application.Info.Version.ToString(3), MsgBoxStyle.Information, mnuaboutconcreteworks.Text)
     End Sub
 
     ''' <summary>
@@ -112,7 +123,7 @@ Partial Public Class formtoc
     ''' none (Mono without xdg-open), it is shown in a read-only window.
     ''' </summary>
     Private Sub mnuusermanual_Click(sender As Object, e As EventArgs) Handles mnuusermanual.Click
-        Dim manual As String = IO.Path.Combine(Application.StartupPath, "User Manual.txt")
+        Dim manual As String = IO.Path.Combine(frmGeneral.appstartuppath, "User Manual.txt")
         Try
             Process.Start(manual)
         Catch ex As System.ComponentModel.Win32Exception

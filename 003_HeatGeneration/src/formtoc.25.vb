@@ -103,8 +103,9 @@ Partial Public Class formtoc
         End If
         PrintLine(3, frmGeneral.cboreliability.Text)
         PrintLine(3, frmGeneral.cboplacementtime.Text)
-        PrintLine(3, frmGeneral.cbostate.Text)
-        PrintLine(3, frmGeneral.cboprojectlocation.Text)
+        ' The location names hold a comma ("IA, Des Moines"), so they are written quoted.
+        WriteLine(3, frmGeneral.cbostate.Text)
+        WriteLine(3, frmGeneral.cboprojectlocation.Text)
         PrintLine(3, frmGeneral.MonthCalendar1.SelectionStart)
     End Sub
 

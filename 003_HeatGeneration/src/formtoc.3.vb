@@ -234,6 +234,7 @@ Partial Public Class formtoc
         toolBar1.Buttons.Add(toolbarbuttondeckcorrosion)
 
         toolBar1.Buttons.Add(toolbarbutton8)
+        barbuttons(toolBar1) = toolBar1.Buttons.Cast(Of ToolBarButton).ToArray()
 
         toolBarbridgedeck.Buttons.Add(toolBarButton1)
         toolBarbridgedeck.Buttons.Add(toolBarButton2)
@@ -246,6 +247,7 @@ Partial Public Class formtoc
         toolBarbridgedeck.Buttons.Add(toolbarbuttondeckcorrosion)
 
         toolBarbridgedeck.Buttons.Add(toolbarbutton8)
+        barbuttons(toolBarbridgedeck) = toolBarbridgedeck.Buttons.Cast(Of ToolBarButton).ToArray()
 
 
         ' The precast beam toolbar leaves out the Member Dimensions and Corrosion buttons. Its
@@ -260,6 +262,7 @@ Partial Public Class formtoc
         toolbarprecastbeams.Buttons.Add(toolbarbutton7)
 
         toolbarprecastbeams.Buttons.Add(toolbarbutton8)
+        barbuttons(toolbarprecastbeams) = toolbarprecastbeams.Buttons.Cast(Of ToolBarButton).ToArray()
 
 
         ' The pavement toolbar leaves out the Shape Inputs and Corrosion buttons. Its click
@@ -272,6 +275,7 @@ Partial Public Class formtoc
         toolbarpavements.Buttons.Add(toolBarButton6)
         toolbarpavements.Buttons.Add(toolbarbutton7)
         toolbarpavements.Buttons.Add(toolbarbutton8)
+        barbuttons(toolbarpavements) = toolbarpavements.Buttons.Cast(Of ToolBarButton).ToArray()
 
         AddHandler toolBar1.ButtonClick, AddressOf toolBar1_ButtonClick
         AddHandler toolBarbridgedeck.ButtonClick, AddressOf toolBarBridgeDeck_ButtonClick
@@ -396,7 +400,7 @@ Partial Public Class formtoc
         End If
         formhide()
         stopcalculationthreads()
-        Select Case toolBar1.Buttons.IndexOf(e.Button)
+        Select Case toolBarbridgedeck.Buttons.IndexOf(e.Button)
             Case 0
                 frmGeneral.Show()
             Case 1

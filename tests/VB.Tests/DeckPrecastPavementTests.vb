@@ -5,6 +5,7 @@
 ''' </summary>
 Public Class DeckPrecastPavementTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
+    Private Shared ReadOnly toc As New HeatGeneration.formtoc
     Private Shared ReadOnly deck As HeatGeneration.form1Dresults = HeatGeneration.formtoc.frm1Dresults
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
@@ -24,12 +25,19 @@ Public Class DeckPrecastPavementTests
 
     ''' <summary>A new analysis of the member type and shape choice, two July days at a Houston station.</summary>
     Private Shared Sub newanalysis(ByVal membertype As String, ByVal choice As Integer)
+        ' The shape pictures are loaded as the main window does when it starts.
+        If general.boxbeam Is Nothing Then toc.loadpicturefilesfromresources()
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
+        weather()
         HeatGeneration.formtoc.frmmembertype.Show()
         control(HeatGeneration.formtoc.frmmembertype, membertype).Checked = True
         control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(choice)
+        weather()
+    End Sub
+
+    Private Shared Sub weather()
         control(general, "cboprojectlocation").Text = "TX, Houston"
         control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)
         control(general, "nudtempduration").Value = 2

@@ -4,13 +4,19 @@
 ''' their Open or Save button with the path already in them.
 ''' </summary>
 Public Class FilesTests
-    Private Shared ReadOnly toc As New HeatGeneration.formtoc
+    ' The program's main window: member type OK shows the toolbars on this instance.
+    Private Shared ReadOnly toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Const flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
+    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "FilesTests")).FullName
+
+    Shared Sub New()
+        ' The shape pictures the start-up of the main window loads.
+        toc.loadpicturefilesfromresources()
+    End Sub
+
     Private Shared Function tempfile(ByVal name As String) As String
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FilesTests")
-        IO.Directory.CreateDirectory(folder)
         Dim path = IO.Path.Combine(folder, name)
         IO.File.Delete(path)
         Return path
@@ -37,11 +43,11 @@ Public Class FilesTests
         Next
     End Sub
 
-    ''' <summary>A New bridge deck analysis from the built-in defaults, as the member type OK starts it.</summary>
+    ''' <summary>File > New, bridge deck, OK, from the built-in defaults.</summary>
     Private Shared Sub newanalysis()
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
-        HeatGeneration.formtoc.frmmembertype.Show()
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
         HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
         HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
     End Sub
@@ -114,7 +120,8 @@ Public Class FilesTests
 
     <Fact>
     Public Sub ChangedDefaultsAreWrittenAndReadBackAndResetRestoresThem()
-        general.appstartuppath = tempfile("").TrimEnd(IO.Path.DirectorySeparatorChar)
+        Dim startup = general.appstartuppath
+        general.appstartuppath = folder
         IO.Directory.CreateDirectory(IO.Path.Combine(general.appstartuppath, "Weather Files"))
         general.resetdefaults()
         Dim defaults As New HeatGeneration.formDefaultValues
@@ -134,6 +141,7 @@ Public Class FilesTests
         Assert.Equal(82.0, general.deffrmconstructioninputsplacementtemp)
         Assert.Equal(5.0, general.deffrmrectangularcolumnrectcolwidth)
         Assert.Equal(24, general.deffrmenvironmentcbotemppointsperyeartext)
+        Assert.Equal(2.5, general.deffrmcorrosioninputssteelcover)
 
         ' The dialog shows the saved defaults; Reset puts the built-in ones back.
         Dim again As New HeatGeneration.formDefaultValues
@@ -145,6 +153,7 @@ Public Class FilesTests
         Assert.Equal(564D, again.nudcement.Value)
         Assert.Equal("False", again.cbolrwr.Text)
         again.Close()
+        general.appstartuppath = startup
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-' General Inputs and Environment Inputs: the input check, unit conversion, the weather built from a
+' General Inputs and Environment Inputs: checktext, unit conversion, the weather built from a
 ' shipped station file and manual edits. The forms are the program's shared instances.
 Public Class GeneralEnvironmentTests
 
@@ -24,6 +24,7 @@ Public Class GeneralEnvironmentTests
         general.newunittype = units
         control(environment, "chkmanualtemp").Checked = False
         environment.calcweather()
+        environment.changeweather = False
     End Sub
 
     <Fact>
@@ -76,6 +77,13 @@ Public Class GeneralEnvironmentTests
         Assert.Equal(Math.Round(rows.Take(24).Average(Function(r) r(5)), 1), environment.Tconc(1, 0), 6)
         Assert.Same(environment.Tconc, environment.Tyearconc)
         Assert.True(environment.tempdataok And environment.humiditydataok And environment.winddataok And environment.clouddataok)
+        ' A station changed on General Inputs is built before the tables are read.
+        control(general, "cboprojectlocation").Text = "IA, Ames"
+        environment.changeweather = True
+        environment.gettempdatafromdatatable()
+        Assert.Equal(42.03, environment.latitude)
+        Assert.False(environment.changeweather)
+        control(general, "cboprojectlocation").Text = "TX, Houston"
         ' The chloride data file has a row for the same "ST, City" entry.
         HeatGeneration.formtoc.frmcorrosioninputs.getcorrosioninputsfromfile()
         Assert.True(HeatGeneration.formcorrosioninputs.marineexposure)

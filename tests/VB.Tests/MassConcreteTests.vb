@@ -5,6 +5,7 @@
 ''' instances.
 ''' </summary>
 Public Class MassConcreteTests
+    Private Shared ReadOnly toc As New HeatGeneration.formtoc
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Shared ReadOnly corrosion As HeatGeneration.formcorrosioninputs = HeatGeneration.formtoc.frmcorrosioninputs
 
@@ -19,9 +20,10 @@ Public Class MassConcreteTests
     Private Shared Sub newanalysis(ByVal choice As Integer, Optional ByVal stresses As Boolean = False)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
+        toc.loadpicturefilesfromresources()
         HeatGeneration.formtoc.frmmembertype.Show()
         control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
-        control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
+        CType(control(HeatGeneration.formtoc.frmmembertype, "cmdok"), Button).PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(choice)
         control(general, "cboprojectlocation").Text = "TX, Houston"
         control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)

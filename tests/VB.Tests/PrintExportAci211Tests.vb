@@ -128,7 +128,15 @@ Public Class PrintExportAci211Tests
 
     <Fact>
     Public Sub SiteManagerExportWritesEverySectionToTheChosenFile()
+        ' The main window's start-up, then a new mass concrete analysis with the default inputs.
         Dim toc As New HeatGeneration.formtoc
+        HeatGeneration.formtoc.frmGeneral.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        toc.initializeuserinputs()
+        toc.loadpicturefilesfromresources()
+        HeatGeneration.formtoc.frmGeneral.resetdefaults()
+        HeatGeneration.formtoc.frmmembertype.Show()
+        Ctl(Of RadioButton)(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
+        Ctl(Of Button)(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
         Dim xmlfile = IO.Path.GetTempFileName()
         toc.exportforsitemanager(xmlfile)
         Dim root = System.Xml.Linq.XDocument.Load(xmlfile).Root

@@ -1,0 +1,239 @@
+''' <summary>
+''' The rectangular footing (formrectfootingfinite) analysed in 1-D, 2-D, 3-D and on a seal slab
+''' from the input check as a user starts it, and the rules of its finite-difference grid.
+''' </summary>
+Public Class RectFootingTests
+    Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
+    Private Shared ReadOnly footing As HeatGeneration.formrectfootingfinite = HeatGeneration.formtoc.frmrectfootfinite
+
+    Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+
+    Private Shared Function control(ByVal form As Object, ByVal name As String) As Object
+        Return form.GetType().GetProperty(name, members).GetValue(form)
+    End Function
+
+    Private Shared Function field(Of V)(ByVal form As Object, ByVal name As String) As V
+        Return CType(form.GetType().GetField(name, members).GetValue(form), V)
+    End Function
+
+    Private Shared Function series(ByVal chart As DataVisualization.Charting.Chart, ByVal index As Integer) As Double()
+        Return chart.Series(index).Points.Select(Function(p) p.YValues(0)).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' A new footing 2.4 x 1.5 x 3 m (8 x 5 x 10 ft) with a 3.6 x 0.6 m seal slab cast 24 h before
+    ''' it, three days at Houston, analysed from the input check.
+    ''' </summary>
+    Private Shared Sub analyse(ByVal model As String)
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        HeatGeneration.formtoc.frmmembertype.Show()
+        control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
+        control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
+        HeatGeneration.formtoc.frmshape.optshape(2)
+        control(general, "cboprojectlocation").Text = "TX, Houston"
+        control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)
+        control(general, "nudtempduration").Value = 3
+        HeatGeneration.formtoc.frmenvironment.calcweather()
+        Dim shape = HeatGeneration.formtoc.frmrectangularfooting
+        Dim scale As Double = If(general.unittype = 1, 1, 0.3)
+        shape.rectfootwidth = 8 * scale
+        shape.rectfootdepth = 5 * scale
+        shape.rectfootlength = 10 * scale
+        shape.rectsealfootwidth = 12 * scale
+        shape.rectsealfootdepth = 2 * scale
+        control(shape, "chksoil").Checked = False
+        control(shape, "chksealslab").Checked = model = "seal"
+        control(shape, "rad1danalysis").Checked = model = "1d"
+        control(shape, "rad3danalysis").Checked = model = "3d"
+        control(shape, "rad2danalysis").Checked = model = "2d" Or model = "seal"
+        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 24
+
+        HeatGeneration.formtoc.frminputcheck.Show()
+        control(HeatGeneration.formtoc.frminputcheck, "cmdnext").PerformClick()
+        Dim label As Label = control(footing, "lblcalculating")
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop Until (Not label.Visible And Not HeatGeneration.formtoc.frminputcheck.Visible) Or watch.Elapsed.TotalMinutes > 15
+        Assert.False(label.Visible, "the analysis did not finish")
+    End Sub
+
+    ''' <summary>
+    ''' Every model shows a hydration rise above the placement temperature that cools again towards
+    ''' the air, growing maturity and strength, a core thermocouple at least as hot as an edge one,
+    ''' and an export holding the charted temperatures. Returns the slot of the peak.
+    ''' </summary>
+    Private Shared Function checkresults() As Integer
+        Dim placement = HeatGeneration.formtoc.frmconstructioninputs.placementtemp
+        Dim maxima = series(control(footing, "Chttemp"), 0)
+        Assert.True(maxima.Max() > placement + 3, "no heat of hydration")
+        Assert.True(maxima.Last() < maxima.Max(), "no cooling after the peak")
+        Assert.True(footing.maxdiff > 0)
+        Dim maturity = series(control(footing, "chtmature"), 0)
+        Assert.True(maturity.Zip(maturity.Skip(1), Function(a, b) b >= a).All(Function(t) t))
+        Assert.True(maturity.Last() > 0)
+        Dim strength = series(control(footing, "chtfc"), 0)
+        Assert.True(strength.Last() > strength(strength.Length \ 4))
+
+        Dim core = field(Of Double())(footing, "coreTemps"), edge = field(Of Double())(footing, "edgeTemps")
+        Dim peak = Enumerable.Range(1, core.Length - 2).OrderBy(Function(k) -core(k)).First()
+        Assert.True(core(peak) > placement, "no thermocouple history")
+        Assert.True(core(peak) >= edge(peak))
+
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rectfooting_export.txt")
+        footing.exportrectcoltext(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.Equal(CInt(footing.totaltime * 24 * 12) + 2, lines.Length)
+        Dim exported = lines.Skip(2).Select(Function(l) l.Split(" "c)).Max(Function(v) v.Skip(1).Take(v.Length - 3).Max(Function(t) Val(t)))
+        Assert.Equal(maxima.Max(), If(general.unittype = 1, exported * 1.8 + 32, exported), 0)
+        Return Enumerable.Range(1, footing.T.GetUpperBound(2)).OrderBy(Function(k) -footing.T(CInt(footing.concbottom) \ 2 + 1, 1, k)).First()
+    End Function
+
+    <Fact>
+    Public Sub OneDimensionalFootingHeatsInsideAndCoolsAtTheTop()
+        analyse("1d")
+        Dim peak = checkresults()
+        Dim T = footing.T, middle = CInt(footing.concbottom) \ 2 + 1
+        Assert.True(T(middle, 1, peak) > T(2, 1, peak) + 1, "the top is not cooler than the middle")
+        ' One dimension: the centre and the side read the same.
+        Assert.Equal(T(middle, 1, peak), T(middle, 2, peak))
+    End Sub
+
+    <Fact>
+    Public Sub TwoDimensionalFootingIsHotterInTheCoreThanAtTheFaces()
+        analyse("2d")
+        Dim peak = checkresults()
+        Dim T = footing.T, middle = CInt(footing.concbottom) \ 2 + 1
+        Assert.True(T(middle, 1, peak) > T(middle, CInt(footing.concside), peak) + 1, "the side is not cooler than the core")
+        Assert.True(T(middle, 1, peak) > T(2, 1, peak) + 1, "the top is not cooler than the core")
+    End Sub
+
+    <Fact>
+    Public Sub ThreeDimensionalFootingIsCoolerAtItsEnds()
+        analyse("3d")
+        checkresults()
+        Dim middlemax = footing.maximum
+        ' The cross section next to the end face, picked as the user does.
+        Dim section As NumericUpDown = control(footing, "nudxsection")
+        section.Value = section.Maximum
+        control(footing, "cmdxsection").PerformClick()
+        Assert.True(footing.maximum < middlemax - 0.5, "the end section is not cooler")
+    End Sub
+
+    <Fact>
+    Public Sub FootingOnASealSlabHeatsAfterItIsPlaced()
+        analyse("seal")
+        Dim peak = checkresults()
+        Dim T = footing.T, bottomcorner = CInt(footing.bottomcorner), placed = 24 * 12
+        Dim placement = HeatGeneration.formtoc.frmconstructioninputs.placementtemp
+        ' The slab hydrates from time 0; the footing keeps its placement temperature until it is cast.
+        Assert.True(T(bottomcorner + 2, 1, placed - 12) > placement + 1, "the slab does not hydrate")
+        Assert.Equal(placement, If(general.unittype = 1, T(bottomcorner \ 2 + 1, 1, placed - 12) * 1.8 + 32, T(bottomcorner \ 2 + 1, 1, placed - 12)), 6)
+        Assert.True(T(bottomcorner \ 2 + 1, 1, T.GetUpperBound(2)) > T(2, 1, T.GetUpperBound(2)), "the footing core is not hotter than its top")
+        Assert.True(peak > placed)
+    End Sub
+
+    ''' <summary>A small 2-D grid of this form's own layout, everything at 20 °C.</summary>
+    Private Shared Function grid() As HeatGeneration.formrectfootingfinite
+        Dim f As New HeatGeneration.formrectfootingfinite
+        f.M = 8 : f.N = 5 : f.concbottom = 5 : f.concside = 4
+        f.nodesizex = 0.2 : f.nodesizey = 0.2 : f.formthick = 0.02 : f.topblanketthick = 0.02
+        f.totaltime = 1 : f.deltatconc = 60 : f.numtimes = 5 : f.time = 1
+        f.kconc = 2 : f.rowconc = 2400 : f.Wc = 400 : f.Wa = 1800 : f.Ww = 180 : f.Ca = 800
+        f.kform = 0.12 : f.cpform = 1215 : f.rowform = 545
+        f.topblanketk = 0.04 : f.topblanketcp = 2000 : f.topblanketrow = 320
+        f.ksoil = 1.5 : f.cpsoil = 800 : f.rowsoil = 1800
+        f.redimarrays2d()
+        f.constantarrays2d()
+        For i = 0 To 9
+            For j = 0 To 6
+                f.oldT(i, j) = 20
+            Next
+        Next
+        Return f
+    End Function
+
+    Private Shared Function energy(ByVal f As HeatGeneration.formrectfootingfinite) As Double
+        Dim sum As Double
+        For i = 1 To CInt(f.M) - 1
+            For j = 1 To CInt(f.N)
+                sum += f.ap1(i, j) * f.oldT(i, j)
+            Next
+        Next
+        Return sum
+    End Function
+
+    <Fact>
+    Public Sub GridStepConservesHeatAndKeepsAUniformFieldUniform()
+        Dim f = grid()
+        f.cureblanketontop = True
+        f.oldT(3, 2) = 60
+        f.calckandCp2d() : f.initializeap12d() : f.calca02d() : f.calca12d() : f.calcap2d()
+        Dim before = energy(f)
+        f.calctempaftercureblanket2d()
+        Assert.Equal(1.0, energy(f) / before, 12)
+        Assert.True(f.oldT(3, 2) < 60 And f.oldT(3, 1) > 20 And f.oldT(2, 2) > 20 And f.oldT(4, 3) = 20)
+
+        Dim still = grid()
+        still.cureblanketontop = True
+        still.calckandCp2d() : still.initializeap12d() : still.calca02d() : still.calca12d() : still.calcap2d()
+        still.calctempaftercureblanket2d()
+        For i = 1 To 7
+            For j = 1 To 5
+                Assert.Equal(20.0, still.oldT(i, j), 9)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SideFormAndTopBlanketAreLinkedOnlyWhileTheyAreOn()
+        Dim f = grid()
+        Dim steel = f.GetType().GetField("steelformsused", members)
+        f.calckandCp2d()
+        Dim links = Function() New Boolean() {f.a0(3, 4) > 0, f.a1(1, 2) > 0, f.a0(7, 4) > 0}
+        ' Timber forms, no top blanket yet: the form column is linked, the blanket row is not.
+        f.calca02d() : f.calca12d()
+        Assert.Equal({True, False, True}, links())
+        ' Top blanket on under timber forms.
+        f.cureblanketontop = True
+        f.calca02d() : f.calca12d()
+        Assert.Equal({True, True, True}, links())
+        ' Steel forms: their column is left out from the start, the blanket still takes part.
+        steel.SetValue(f, True)
+        f.formbeenremoved = True
+        f.calca02d() : f.calca12d()
+        Assert.Equal({False, True, True}, links())
+        ' Forms off: bare sides and top; the soil beside stays linked.
+        steel.SetValue(f, False)
+        f.calca02d() : f.calca12d()
+        Assert.Equal({False, False, True}, links())
+        ' Wet blanket on the sides and the top.
+        f.formbeenremoved = False
+        f.blanketon = True
+        f.calca02d() : f.calca12d()
+        Assert.Equal({True, True, True}, links())
+    End Sub
+
+    <Fact>
+    Public Sub StageHoursFollowRemovalCureAndSealSlabAge()
+        Dim f As New HeatGeneration.formrectfootingfinite
+        Dim stages = Function() New String() {"beforeblanket", "beforeremoval", "afterremoval", "afterblanket"}.Select(Function(n) field(Of Double)(f, n)).ToArray()
+        f.totaltime = 3 : f.timeform = 24 : f.blanketcuretime = 2 : f.timedelay = 12
+        f.assignruntimesforconstructionstages()
+        Assert.Equal({2.0, 22, 48, 0}, stages())
+        f.specialcure = True
+        f.assignruntimesforconstructionstages()
+        Assert.Equal({2.0, 22, 12, 36}, stages())
+        f.timeform = 100
+        f.assignruntimesforconstructionstages()
+        Assert.Equal({2.0, 70, 0, 0}, stages())
+        ' Seal slab cast at 0 and the footing at 30 h: the footing's stages share the remaining 42 h.
+        f.specialcure = False : f.timeform = 24 : f.footingonsealslabtime = 30
+        f.assignruntimesforconstructionstagessealslab()
+        Assert.Equal(2.0, f.timecureblanketonsealslab)
+        Assert.Equal(28.0, f.footingonsealslabtime)
+        Assert.Equal({2.0, 22, 18, 0}, stages())
+    End Sub
+End Class
