@@ -640,7 +640,7 @@ Partial Public Class formrectfootsoilfinite
         Dim creep As New LLMcreep
         Dim llmstress() As Double
         Dim elasticstrain(totaltime * 24 * 12 / stepspercalculated, 3) As Double
-        Dim j, i, tstep, substep, n As Integer
+        Dim j, i, tstep, substep, tn As Integer
         Dim poissontemp(totaltime * 12 * 24) As Double
         ReDim CreepStress(concbottom, concside, totaltime * 12 * 24, 2)
         Dim direction As Integer
@@ -651,10 +651,10 @@ Partial Public Class formrectfootsoilfinite
                 ' Progress runs from 0 to 100 over the concrete nodes.
                 backgroundCalculator.ReportProgress(CInt(((j - 2) * (N - 1) + i - 1) / ((concbottom - 1) * (N - 1)) * 100))
 
-                For n = 1 To totaltime * 12 * 24
+                For tn = 1 To totaltime * 12 * 24
                     ' A one-dimensional copy of this node's Poisson history is passed to the creep
                     ' routine.
-                    poissontemp(n) = poisson(j, i, n)
+                    poissontemp(tn) = poisson(j, i, tn)
                 Next
 
                 ' Creep stress is computed separately for each of the three stress components.

@@ -184,7 +184,6 @@ Public Class Rectcolstresses
         Dim fs As New System.IO.FileStream(Application.StartupPath & "\ResultStress.txt", IO.FileMode.Create)
         Dim sw As New System.IO.StreamWriter(fs)
         Dim delimiter As Char = ","
-        System.Windows.Forms.Application.DoEvents()
 
         Dim count As Integer = 0
         Dim temprecord As String
@@ -337,7 +336,6 @@ Public Class Rectcolstresses
             End Select
             ' Written on every step, including skipped ones.
             sw.Write(temprecord)
-            System.Windows.Forms.Application.DoEvents()
 
         Next ' time
         sw.Close()

@@ -386,7 +386,7 @@ Partial Public Class formRectangularCapfinite
         Dim creep As New LLMcreep
         Dim llmstress() As Double
         Dim elasticstrain(totaltime * 24 * 12 / stepspercalculated, 3) As Double
-        Dim j, i, tstep, substep, n As Integer
+        Dim j, i, tstep, substep, tn As Integer
         Dim poissontemp(totaltime * 12 * 24) As Double
         ReDim CreepStress(M - 1, N - 1, totaltime * 12 * 24, 2)
         Dim direction As Integer
@@ -394,8 +394,8 @@ Partial Public Class formRectangularCapfinite
             For i = 1 To N - 1
                 elasticstrain = calcelasticstrain(j, i, totaltime * 12 * 24, ElasticStress, Emodulustemp, poisson, stepspercalculated, creepstepspercalculated)
                 backgroundCalculator.ReportProgress(CInt(((j - 2) * (N - 1) + i - 1) / ((M - 2) * (N - 1)) * 100))
-                For n = 1 To totaltime * 12 * 24
-                    poissontemp(n) = poisson(j, i, n)
+                For tn = 1 To totaltime * 12 * 24
+                    poissontemp(tn) = poisson(j, i, tn)
                 Next
                 For direction = 0 To 2
                     llmstress = creep.calcLLMcreepstresses(elasticstrain, direction, T, j, i, Emodulustemp, CInt(totaltime * 12 * 24 / stepspercalculated * creepstepspercalculated), maturity, timetostartstress, Ww, Wc, fine, coarse, formtoc.frmmaterialinputs.cbocementtype.Text, creepstepspercalculated, stepspercalculated, CDbl(formtoc.frmmechanicalproperties.nuddeltat0.Value), CDbl(formtoc.frmmechanicalproperties.nuddeltat1.Value), CDbl(formtoc.frmmechanicalproperties.nuda1min.Value) * 1.0E-12, CDbl(formtoc.frmmechanicalproperties.nuda1max.Value) * 1.0E-12, CDbl(formtoc.frmmechanicalproperties.nudta1.Value), CDbl(formtoc.frmmechanicalproperties.nudna1.Value), CDbl(formtoc.frmmechanicalproperties.nuda2min.Value) * 1.0E-12, CDbl(formtoc.frmmechanicalproperties.nuda2max.Value) * 1.0E-12, CDbl(formtoc.frmmechanicalproperties.nudta2.Value), CDbl(formtoc.frmmechanicalproperties.nudna2.Value), CDbl(formtoc.frmmechanicalproperties.nudtempadjfactor.Value), poissontemp)
@@ -524,7 +524,7 @@ Partial Public Class formRectangularCapfinite
             Else
                 Elasticstraintemp(2) = ElasticStress(i, j, k, 2) / E
             End If
-            For m = 1 To creepstepspercalculated
+            For m As Integer = 1 To creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 0) = Elasticstraintemp(0) / creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 1) = Elasticstraintemp(1) / creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 2) = Elasticstraintemp(2) / creepstepspercalculated
@@ -906,10 +906,10 @@ Partial Public Class formRectangularCapfinite
         For dj = 1 To (totaltime * 24 * 3600 / 900)
             For dn = 2 To M - 1
                 For dm = 1 To N - 1
-                    If compressstrength(dn, dm, dj * 3) < minstrengthwholemat Then
+                    If compressstrength(dn, dm, dj * 3) * siconvert < minstrengthwholemat Then
                         minstrengthwholemat = compressstrength(dn, dm, dj * 3) * siconvert
                     End If
-                    If compressstrength(dn, dm, dj * 3) > maxstrengthwholemat Then
+                    If compressstrength(dn, dm, dj * 3) * siconvert > maxstrengthwholemat Then
                         maxstrengthwholemat = compressstrength(dn, dm, dj * 3) * siconvert
                     End If
                     aveforchart = compressstrength(dn, dm, dj * 3) * deltax(dn, dm) * deltay(dn, dm) * siconvert + aveforchart

@@ -255,7 +255,7 @@ Partial Public Class formcircularfinite
                 ' Each step adds to the previous column of the same node, so kstep must run
                 ' upward. Nodes 0 and M are skipped.
                 maturity(numnodes_y, kstep) =
-                        (T(numnodes_y, kstep) * unit1 + unit2) * 0.25 +
+                        (T(numnodes_y, kstep) * unit1 + unit2) * 0.25 / 3 +
                         maturity(numnodes_y, kstep - 1)
             Next
         Next
@@ -283,7 +283,7 @@ Partial Public Class formcircularfinite
                 ' The factor is 1 at T = Tr and grows as T rises above Tr. The sign of Q is
                 ' ignored through Math.Abs.
                 maturity(numnodes_y, kstep) =
-                        Math.Exp(-Math.Abs(equivageQval) * (1 / (T(numnodes_y, kstep) + 273.15) - 1 / equivageTrval)) * 0.25 +
+                        Math.Exp(-Math.Abs(equivageQval) * (1 / (T(numnodes_y, kstep) + 273.15) - 1 / equivageTrval)) * 0.25 / 3 +
                         maturity(numnodes_y, kstep - 1)
             Next
         Next

@@ -764,6 +764,7 @@ Partial Public Class formrectfootingfinite
     Public Sub firstinitialization2dsealslab()
 
         time = 1
+        footingonsealslab = False
         formbeenremoved = False
         blanketon = False
         cureblanketontop = False
@@ -915,6 +916,10 @@ Partial Public Class formrectfootingfinite
             Next
             sealslabformbeenremoved = True
             sealslabcureblanketon = False
+            ' The footing is placed on the slab here, as in the steel path.
+            footingonsealslab = True
+            Call calckandCp2dsealslab()
+            Call calcap2dsealslab()
 
 
             For temp = 1 To CLng(Fix(CDec((beforeblanket * 3600.0) / deltatconc))) Step 1

@@ -224,7 +224,7 @@ Partial Public Class formrectfootingfinite
     ''' Max, min and area-weighted mean strength of the half section every 900 s, in psi or MPa.
     ''' </summary>
     Public Sub showcompstrength()
-        Dim maxfc, minfc, avefc As Double
+        Dim maxfc, minfc, avefc, area As Double
         Dim siconvert As Double = 1
         If formtoc.frmGeneral.unittype = 1 Then siconvert = 145.038
         maxcompstrength = 0
@@ -241,16 +241,18 @@ Partial Public Class formrectfootingfinite
             maxfc = -1000.0
             minfc = 1000000.0
             avefc = 0
+            area = 0
             For dn As Integer = 2 To concbottom
                 For dm As Integer = 1 To concside
                     minfc = Math.Min(minfc, compressstrength(dn, dm, dj * 3) * siconvert)
                     maxfc = Math.Max(maxfc, compressstrength(dn, dm, dj * 3) * siconvert)
                     avefc = avefc + compressstrength(dn, dm, dj * 3) * deltax(dn, dm) * deltay(dn, dm) * siconvert
+                    area = area + deltax(dn, dm) * deltay(dn, dm)
                 Next
             Next
             chtfc.Series(0).Points.AddXY(dj / 4.0, maxfc)
             chtfc.Series(1).Points.AddXY(dj / 4.0, minfc)
-            chtfc.Series(2).Points.AddXY(dj / 4.0, avefc * 2 / (x * y))
+            chtfc.Series(2).Points.AddXY(dj / 4.0, avefc / area)
             maxcompstrength = Math.Max(maxcompstrength, maxfc)
         Next
         With chtfc.ChartAreas(0)

@@ -188,7 +188,7 @@ Partial Public Class formrectfootsoilfinite
             ' entries. With a value of 3, step k = 2 fills entries 4 to 6 with a third each.
             ' TotalStrain has numtimesteps + 1 rows, so (numtimesteps / stepspercalculated) *
             ' creepstepspercalculated must not exceed numtimesteps.
-            For m = 1 To creepstepspercalculated
+            For m As Integer = 1 To creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 0) = Elasticstraintemp(0) / creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 1) = Elasticstraintemp(1) / creepstepspercalculated
                 TotalStrain((k - 1) * creepstepspercalculated + m, 2) = Elasticstraintemp(2) / creepstepspercalculated

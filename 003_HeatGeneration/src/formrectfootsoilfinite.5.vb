@@ -177,10 +177,10 @@ Partial Public Class formrectfootsoilfinite
 
             For dn = 2 To concbottom
                 For dm = 1 To concside
-                    If compressstrength(dn, dm, dj * 3) < minstrengthwholemat Then
+                    If compressstrength(dn, dm, dj * 3) * siconvert < minstrengthwholemat Then
                         minstrengthwholemat = compressstrength(dn, dm, dj * 3) * siconvert
                     End If
-                    If compressstrength(dn, dm, dj * 3) > maxstrengthwholemat Then
+                    If compressstrength(dn, dm, dj * 3) * siconvert > maxstrengthwholemat Then
                         maxstrengthwholemat = compressstrength(dn, dm, dj * 3) * siconvert
                     End If
                     ' Area-weighted sum over the elements. After the loop it is doubled and

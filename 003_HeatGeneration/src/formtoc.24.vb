@@ -133,4 +133,14 @@ Partial Public Class formtoc
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The input forms refresh themselves in their Enter handlers. Mono raises Activated but not Enter
+    ''' when an MDI child becomes the active window, so there the active child's Enter is raised here.
+    ''' </summary>
+    Private Sub formtoc_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.ActiveMdiChild IsNot Nothing Then
+            GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me.ActiveMdiChild, New Object() {EventArgs.Empty})
+        End If
+    End Sub
+
 End Class

@@ -71,7 +71,8 @@ Partial Public Class formtoc
 
     ''' <summary>
     ''' Writes the pages of pd_printpage into a pdf file, one page-sized picture per page at 200
-    ''' dots per inch. The paper and margins are those of pd, as for printing.
+    ''' dots per inch. The paper and margins are those of pd, as for printing; one drawing unit is
+    ''' a hundredth of an inch, as on a printer.
     ''' </summary>
     Public Sub exportpdf(pdffile As String)
         Dim pageargs As System.Drawing.Printing.PrintPageEventArgs
@@ -85,12 +86,10 @@ Partial Public Class formtoc
             document.Open()
             Do
                 Using page As New Bitmap(pwidth * 2, pheight * 2)
-                    page.SetResolution(200, 200)
+                    page.SetResolution(100, 100)
                     Using g As Graphics = Graphics.FromImage(page)
                         g.Clear(Color.White)
-                        ' Document units are 1/300 inch; a scale of 3 gives the printer's 1/100 inch.
-                        g.PageUnit = GraphicsUnit.Document
-                        g.PageScale = 3
+                        g.ScaleTransform(2, 2)
                         pageargs = New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(margins.Left, margins.Top, pwidth - margins.Left - margins.Right, pheight - margins.Top - margins.Bottom), New Rectangle(0, 0, pwidth, pheight), pd.DefaultPageSettings)
                         pd_printpage(pd, pageargs)
                     End Using

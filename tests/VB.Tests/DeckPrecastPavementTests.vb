@@ -5,7 +5,8 @@
 ''' </summary>
 Public Class DeckPrecastPavementTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
-    Private Shared ReadOnly toc As New HeatGeneration.formtoc
+    ' The main window is the program's default formtoc instance, which the member type OK uses.
+    Private Shared ReadOnly toc As HeatGeneration.formtoc = maintoc()
     Private Shared ReadOnly deck As HeatGeneration.form1Dresults = HeatGeneration.formtoc.frm1Dresults
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
@@ -23,10 +24,18 @@ Public Class DeckPrecastPavementTests
         Return CType(chart, DataVisualization.Charting.Chart).Series(index).Points.Select(Function(p) p.YValues(0)).ToArray()
     End Function
 
+    ''' <summary>The main window with the pictures and toolbars it loads when it starts.</summary>
+    Private Shared Function maintoc() As HeatGeneration.formtoc
+        Dim my = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
+        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc").GetValue(forms)
+        main.loadpicturefilesfromresources()
+        main.InitializeMyToolBar()
+        Return main
+    End Function
+
     ''' <summary>A new analysis of the member type and shape choice, two July days at a Houston station.</summary>
     Private Shared Sub newanalysis(ByVal membertype As String, ByVal choice As Integer)
-        ' The shape pictures are loaded as the main window does when it starts.
-        If general.boxbeam Is Nothing Then toc.loadpicturefilesfromresources()
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
         weather()

@@ -12,7 +12,9 @@ Public Class FilesTests
     Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "FilesTests")).FullName
 
     Shared Sub New()
-        ' The shape pictures the start-up of the main window loads.
+        ' What the main window's start-up sets up for New and Open: the workflow toolbars and the
+        ' shape pictures.
+        toc.initializeuserinputs()
         toc.loadpicturefilesfromresources()
     End Sub
 
@@ -22,25 +24,31 @@ Public Class FilesTests
         Return path
     End Function
 
-    ''' <summary>Runs a formtoc menu handler whose file dialog (open1 or save1) is answered with path.</summary>
-    Private Shared Sub menu(ByVal handler As String, ByVal dialog As String, ByVal path As String)
-        CType(GetType(HeatGeneration.formtoc).GetField(dialog, flags).GetValue(toc), FileDialog).FileName = path
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    answer.Stop()
-                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                        press(f)
-                                    Next
-                                End Sub
-        answer.Start()
-        GetType(HeatGeneration.formtoc).GetMethod(handler, flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
+    ''' <summary>Presses the button with this text on the next modal window that opens.</summary>
+    Private Shared Sub answer(ByVal text As String)
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       timer.Stop()
+                                       press(f, text)
+                                   Next
+                               End Sub
+        timer.Start()
     End Sub
 
-    Private Shared Sub press(ByVal parent As Control)
+    Private Shared Sub press(ByVal parent As Control, ByVal text As String)
         For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso (c.Text.Replace("&", "") = "Open" Or c.Text.Replace("&", "") = "Save") Then CType(c, Button).PerformClick() : Return
-            press(c)
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then CType(c, Button).PerformClick() : Return
+            press(c, text)
         Next
+    End Sub
+
+    ''' <summary>Runs a formtoc menu handler whose file dialog (open1 or save1) is answered with path.</summary>
+    Private Shared Sub menu(ByVal handler As String, ByVal dialog As String, ByVal path As String)
+        Dim filedialog = CType(GetType(HeatGeneration.formtoc).GetField(dialog, flags).GetValue(toc), FileDialog)
+        filedialog.FileName = path
+        answer(If(TypeOf filedialog Is SaveFileDialog, "Save", "Open"))
+        GetType(HeatGeneration.formtoc).GetMethod(handler, flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
     End Sub
 
     ''' <summary>File > New, bridge deck, OK, from the built-in defaults.</summary>
@@ -57,7 +65,7 @@ Public Class FilesTests
         newanalysis()
         Dim mix = HeatGeneration.formtoc.frmprecastpanelmixproportions
         general.cboreliability.Text = "95%"
-        HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent = 611
+        HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked = True
         mix.chkdci.Checked = True
         HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value = 3.5D
         HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 36
@@ -68,15 +76,15 @@ Public Class FilesTests
         Assert.Equal("This is a ConcreteWorks File Version 2.2.1", IO.File.ReadLines(first).First())
 
         general.cboreliability.Text = "50%"
-        HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent = 100
+        HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked = False
         mix.chkdci.Checked = False
         HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value = 6
-        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 10
+        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 30
         HeatGeneration.formtoc.frmtempinputs.iceamount = 0
         HeatGeneration.formtoc.frmcorrosioninputs.radnobarrier.Checked = True
         menu("mnuopen_Click", "open1", first)
         Assert.Equal("95%", general.cboreliability.Text)
-        Assert.Equal(611.0, HeatGeneration.formtoc.frmmixtureproportioninputs.cementcontent)
+        Assert.True(HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked)
         Assert.True(mix.chkdci.Checked)
         Assert.Equal(3.5D, HeatGeneration.formtoc.frmprecastpanelaci211.nudslump.Value)
         Assert.Equal(36D, HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value)
@@ -93,8 +101,8 @@ Public Class FilesTests
     Public Sub OlderHeaderIsReadByItsOwnVersion()
         newanalysis()
         Dim construction = HeatGeneration.formtoc.frmconstructioninputs
-        construction.cboformcolor.Text = "Green"
-        construction.cboformtype.Text = "Plywood"
+        construction.cboformtype.Text = "Steel"
+        construction.cboformcolor.Text = "Yellow"
         construction.nudrvalue.Value = 0.5D
         construction.cbocuremethodcolor.Text = "Yellow"
         Dim saved = tempfile("saved.dat"), older = tempfile("older.dat")
@@ -104,7 +112,7 @@ Public Class FilesTests
         ' and no sealed-slab age.
         Dim lines = IO.File.ReadAllLines(saved).ToList()
         lines(0) = "This is a ConcreteWorks File Version 2.2.0"
-        Dim c = Enumerable.Range(0, lines.Count - 1).First(Function(i) lines(i) = "Green" And lines(i + 1) = "Plywood")
+        Dim c = Enumerable.Range(0, lines.Count - 1).First(Function(i) lines(i) = "Yellow" And lines(i + 1) = "Steel")
         lines(c + 3) = "6"
         lines.RemoveAt(c + 25)
         lines.RemoveAt(c + 4)
@@ -122,7 +130,7 @@ Public Class FilesTests
     Public Sub ChangedDefaultsAreWrittenAndReadBackAndResetRestoresThem()
         Dim startup = general.appstartuppath
         general.appstartuppath = folder
-        IO.Directory.CreateDirectory(IO.Path.Combine(general.appstartuppath, "Weather Files"))
+        IO.Directory.CreateDirectory(general.appstartuppath & "\Weather Files")
         general.resetdefaults()
         Dim defaults As New HeatGeneration.formDefaultValues
         defaults.Show()
@@ -150,7 +158,7 @@ Public Class FilesTests
         Assert.Equal(82D, again.nudplacementtemp.Value)
         Assert.Equal("True", again.cbolrwr.Text)
         again.cmdresetdefaults.PerformClick()
-        Assert.Equal(564D, again.nudcement.Value)
+        Assert.Equal(75D, again.nudplacementtemp.Value)
         Assert.Equal("False", again.cbolrwr.Text)
         again.Close()
         general.appstartuppath = startup

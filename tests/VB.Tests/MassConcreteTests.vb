@@ -1,33 +1,49 @@
 ''' <summary>
 ''' The mass-concrete members (rectangular column, footing on soil, rectangular and T-shaped bent
 ''' caps, circular column) analysed from the input check as a user starts them, and the 2-D
-''' chloride model behind the footing and the T-shaped cap. The forms are the program's shared
-''' instances.
+''' chloride model behind the footing and the caps. The forms are the program's shared instances.
 ''' </summary>
 Public Class MassConcreteTests
     Private Shared ReadOnly toc As New HeatGeneration.formtoc
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
-    Private Shared ReadOnly corrosion As HeatGeneration.formcorrosioninputs = HeatGeneration.formtoc.frmcorrosioninputs
-
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
 
-    ' The controls are Friend members of the program, so they are found by name.
+    ' Controls and result arrays are Friend or Private members of the program, so they are found by name.
     Private Shared Function control(ByVal form As Object, ByVal name As String) As Object
         Return form.GetType().GetProperty(name, members).GetValue(form)
     End Function
 
-    ''' <summary>A new mass-concrete analysis of shape choice, two days at a Houston station.</summary>
-    Private Shared Sub newanalysis(ByVal choice As Integer, Optional ByVal stresses As Boolean = False)
+    Private Shared Function field(Of V)(ByVal form As Object, ByVal name As String) As V
+        Return CType(form.GetType().GetField(name, members).GetValue(form), V)
+    End Function
+
+    Private Shared Function series(ByVal chart As Object, ByVal index As Integer) As Double()
+        Dim points = chart.Series(index).Points
+        Return Enumerable.Range(0, points.Count).Select(Function(p) CDbl(points(p).YValues(0))).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' A new mass-concrete analysis of shape choice, as the member-type OK loads it: two days from
+    ''' July 1st at a Houston station, placed at 75 °F, strength by equivalent age.
+    ''' </summary>
+    Private Shared Sub newanalysis(ByVal choice As Integer, ByVal stresses As Boolean)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
+        ' The seal-slab age limit follows the duration, so the default duration is put back first.
+        control(general, "nudtempduration").Value = 4
         toc.loadpicturefilesfromresources()
-        HeatGeneration.formtoc.frmmembertype.Show()
-        control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
-        CType(control(HeatGeneration.formtoc.frmmembertype, "cmdok"), Button).PerformClick()
+        Dim membertype = HeatGeneration.formtoc.frmmembertype
+        membertype.hideallnotincommon()
+        membertype.setupmassconcretedisplay()
+        membertype.membertypeid = 1
+        membertype.GetType().GetMethod("newfile", members).Invoke(membertype, Nothing)
         HeatGeneration.formtoc.frmshape.optshape(choice)
         control(general, "cboprojectlocation").Text = "TX, Houston"
         control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)
         control(general, "nudtempduration").Value = 2
+        control(HeatGeneration.formtoc.frmconstructioninputs, "radmanualplacement").Checked = True
+        control(HeatGeneration.formtoc.frmconstructioninputs, "txtplacementtemp").Text = If(general.unittype = 1, "75", "24")
+        control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
         control(HeatGeneration.formtoc.frmmechanicalproperties, "chkcalculatethermalstresses").Checked = stresses
         HeatGeneration.formtoc.frmenvironment.calcweather()
     End Sub
@@ -35,109 +51,116 @@ Public Class MassConcreteTests
     ''' <summary>Starts the calculation from the input check and waits for the result form.</summary>
     Private Shared Function analyse(Of F As Form)(ByVal results As F) As F
         HeatGeneration.formtoc.frminputcheck.Show()
-        control(HeatGeneration.formtoc.frminputcheck, "cmdnext").PerformClick()
+        CType(control(HeatGeneration.formtoc.frminputcheck, "cmdnext"), Button).PerformClick()
         Dim label As Label = control(results, "lblcalculating")
         Dim watch = Diagnostics.Stopwatch.StartNew()
         Do
             Application.DoEvents()
             Threading.Thread.Sleep(20)
-        Loop Until (Not label.Visible And Not HeatGeneration.formtoc.frminputcheck.Visible) Or watch.Elapsed.TotalMinutes > 10
+        Loop Until Not label.Visible Or watch.Elapsed.TotalMinutes > 5
         Assert.False(label.Visible, "the analysis did not finish")
         Return results
     End Function
 
-    Private Shared Function field(Of V)(ByVal form As Object, ByVal name As String) As V
-        Return CType(form.GetType().GetField(name, members).GetValue(form), V)
-    End Function
-
-    Private Shared Function series(ByVal chart As System.Windows.Forms.DataVisualization.Charting.Chart, ByVal index As Integer) As Double()
-        Return chart.Series(index).Points.Select(Function(p) p.YValues(0)).ToArray()
-    End Function
-
     ''' <summary>
-    ''' What every member shows: the core heats above the placement temperature and cools towards
-    ''' the air, maturity and strength grow, the exported table holds the charted temperatures,
-    ''' and a core point reads hotter than an edge point at the peak.
+    ''' What every member shows: the core heats above the placement temperature, maturity and
+    ''' strength grow, the chloride at the steel only rises, the exported table holds the charted
+    ''' temperatures, and a thermocouple in the core reads hotter than one at the face.
     ''' </summary>
-    Private Shared Sub checkresults(ByVal results As Object, ByVal temperaturechart As String)
+    Private Shared Sub checkresults(ByVal results As Object, ByVal temperaturechart As String, ByVal core As Point, ByVal edge As Point)
         Dim placement = HeatGeneration.formtoc.frmconstructioninputs.placementtemp
         Dim maxima = series(control(results, temperaturechart), 0)
-        Assert.True(maxima.Max() > placement + 3, "no heat of hydration")
+        Assert.True(maxima.Max() > placement + 5, "no heat of hydration")
         Assert.True(results.maxdiff > 0)
 
         Dim maturity = series(control(results, "Chtmature"), 0)
         Assert.True(maturity.Zip(maturity.Skip(1), Function(a, b) b >= a).All(Function(t) t))
         Dim strength = series(control(results, "Chtfc"), 0)
         Assert.True(strength.Last() > strength(strength.Length \ 4))
+        Assert.True(series(control(results, "Chtfc"), 1).Last() <= strength.Last())
 
-        Dim steel As Double() = field(Of Double())(results, "steelCl")
+        Dim steel = field(Of Double())(results, "steelCl")
         Assert.True(steel.Zip(steel.Skip(1), Function(a, b) b >= a - 0.000001).All(Function(t) t))
-        Assert.True(control(results, "Listresults").Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = "Time to steel Corrosion"))
+        Dim rows = CType(control(results, "Listresults"), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+        Assert.Contains("Time to steel Corrosion", rows)
 
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "masscon_export.txt")
         results.exportrectcoltext(file)
         Dim lines = IO.File.ReadAllLines(file)
-        Assert.Equal(CInt(results.totaltime * 24 * 12) + 2, lines.Length)
+        Assert.Equal(2 * 24 * 12 + 2, lines.Length)
         Dim peak = lines.Skip(2).Select(Function(l) l.Split(" "c)).Max(Function(v) v.Skip(1).Take(v.Length - 3).Max(Function(t) Val(t)))
         If general.unittype = 1 Then peak = peak * 1.8 + 32
         Assert.Equal(maxima.Max(), peak, 0)
+
+        control(results, "PointSelectionControl1").reloadanalysis(core, edge)
+        Assert.True(field(Of Double())(results, "coreTemps").Max() > field(Of Double())(results, "edgeTemps").Max() + 1)
     End Sub
 
     <Fact>
     Public Sub RectangularColumnHeatsItsCoreAndGivesCrackingRisk()
         newanalysis(1, True)
         Dim col = analyse(HeatGeneration.formtoc.frmrectcolfinite)
-        checkresults(col, "Chtmaxmin")
-        ' The centre node (row 1, column N) is the hottest at the peak; the face (M - 1, 2) cooler.
-        Dim T As Double(,,) = col.T
+        checkresults(col, "Chtmaxmin", New Point(285, 180), New Point(160, 180))
+        ' The centre node (row 1, column N) is hotter at the peak than the corner at the faces.
+        Dim T = field(Of Double(,,))(col, "T")
         Dim peak = Enumerable.Range(1, T.GetUpperBound(2)).OrderBy(Function(k) -T(1, col.N, k)).First()
-        Assert.True(T(1, col.N, peak) > T(col.M - 1, 2, peak) + 1)
-        ' Thermocouples at the centre and at a face give the same difference sign.
-        Dim core = field(Of Double())(col, "coreTemps"), edge = field(Of Double())(col, "edgeTemps")
-        Assert.True(core(peak) >= edge(peak))
-        Dim risk = field(Of Double())(col, "crackingrisk")
-        Assert.True(risk.Any(Function(r) r <> 0), "no stresses")
-        Assert.Equal(series(control(col, "Chtcrack"), 1).Length, series(control(col, "Chtcrack"), 0).Length)
+        Assert.True(T(1, col.N, peak) > T(col.M - 1, 2, peak) + 5)
+        Assert.True(field(Of Double())(col, "crackingrisk").Max() > 0, "no stresses")
+        Assert.Contains(CType(control(col, "Listresults"), ListView).Items.Cast(Of ListViewItem)(), Function(i) i.Text = "Cracking Probability Index")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "masscon_stress.txt")
+        col.exportrectcolstressexcel(file)
+        Assert.Contains(IO.File.ReadAllLines(file).Skip(2), Function(l) l.Split(ControlChars.Tab).Skip(1).Any(Function(v) Val(v) <> 0))
     End Sub
 
     <Theory>
-    <InlineData(2)>
-    <InlineData(3)>
-    Public Sub FootingOnSoilHeatsAndShowsAllResults(ByVal choice As Integer)
-        newanalysis(choice)
+    <InlineData(2, True)>
+    <InlineData(3, False)>
+    Public Sub FootingOnSoilHeatsAndShowsAllResults(ByVal choice As Integer, ByVal stresses As Boolean)
+        newanalysis(choice, stresses)
         control(If(choice = 2, CObj(HeatGeneration.formtoc.frmrectangularfooting), HeatGeneration.formtoc.frmpartiallysubmerged), "chksoil").Checked = True
         Dim footing = analyse(HeatGeneration.formtoc.frmrectfootsoilfinite)
-        checkresults(footing, "Chttemp")
+        checkresults(footing, "Chttemp", New Point(274, 197), New Point(155, 140))
+        ' Without the stress analysis there is no cracking risk to show.
+        Assert.Equal(stresses, CType(control(footing, "Chtcrack"), Control).Visible)
     End Sub
 
     <Fact>
     Public Sub RectangularBentCapHeatsAndGivesCrackingRisk()
         newanalysis(4, True)
         Dim cap = analyse(HeatGeneration.formtoc.frmrectcapfinite)
-        checkresults(cap, "Chtmaxmin")
-        Assert.True(field(Of Double())(cap, "crackingrisk").Any(Function(r) r <> 0), "no stresses")
+        checkresults(cap, "Chtmaxmin", New Point(285, 180), New Point(160, 180))
+        Assert.True(field(Of Double())(cap, "crackingrisk").Max() > 0, "no stresses")
+        Assert.True(CType(control(cap, "cmdanimate"), Button).Enabled)
     End Sub
 
     <Fact>
     Public Sub TShapedCapHeatsAndShowsAllResults()
-        newanalysis(5)
-        checkresults(analyse(HeatGeneration.formtoc.frmtshapedfinite), "Chttemp")
+        newanalysis(5, False)
+        checkresults(analyse(HeatGeneration.formtoc.frmtshapedfinite), "Chttemp", New Point(275, 260), New Point(160, 250))
     End Sub
 
     <Fact>
-    Public Sub CircularColumnHeatsItsCore()
-        newanalysis(6)
+    Public Sub CircularColumnHeatsItsCoreAndAgesByItsTemperature()
+        newanalysis(6, False)
         Dim circ = analyse(HeatGeneration.formtoc.frmcircularfinite)
         Dim maxima = series(control(circ, "Chtmaxmin"), 0)
-        Assert.True(maxima.Max() > HeatGeneration.formtoc.frmconstructioninputs.placementtemp + 3)
-        Assert.True(series(control(circ, "Chtmature"), 0).Last() > 0)
-        Assert.True(control(circ, "Chtsteel").Series(0).Points.Count > 1)
+        Assert.True(maxima.Max() > HeatGeneration.formtoc.frmconstructioninputs.placementtemp + 5)
+        ' Equivalent age after 48 h lies between 48 h at the reference temperature and 48 h at the
+        ' hottest temperature reached.
+        Dim mech = HeatGeneration.formtoc.frmmechanicalproperties
+        Dim hottest = If(general.unittype = 1, (maxima.Max() - 32) / 1.8, maxima.Max()) + 273.15
+        Dim Q = mech.equivageQ / If(general.unittype = 1, 1.8, 1), Tr = mech.equivageTr / If(general.unittype = 1, 1.8, 1)
+        Dim age = series(control(circ, "Chtmature"), 0).Last()
+        Assert.InRange(age, 40, 48 * Math.Exp(Math.Abs(Q) * (1 / Tr - 1 / hottest)))
+        Assert.True(CType(control(circ, "Chtsteel"), Object).Series(0).Points.Count > 1)
+        control(circ, "PointSelectionControl1").reloadanalysis(New Point(303, 211), New Point(205, 211))
+        Assert.True(field(Of Double())(circ, "coreTemps").Max() > field(Of Double())(circ, "edgeTemps").Max() + 1)
     End Sub
 
     ''' <summary>Chloride into a 200 mm corner at a constant temperature, surface at 5 from day 28.</summary>
-    Private Shared Function chloride(ByVal temperature As Double, ByVal years As Double) As HeatGeneration.diffusion2D
-        control(corrosion, "cboexposureclass").Text = "Splash Zone"
-        control(corrosion, "nudmaxCs").Value = 5
+    Private Shared Function chloride(ByVal temperature As Double, ByVal years As Integer) As HeatGeneration.diffusion2D
+        control(HeatGeneration.formtoc.frmcorrosioninputs, "cboexposureclass").Text = "Splash Zone"
+        control(HeatGeneration.formtoc.frmcorrosioninputs, "nudmaxCs").Value = 5
         control(general, "nudlifecycletime").Value = years
         Dim Tconc(,) As Double = {{0, 182, 365}, {temperature, temperature, temperature}}
         Dim d As New HeatGeneration.diffusion2D
@@ -156,10 +179,9 @@ Public Class MassConcreteTests
             Next
         Next
         Assert.Equal(5.0, d.Conc(last, 0, 20))
-        Assert.True(d.Conc(last, 2, 2) > d.Conc(last, 2, 10))
-        Assert.True(d.Conc(last, 2, 10) > d.Conc(last, 10, 10))
-        Assert.True(d.Conc(last, 10, 10) > d.Conc(last, 30, 30))
-        ' Later years hold more chloride at depth.
+        ' The corner is reached from both faces, so it holds more than the same depth from one face.
+        Assert.True(d.Conc(last, 2, 2) > d.Conc(last, 2, 40))
+        Assert.True(d.Conc(last, 2, 40) > d.Conc(last, 10, 40))
         Assert.True(d.Conc(last, 10, 10) > d.Conc(last \ 2, 10, 10))
         d.calcmaxchloride(d.Conc)
         Assert.Equal(5.0, d.maxcl)
@@ -168,20 +190,19 @@ Public Class MassConcreteTests
     <Fact>
     Public Sub CorrosionStartsSoonerAtSmallerCoverAndInWarmerConcrete()
         Dim cool = chloride(10, 10), warm = chloride(35, 10)
-        Dim times = Function(d As HeatGeneration.diffusion2D, cover As Integer)
-                        d.concatsteel(d.Conc, cover, 5, d.depthnodex, d.depthnodey, 1.0)
-                        Return d.timetocorrosioninitiation
-                    End Function
-        Assert.True(times(cool, 25) < times(cool, 50))
-        Assert.True(times(warm, 50) < times(cool, 50))
-        ' A bar between nodes reads between them.
+        Dim initiation = Function(d As HeatGeneration.diffusion2D, cover As Integer)
+                             d.concatsteel(d.Conc, cover, 5, d.depthnodex, d.depthnodey, 1.0)
+                             Return d.timetocorrosioninitiation
+                         End Function
+        Assert.True(initiation(cool, 25) < initiation(cool, 50))
+        Assert.True(initiation(warm, 50) < initiation(cool, 50))
+        ' A bar between two nodes reads between them.
         Dim final = Function(cover As Integer)
                         cool.concatsteel(cool.Conc, cover, 5, cool.depthnodex, cool.depthnodey, 1.0)
                         Return cool.steelCl(100)
                     End Function
         Assert.InRange(final(52), final(55), final(50))
         ' A threshold never reached leaves the steel sound beyond the life cycle.
-        cool.concatsteel(cool.Conc, 150, 5, cool.depthnodex, cool.depthnodey, 4.0)
-        Assert.True(cool.timetocorrosioninitiation > control(general, "nudlifecycletime").Value)
+        Assert.True(initiation(cool, 150) > 10)
     End Sub
 End Class

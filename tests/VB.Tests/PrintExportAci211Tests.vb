@@ -129,7 +129,7 @@ Public Class PrintExportAci211Tests
     <Fact>
     Public Sub SiteManagerExportWritesEverySectionToTheChosenFile()
         ' The main window's start-up, then a new mass concrete analysis with the default inputs.
-        Dim toc As New HeatGeneration.formtoc
+        Dim toc = HeatGeneration.My.MyProject.Forms.formtoc
         HeatGeneration.formtoc.frmGeneral.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         toc.initializeuserinputs()
         toc.loadpicturefilesfromresources()
@@ -154,7 +154,7 @@ Public Class PrintExportAci211Tests
     Public Sub PdfExportWritesTheReportPages()
         ' Page settings, as for printing, need an installed printer.
         If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then Return
-        Dim toc As New HeatGeneration.formtoc
+        Dim toc = HeatGeneration.My.MyProject.Forms.formtoc
         Dim header As New Bitmap(500, 75)
         Dim headerstream As New IO.MemoryStream
         header.Save(headerstream, Drawing.Imaging.ImageFormat.Png)

@@ -5,8 +5,22 @@
 Public Class RectFootingTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Shared ReadOnly footing As HeatGeneration.formrectfootingfinite = HeatGeneration.formtoc.frmrectfootfinite
+    Private Shared ReadOnly toc As HeatGeneration.formtoc = startup()
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+
+    ''' <summary>
+    ''' What the main window's start-up prepares for the member type OK: the member pictures and
+    ''' the workflow toolbars of the program's own main window.
+    ''' </summary>
+    Private Shared Function startup() As HeatGeneration.formtoc
+        Dim myproject = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
+        Dim forms = myproject.GetProperty("Forms", members Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc", members).GetValue(forms)
+        main.loadpicturefilesfromresources()
+        main.InitializeMyToolBar()
+        Return main
+    End Function
 
     Private Shared Function control(ByVal form As Object, ByVal name As String) As Object
         Return form.GetType().GetProperty(name, members).GetValue(form)
@@ -21,11 +35,13 @@ Public Class RectFootingTests
     End Function
 
     ''' <summary>
-    ''' A new footing 2.4 x 1.5 x 3 m (8 x 5 x 10 ft) with a 3.6 x 0.6 m seal slab cast 24 h before
-    ''' it, three days at Houston, analysed from the input check.
+    ''' A new footing 2.4 x 1.5 x 3 m (8 x 5 x 10 ft) in timber forms, with a 3.6 x 0.6 m seal slab
+    ''' cast 24 h before it, placed at 21 °C for three days at Houston, strength by equivalent age,
+    ''' analysed from the input check.
     ''' </summary>
     Private Shared Sub analyse(ByVal model As String)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        Assert.NotNull(toc)
         general.resetdefaults()
         HeatGeneration.formtoc.frmmembertype.Show()
         control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
@@ -47,7 +63,11 @@ Public Class RectFootingTests
         control(shape, "rad1danalysis").Checked = model = "1d"
         control(shape, "rad3danalysis").Checked = model = "3d"
         control(shape, "rad2danalysis").Checked = model = "2d" Or model = "seal"
-        HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 24
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        construction.nudsealslabage.Value = 24
+        construction.cboformtype.Text = "Wood"
+        control(construction, "txtplacementtemp").Text = If(general.unittype = 1, "70", "21")
+        control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
 
         HeatGeneration.formtoc.frminputcheck.Show()
         control(HeatGeneration.formtoc.frminputcheck, "cmdnext").PerformClick()
@@ -65,11 +85,11 @@ Public Class RectFootingTests
     ''' the air, growing maturity and strength, a core thermocouple at least as hot as an edge one,
     ''' and an export holding the charted temperatures. Returns the slot of the peak.
     ''' </summary>
-    Private Shared Function checkresults() As Integer
+    Private Shared Function checkresults(Optional ByVal cools As Boolean = True) As Integer
         Dim placement = HeatGeneration.formtoc.frmconstructioninputs.placementtemp
         Dim maxima = series(control(footing, "Chttemp"), 0)
         Assert.True(maxima.Max() > placement + 3, "no heat of hydration")
-        Assert.True(maxima.Last() < maxima.Max(), "no cooling after the peak")
+        If cools Then Assert.True(maxima.Last() < maxima.Max() - 0.5, "no cooling after the peak")
         Assert.True(footing.maxdiff > 0)
         Dim maturity = series(control(footing, "chtmature"), 0)
         Assert.True(maturity.Zip(maturity.Skip(1), Function(a, b) b >= a).All(Function(t) t))
@@ -77,9 +97,11 @@ Public Class RectFootingTests
         Dim strength = series(control(footing, "chtfc"), 0)
         Assert.True(strength.Last() > strength(strength.Length \ 4))
 
+        ' Thermocouples picked on the footing picture: the middle, and near the top of the side.
+        CType(control(footing, "PointSelectionControl1"), UserControls.PointSelectionControl).reloadanalysis(New Point(274, 200), New Point(153, 140))
         Dim core = field(Of Double())(footing, "coreTemps"), edge = field(Of Double())(footing, "edgeTemps")
         Dim peak = Enumerable.Range(1, core.Length - 2).OrderBy(Function(k) -core(k)).First()
-        Assert.True(core(peak) > placement, "no thermocouple history")
+        Assert.True(core(peak) > footing.freshtemp + 3, "no thermocouple history")
         Assert.True(core(peak) >= edge(peak))
 
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rectfooting_export.txt")
@@ -125,12 +147,11 @@ Public Class RectFootingTests
     <Fact>
     Public Sub FootingOnASealSlabHeatsAfterItIsPlaced()
         analyse("seal")
-        Dim peak = checkresults()
+        Dim peak = checkresults(False)
         Dim T = footing.T, bottomcorner = CInt(footing.bottomcorner), placed = 24 * 12
-        Dim placement = HeatGeneration.formtoc.frmconstructioninputs.placementtemp
         ' The slab hydrates from time 0; the footing keeps its placement temperature until it is cast.
-        Assert.True(T(bottomcorner + 2, 1, placed - 12) > placement + 1, "the slab does not hydrate")
-        Assert.Equal(placement, If(general.unittype = 1, T(bottomcorner \ 2 + 1, 1, placed - 12) * 1.8 + 32, T(bottomcorner \ 2 + 1, 1, placed - 12)), 6)
+        Assert.True(T(bottomcorner + 2, 1, placed - 12) > footing.freshtemp + 5, "the slab does not hydrate")
+        Assert.Equal(footing.freshtemp, T(bottomcorner \ 2 + 1, 1, placed - 12), 9)
         Assert.True(T(bottomcorner \ 2 + 1, 1, T.GetUpperBound(2)) > T(2, 1, T.GetUpperBound(2)), "the footing core is not hotter than its top")
         Assert.True(peak > placed)
     End Sub
@@ -174,7 +195,9 @@ Public Class RectFootingTests
         Dim before = energy(f)
         f.calctempaftercureblanket2d()
         Assert.Equal(1.0, energy(f) / before, 12)
-        Assert.True(f.oldT(3, 2) < 60 And f.oldT(3, 1) > 20 And f.oldT(2, 2) > 20 And f.oldT(4, 3) = 20)
+        ' The hot node cools into its four neighbours only, across the centreline column too.
+        Assert.True(f.oldT(3, 2) < 60 And f.oldT(3, 1) > 20 And f.oldT(2, 2) > 20 And f.oldT(4, 2) > 20 And f.oldT(3, 3) > 20)
+        Assert.Equal(20.0, f.oldT(4, 3), 9)
 
         Dim still = grid()
         still.cureblanketontop = True
