@@ -289,7 +289,7 @@ Public Class diffusion1D
         weightfactor = (cover - nodedepth(nodebefore)) / (nodedepth(nodeafter) - nodedepth(nodebefore))
 
         ReDim steelCl(maxtimesteps)
-        For i = 0 To maxtimesteps - 1
+        For i = 0 To maxtimesteps
             ' Stored row i maps to steelCl(i).
             steelCl(i) = Clprofile(i, nodebefore) - (Clprofile(i, nodebefore) - Clprofile(i, nodeafter)) * weightfactor
         Next

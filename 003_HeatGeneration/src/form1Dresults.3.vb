@@ -322,7 +322,7 @@ Partial Public Class form1Dresults
         ' silica / Wc is Double division, so Wc of 0 gives Infinity or NaN rather than an
         ' exception.
         c = post.listPlasticShrinkagePotential(Listresults, c, maxEvaporation, silica / Wc, underlinebold)
-        c = post.listtemps(Listresults, c, maxdiff, maximum, cement, Wc, False, maxtemp)
+        c = post.listtemps(Listresults, c, maxdiff, maximum, cement, Wc, False, Gradient)
         passedasr = post.passasrspec(cement, flyf, flyc, slag, silica, ultrafine)
         specused = post.specname
         c = post.listasr(Listresults, c, cement, flyf, flyc, slag, silica, ultrafine)

@@ -130,7 +130,7 @@ Partial Public Class form1Dresults
         chart.Titles.Clear()
         chart.Series.Add("Chloride at " & mat).ChartType = DataVisualization.Charting.SeriesChartType.Line
         chart.Series.Add("Corrosion Threshold").ChartType = DataVisualization.Charting.SeriesChartType.Line
-        For i = 0 To conctimesteps - 1
+        For i = 0 To conctimesteps
             chart.Series(0).Points.AddXY(i / numtimestepsperyear1D, steel(i))
             chart.Series(1).Points.AddXY(i / numtimestepsperyear1D, threshold)
         Next

@@ -259,6 +259,7 @@ Partial Public Class formprecasttypeIV
         Me.chttemp.Size = New System.Drawing.Size(890, 456)
         Me.chttemp.TabIndex = 0
         Me.chttemp.Text = "Chart1"
+        Me.chttemp.Titles.Add(New System.Windows.Forms.DataVisualization.Charting.Title())
         '
         'chtmature
         '

@@ -72,7 +72,7 @@ Partial Public Class formprecasttypeIV
                 Next vert
                 .Series(0).Points.AddXY(time / 4, hotmat)
                 .Series(1).Points.AddXY(time / 4, coldmat)
-                .Series(0).Points.AddXY(time / 4, hotmat - coldmat)
+                .Series(2).Points.AddXY(time / 4, hotmat - coldmat)
                 If hotmat > maxmaturity Then maxmaturity = hotmat
                 ' The sentinels are reset after every step, so each plotted point is that step's
                 ' own extreme. maxmaturity alone carries the running peak across steps.

@@ -7,6 +7,13 @@ Public Class MassConcreteTests
     Private Shared ReadOnly toc As New HeatGeneration.formtoc
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+    ' Exceptions the UI thread reports while the tests pump its messages (Mono ends the
+    ' application on one no handler takes, as no message loop runs here).
+    Private Shared ReadOnly uierrors As New List(Of Exception)
+
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(sender, e) uierrors.Add(e.Exception)
+    End Sub
 
     ' Controls and result arrays are Friend or Private members of the program, so they are found by name.
     Private Shared Function control(ByVal form As Object, ByVal name As String) As Object
@@ -50,6 +57,8 @@ Public Class MassConcreteTests
 
     ''' <summary>Starts the calculation from the input check and waits for the result form.</summary>
     Private Shared Function analyse(Of F As Form)(ByVal results As F) As F
+        ' The worker reports back through the context it starts in, which must be the window one.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         HeatGeneration.formtoc.frminputcheck.Show()
         CType(control(HeatGeneration.formtoc.frminputcheck, "cmdnext"), Button).PerformClick()
         Dim label As Label = control(results, "lblcalculating")
@@ -59,6 +68,8 @@ Public Class MassConcreteTests
             Threading.Thread.Sleep(20)
         Loop Until Not label.Visible Or watch.Elapsed.TotalMinutes > 5
         Assert.False(label.Visible, "the analysis did not finish")
+        ' Only Mono's double-buffer repaint failures (GDI+ InvalidParameter) are let through.
+        Assert.All(uierrors, Sub(x) Assert.Equal("System.Drawing", x.Source))
         Return results
     End Function
 
@@ -120,8 +131,9 @@ Public Class MassConcreteTests
         control(If(choice = 2, CObj(HeatGeneration.formtoc.frmrectangularfooting), HeatGeneration.formtoc.frmpartiallysubmerged), "chksoil").Checked = True
         Dim footing = analyse(HeatGeneration.formtoc.frmrectfootsoilfinite)
         checkresults(footing, "Chttemp", New Point(274, 197), New Point(155, 140))
-        ' Without the stress analysis there is no cracking risk to show.
-        Assert.Equal(stresses, CType(control(footing, "Chtcrack"), Control).Visible)
+        ' Without the stress analysis there is no cracking risk to list.
+        Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
+        Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
     End Sub
 
     <Fact>
