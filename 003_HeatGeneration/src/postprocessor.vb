@@ -92,7 +92,6 @@ Public Class postprocessor
                 Dim Iowa As New IowaSpecs
                 'add specification subitems
                 listresults.Items.Add("Iowa DOT temperature limits ", c)
-                c = c + 1
                 ' selectedtempdiff is only used by the Iowa check; the other specifications take
                 ' maxdiff instead.
                 Dim passiowatemplimit = Iowa.IowaTempLimits(formtoc.frmGeneral.iowatempdifflimits, selectedtempdiff)
@@ -107,14 +106,12 @@ Public Class postprocessor
                 If formtoc.frmGeneral.unittype = 0 Then
 
                     listresults.Items.Add("Max Temperature", c)
-                    c = c + 1
                     listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum))
                     listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                     c = c + 1
                 Else
                     'metric units
                     listresults.Items.Add("Max Temperature", c)
-                    c = c + 1
                     listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum * (9 / 5) + 32))
                     listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                     c = c + 1
@@ -135,7 +132,6 @@ Public Class postprocessor
         If formtoc.frmGeneral.unittype = 0 Then
             If listmaxtempdiff = True Then
                 listresults.Items.Add("Max Temperature Difference", c)
-                c = c + 1
                 listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maxdiff))
                 listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                 ' A temperature difference needs only the 9/5 factor because the 32 offset
@@ -147,7 +143,6 @@ Public Class postprocessor
                 c = c + 1
             End If
             listresults.Items.Add("Max Temperature", c)
-            c = c + 1
             listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum))
             listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
             c = c + 1
@@ -155,7 +150,6 @@ Public Class postprocessor
             'metric units
             If listmaxtempdiff = True Then
                 listresults.Items.Add("Max Temperature Difference", c)
-                c = c + 1
                 listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maxdiff * (9 / 5)))
                 listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                 If maxdiff * (9 / 5) > 35 Then
@@ -164,7 +158,6 @@ Public Class postprocessor
                 c = c + 1
             End If
             listresults.Items.Add("Max Temperature", c)
-            c = c + 1
             listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum * (9 / 5) + 32))
             listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
             c = c + 1
@@ -177,7 +170,6 @@ Public Class postprocessor
     Function listCO2emissions(listresults As Object, c As Integer) As Integer
         listresults.Items.Add("Original Concrete Materials CO2 emissions", c)
         Dim CO2originalCementitious As Double
-        c = c + 1
         CO2originalCementitious = formtoc.frmmaterialinputs.CO2Cementitious
         ' The value is rounded to whole units for display only; CO2originalCementitious keeps the
         ' unrounded figure.
@@ -192,7 +184,6 @@ Public Class postprocessor
         If formtoc.frmGeneral.unittype = 0 Then
             If listmaxtempdiff = True Then
                 listresults.Items.Add("Max Temperature Difference", c)
-                c = c + 1
                 listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maxdiff))
                 listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                 If maxdiff * (9 / 5) > 35 Then
@@ -200,7 +191,6 @@ Public Class postprocessor
                 c = c + 1
             End If
             listresults.Items.Add("Max Temperature", c)
-            c = c + 1
             listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum))
             listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
             c = c + 1
@@ -208,7 +198,6 @@ Public Class postprocessor
             'unittype = 1
             If listmaxtempdiff = True Then
                 listresults.Items.Add("Max Temperature Difference", c)
-                c = c + 1
                 listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maxdiff * (9 / 5)))
                 listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
                 If maxdiff * (9 / 5) > 35 Then
@@ -216,7 +205,6 @@ Public Class postprocessor
                 c = c + 1
             End If
             listresults.Items.Add("Max Temperature", c)
-            c = c + 1
             listresults.Items(c - 1).SubItems.Add(Decimal.Truncate(maximum * (9 / 5) + 32))
             listresults.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)
             c = c + 1

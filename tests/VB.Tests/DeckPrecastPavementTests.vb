@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The bridge deck, the Type IV girder, the box beam and the pavement analysed from the input check
-''' as a user starts them, and the deck's chloride service life. The forms are the program's shared
-''' instances.
+''' as a user starts them, and the deck's chloride service life through diffusion1D. The forms are
+''' the program's shared instances.
 ''' </summary>
 Public Class DeckPrecastPavementTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
@@ -10,6 +10,16 @@ Public Class DeckPrecastPavementTests
     Private Shared ReadOnly deck As HeatGeneration.form1Dresults = HeatGeneration.formtoc.frm1Dresults
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+
+    ''' <summary>The main window with the pictures and toolbars it loads when it starts.</summary>
+    Private Shared Function maintoc() As HeatGeneration.formtoc
+        Dim my = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
+        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc").GetValue(forms)
+        main.loadpicturefilesfromresources()
+        main.InitializeMyToolBar()
+        Return main
+    End Function
 
     ' The controls are Friend members of the program, so they are found by name.
     Private Shared Function control(ByVal form As Object, ByVal name As String) As Object
@@ -24,17 +34,10 @@ Public Class DeckPrecastPavementTests
         Return CType(chart, DataVisualization.Charting.Chart).Series(index).Points.Select(Function(p) p.YValues(0)).ToArray()
     End Function
 
-    ''' <summary>The main window with the pictures and toolbars it loads when it starts.</summary>
-    Private Shared Function maintoc() As HeatGeneration.formtoc
-        Dim my = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
-        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc").GetValue(forms)
-        main.loadpicturefilesfromresources()
-        main.InitializeMyToolBar()
-        Return main
-    End Function
-
-    ''' <summary>A new analysis of the member type and shape choice, two July days at a Houston station.</summary>
+    ''' <summary>
+    ''' A new analysis of the member type and shape choice: three December days at the Houston
+    ''' station, concrete placed at 70 °F, Nurse-Saul strength fc = 3500 log10(M) - 8000 psi.
+    ''' </summary>
     Private Shared Sub newanalysis(ByVal membertype As String, ByVal choice As Integer)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
@@ -44,12 +47,17 @@ Public Class DeckPrecastPavementTests
         control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(choice)
         weather()
+        general.specificationtouse = "basicspecs"
+        control(HeatGeneration.formtoc.frmconstructioninputs, "radmanualplacement").Checked = True
+        control(HeatGeneration.formtoc.frmconstructioninputs, "txtplacementtemp").Text = "70"
+        HeatGeneration.formtoc.frmmechanicalproperties.a = -8000
+        HeatGeneration.formtoc.frmmechanicalproperties.b = 3500
     End Sub
 
     Private Shared Sub weather()
         control(general, "cboprojectlocation").Text = "TX, Houston"
-        control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)
-        control(general, "nudtempduration").Value = 2
+        control(general, "MonthCalendar1").SelectionStart = New Date(2023, 12, 1)
+        control(general, "nudtempduration").Value = 3
         HeatGeneration.formtoc.frmenvironment.calcweather()
     End Sub
 
@@ -69,28 +77,77 @@ Public Class DeckPrecastPavementTests
 
     ''' <summary>Hydration heats the member above its placement temperature; maturity and strength grow.</summary>
     Private Shared Sub heatsandgains(ByVal results As Object, ByVal temperaturechart As String, ByVal maturitychart As String, ByVal strengthchart As String)
-        Assert.True(series(control(results, temperaturechart), 0).Max() > HeatGeneration.formtoc.frmconstructioninputs.placementtemp + 3, "no heat of hydration")
+        Assert.True(series(control(results, temperaturechart), 0).Max() > 73, "no heat of hydration")
         Dim maturity = series(control(results, maturitychart), 0)
         Assert.True(maturity.Zip(maturity.Skip(1), Function(a, b) b >= a).All(Function(t) t))
+        Assert.True(maturity.Last() > 0)
         Dim strength = series(control(results, strengthchart), 0)
         Assert.True(strength.Last() > strength(strength.Length \ 4))
     End Sub
 
+    Private Shared Function allcontrols(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(allcontrols(c)))
+    End Function
+
+    ''' <summary>Clicks an export button and answers its save dialog with path as a text file.</summary>
+    Private Shared Function export(ByVal button As Object, ByVal name As String) As String()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        IO.File.Delete(path)
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                        answer.Stop()
+                                        Dim boxes = allcontrols(dialog).OfType(Of ComboBox)().ToList()
+                                        Dim types = boxes.First(Function(b) b.Items.Cast(Of Object)().Any(Function(i) i.ToString().StartsWith("text files")))
+                                        types.SelectedIndex = 1
+                                        boxes.Last(Function(b) b IsNot types AndAlso b.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                                        allcontrols(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        CType(button, Button).PerformClick()
+        Return IO.File.ReadAllLines(path)
+    End Function
+
     <Fact>
     Public Sub DeckHeatsMoreWhenThickerAndShowsAllResults()
         newanalysis("radbridgedeck", 8)
-        control(HeatGeneration.formtoc.frmdeckdimensions, "nuddeckthickness").Value = 6
+        control(HeatGeneration.formtoc.frmdeckdimensions, "nuddeckthickness").Value = 5
         Dim thin = series(control(analyse(deck), "Chtmaxmin"), 0).Max()
         newanalysis("radbridgedeck", 8)
         control(HeatGeneration.formtoc.frmdeckdimensions, "nuddeckthickness").Value = 12
         analyse(deck)
         heatsandgains(deck, "Chtmaxmin", "Chtmature", "Chtfc")
-        Assert.True(series(control(deck, "Chtmaxmin"), 0).Max() > thin)
-        Assert.True(series(control(deck, "Chart1"), 0).Length > 0)
-        Assert.True(series(control(deck, "Chtsteel"), 0).Last() > 0)
+        Dim peak = series(control(deck, "Chtmaxmin"), 0).Max()
+        Assert.True(peak > thin + 2)
+        ' Stresses from the temperature changes, against the tensile strength.
+        Assert.True(field(Of Double())(deck, "crackingrisk").Any(Function(r) r > 0))
+        Assert.Equal(series(control(deck, "Chart1"), 1).Length, series(control(deck, "Chart1"), 0).Length)
         Dim items = control(deck, "Listresults").Items.Cast(Of ListViewItem)()
         Assert.Contains(items, Function(i) i.Text = "Time to Top steel Corrosion")
         Assert.Contains(items, Function(i) i.Text = "Time to Bottom Steel Corrosion")
+        ' Chloride reaches the top mat before the deeper bottom mat.
+        Dim top = series(control(deck, "Chtsteel"), 0), bottom = series(control(deck, "chtbottomsteel"), 0)
+        Assert.True(top.Last() > bottom.Last() And bottom.Last() > 0)
+
+        Dim temperatures = export(control(deck, "cmdexporttemperature"), "deck_temperatures.txt")
+        Assert.Equal(2 + 3 * 288, temperatures.Length)
+        Assert.Equal(peak, temperatures.Skip(2).Max(Function(l) l.Split(vbTab(0)).Skip(1).Take(l.Split(vbTab(0)).Length - 3).Max(Function(v) Val(v))), 1)
+        Dim chloride = export(control(deck, "cmdexport"), "deck_chloride.txt")
+        Assert.Equal(top.Last(), Val(chloride.Last().Split(vbTab(0))(1)), 6)
+    End Sub
+
+    <Fact>
+    Public Sub PrecastPanelStaysCoolerThanTheToppingCastOnIt()
+        newanalysis("radbridgedeck", 7)
+        analyse(deck)
+        Dim T As Double(,) = field(Of Double(,))(deck, "T")
+        Dim castbottom = field(Of Integer)(deck, "castbottom"), bottom = field(Of Integer)(deck, "deckbottomnode")
+        Assert.InRange(castbottom, 3, bottom - 2)
+        Dim peak = Enumerable.Range(1, T.GetUpperBound(1)).OrderBy(Function(k) -T(castbottom \ 2 + 1, k)).First()
+        Assert.True(T(castbottom \ 2 + 1, peak) > T(bottom, peak) + 1)
+        ' The panel is hardened and gains no maturity; the topping does.
+        Assert.Equal(0.0, field(Of Double(,))(deck, "maturity")(bottom, T.GetUpperBound(1)))
     End Sub
 
     <Fact>
@@ -112,5 +169,45 @@ Public Class DeckPrecastPavementTests
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
         Dim evaporation = control(pavement, "Listresults").Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
+    End Sub
+
+    ''' <summary>Chloride into a 200 mm deck over 20 years at a constant 20 °C, surface at most maxCs.</summary>
+    Private Shared Function chloride(ByVal maxCs As Decimal, ByVal exposure As String) As HeatGeneration.diffusion1D
+        control(HeatGeneration.formtoc.frmcorrosioninputs, "cboexposureclass").Text = exposure
+        control(HeatGeneration.formtoc.frmcorrosioninputs, "nudmaxCs").Value = maxCs
+        control(HeatGeneration.formtoc.frmcorrosioninputs, "nudbuildupconstant").Value = 0.5D
+        control(general, "nudlifecycletime").Value = 20
+        Dim Tconc(,) As Double = {{0, 182, 365}, {20, 20, 20}}
+        Dim d As New HeatGeneration.diffusion1D
+        d.calc1Ddiffusion(20, 200, 50, 0.3, 70 * 0.0000000000001, 28, 0, Tconc, 20, 180, New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True})
+        Return d
+    End Function
+
+    Private Shared Function corrosiontime(ByVal d As HeatGeneration.diffusion1D, ByVal cover As Integer, ByVal threshold As Double) As Double
+        d.concatsteel(d.Conc1D, cover, 2, d.depthnode, threshold)
+        Return d.timetocorrosioninitiation
+    End Function
+
+    <Fact>
+    Public Sub CorrosionStartsSoonerAtSmallerCoverAndHigherSurfaceChloride()
+        Dim low = chloride(3, "Urban Road"), high = chloride(6, "Urban Road")
+        Assert.True(corrosiontime(low, 25, 0.5) < corrosiontime(low, 50, 0.5))
+        Assert.True(corrosiontime(high, 50, 0.5) < corrosiontime(low, 50, 0.5))
+        ' Chloride falls off with depth and builds up at the steel over the years.
+        Dim last = low.Conc1D.GetUpperBound(0)
+        Assert.True(low.Conc1D(last, 10) > low.Conc1D(last, 25) And low.Conc1D(last, 25) > low.Conc1D(last \ 2, 25))
+        ' A threshold never reached leaves the steel sound beyond the life cycle.
+        Assert.True(corrosiontime(low, 150, 2.0) > 20)
+    End Sub
+
+    <Fact>
+    Public Sub SplashZoneSurfaceTakesTheMaximumAtOnceOtherwiseItBuildsUp()
+        Dim splash = chloride(4, "Splash Zone"), road = chloride(4, "Urban Road")
+        Assert.Equal(4.0, splash.Conc1D(1, 0), 9)
+        ' With a build-up of 0.5 per year the road surface is at 0.5 / 1.5 of the maximum after two
+        ' years of exposure (28 days in).
+        Assert.InRange(road.Conc1D(1, 0), 0.0, 0.5)
+        Assert.True(road.Conc1D(road.Conc1D.GetUpperBound(0), 0) > 3.5)
+        Assert.True(splash.Conc1D(20, 20) > road.Conc1D(20, 20))
     End Sub
 End Class

@@ -66,10 +66,10 @@ Public Class MassConcreteTests
         Do
             Application.DoEvents()
             Threading.Thread.Sleep(20)
-        Loop Until Not label.Visible Or watch.Elapsed.TotalMinutes > 5
-        Assert.False(label.Visible, "the analysis did not finish")
+        Loop Until Not label.Visible Or watch.Elapsed.TotalMinutes > 2 Or uierrors.Any(Function(x) x.Source <> "System.Drawing")
         ' Only Mono's double-buffer repaint failures (GDI+ InvalidParameter) are let through.
-        Assert.All(uierrors, Sub(x) Assert.Equal("System.Drawing", x.Source))
+        Assert.All(uierrors, Sub(x) Assert.True(x.Source = "System.Drawing", x.ToString()))
+        Assert.False(label.Visible, "the analysis did not finish")
         Return results
     End Function
 

@@ -10,8 +10,8 @@ Public Class RectFootingTests
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
 
     ''' <summary>
-    ''' What the main window's start-up prepares for the member type OK: the member pictures and
-    ''' the workflow toolbars of the program's own main window.
+    ''' What the main window's start-up prepares: the member pictures, the workflow toolbars of the
+    ''' program's own main window, and forms that hide rather than close while it runs.
     ''' </summary>
     Private Shared Function startup() As HeatGeneration.formtoc
         Dim myproject = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
@@ -19,6 +19,7 @@ Public Class RectFootingTests
         Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc", members).GetValue(forms)
         main.loadpicturefilesfromresources()
         main.InitializeMyToolBar()
+        general.programclose = True
         Return main
     End Function
 
@@ -69,6 +70,9 @@ Public Class RectFootingTests
         control(construction, "txtplacementtemp").Text = If(general.unittype = 1, "70", "21")
         control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
 
+        ' The worker's progress and completion come back through the window message loop, as
+        ' under Application.Run, and not through the test runner's own context.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         HeatGeneration.formtoc.frminputcheck.Show()
         control(HeatGeneration.formtoc.frminputcheck, "cmdnext").PerformClick()
         Dim label As Label = control(footing, "lblcalculating")
