@@ -50,17 +50,16 @@ Public Class formmembertype
         location = Split(formtoc.frmGeneral.deflocation, ", ")
         formtoc.frmGeneral.cbostate.Text = location(0)
         formtoc.frmGeneral.cboprojectlocation.Text = formtoc.frmGeneral.deflocation
-        formtoc.frmGeneral.nudtempduration.Value = formtoc.frmGeneral.defduration
+        ' The member type's Maximum is set before the default duration is assigned, so a default
+        ' above the previous type's Maximum (3 for precast) fits; for precast a larger default is
+        ' clamped to 3 by Maximum.
+        addtemperatureanalysisdurationchoices()
+        formtoc.frmGeneral.nudtempduration.Value = Math.Min(formtoc.frmGeneral.defduration, formtoc.frmGeneral.nudtempduration.Maximum)
         formtoc.frmGeneral.cboreliability.Text = formtoc.frmGeneral.defreliability
         formtoc.frmGeneral.cboplacementtime.Text = formtoc.frmGeneral.deftime
         formtoc.frmGeneral.MonthCalendar1.SelectionStart = formtoc.frmGeneral.defmonthcalendar
         formtoc.frmGeneral.nudlifecycletime.Value = formtoc.frmGeneral.defnudlifecycletime
-        ' Runs after defduration is assigned, so the default must fit within whatever Maximum is
-        ' already in place, or the assignment throws. Lowering Maximum here clamps a larger Value
-        ' down instead of throwing.
-        addtemperatureanalysisdurationchoices()
-        ' For precast (type 3) the Maximum set just above is 3, which has already pulled a larger
-        ' duration down to 3; this then starts it at 1. The id is read through
+        ' For precast (type 3) the duration then starts at 1. The id is read through
         ' formtoc.frmmembertype rather than this instance's own field.
         If formtoc.frmmembertype.membertypeid = 3 Then formtoc.frmGeneral.nudtempduration.Value = 1
     End Sub

@@ -11,11 +11,15 @@ Public Class DeckPrecastPavementTests
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
 
-    ''' <summary>The main window with the pictures and toolbars it loads when it starts.</summary>
+    ''' <summary>The main window with the stations, pictures and toolbars it loads when it starts.</summary>
     Private Shared Function maintoc() As HeatGeneration.formtoc
         Dim my = GetType(HeatGeneration.formtoc).Assembly.GetType("HeatGeneration.My.MyProject")
         Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         Dim main As HeatGeneration.formtoc = forms.GetType().GetProperty("formtoc").GetValue(forms)
+        HeatGeneration.formtoc.frmGeneral.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        ' While the program runs, closing an input or result window only hides it.
+        HeatGeneration.formtoc.frmGeneral.programclose = True
+        main.weatherfilenames()
         main.loadpicturefilesfromresources()
         main.InitializeMyToolBar()
         Return main
@@ -63,6 +67,9 @@ Public Class DeckPrecastPavementTests
 
     ''' <summary>Starts the calculation from the input check and waits for the result form.</summary>
     Private Shared Function analyse(Of F As Form)(ByVal results As F) As F
+        ' The worker reports back through the thread's context, which on the program's UI thread is
+        ' the Windows Forms one.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         HeatGeneration.formtoc.frminputcheck.Show()
         control(HeatGeneration.formtoc.frminputcheck, "cmdnext").PerformClick()
         Dim label As Label = control(results, "lblcalculating")
@@ -78,7 +85,8 @@ Public Class DeckPrecastPavementTests
     ''' <summary>Hydration heats the member above its placement temperature; maturity and strength grow.</summary>
     Private Shared Sub heatsandgains(ByVal results As Object, ByVal temperaturechart As String, ByVal maturitychart As String, ByVal strengthchart As String)
         Assert.True(series(control(results, temperaturechart), 0).Max() > 73, "no heat of hydration")
-        Dim maturity = series(control(results, maturitychart), 0)
+        ' Some forms start the maturity series with the placement temperature, so the first point is left out.
+        Dim maturity = series(control(results, maturitychart), 0).Skip(1).ToArray()
         Assert.True(maturity.Zip(maturity.Skip(1), Function(a, b) b >= a).All(Function(t) t))
         Assert.True(maturity.Last() > 0)
         Dim strength = series(control(results, strengthchart), 0)
@@ -109,7 +117,7 @@ Public Class DeckPrecastPavementTests
         Return IO.File.ReadAllLines(path)
     End Function
 
-    <Fact(Skip:="The analysis does not finish in the test host yet (issue 13 stays open).")>
+    <Fact>
     Public Sub DeckHeatsMoreWhenThickerAndShowsAllResults()
         newanalysis("radbridgedeck", 8)
         control(HeatGeneration.formtoc.frmdeckdimensions, "nuddeckthickness").Value = 5
@@ -123,7 +131,7 @@ Public Class DeckPrecastPavementTests
         ' Stresses from the temperature changes, against the tensile strength.
         Assert.True(field(Of Double())(deck, "crackingrisk").Any(Function(r) r > 0))
         Assert.Equal(series(control(deck, "Chart1"), 1).Length, series(control(deck, "Chart1"), 0).Length)
-        Dim items = control(deck, "Listresults").Items.Cast(Of ListViewItem)()
+        Dim items = CType(control(deck, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Contains(items, Function(i) i.Text = "Time to Top steel Corrosion")
         Assert.Contains(items, Function(i) i.Text = "Time to Bottom Steel Corrosion")
         ' Chloride reaches the top mat before the deeper bottom mat.
@@ -137,7 +145,7 @@ Public Class DeckPrecastPavementTests
         Assert.Equal(top.Last(), Val(chloride.Last().Split(vbTab(0))(1)), 6)
     End Sub
 
-    <Fact(Skip:="The analysis does not finish in the test host yet (issue 13 stays open).")>
+    <Fact>
     Public Sub PrecastPanelStaysCoolerThanTheToppingCastOnIt()
         newanalysis("radbridgedeck", 7)
         analyse(deck)
@@ -150,24 +158,36 @@ Public Class DeckPrecastPavementTests
         Assert.Equal(0.0, field(Of Double(,))(deck, "maturity")(bottom, T.GetUpperBound(1)))
     End Sub
 
-    <Fact(Skip:="The analysis does not finish in the test host yet (issue 13 stays open).")>
+    <Fact>
+    Public Sub WoodFormedDeckBottomCoolsOnceTheFormsAreStripped()
+        Dim bottomat = Function(strip As Integer)
+                           newanalysis("radbridgedeck", 9)
+                           control(HeatGeneration.formtoc.frmconstructioninputs, "nudconcremovalage").Value = strip
+                           analyse(deck)
+                           ' Sample 360 is 30 hours after placement.
+                           Return field(Of Double(,))(deck, "T")(field(Of Integer)(deck, "deckbottomnode"), 360)
+                       End Function
+        Assert.True(bottomat(24) < bottomat(200) - 1)
+    End Sub
+
+    <Fact>
     Public Sub TypeIVGirderHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 12)
         heatsandgains(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "chttemp", "chtmature", "chtcompstrength")
     End Sub
 
-    <Fact(Skip:="The analysis does not finish in the test host yet (issue 13 stays open).")>
+    <Fact>
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
         heatsandgains(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp", "chtmature", "chtfc")
     End Sub
 
-    <Fact(Skip:="The analysis does not finish in the test host yet (issue 13 stays open).")>
+    <Fact>
     Public Sub PavementHeatsAndListsEvaporation()
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
-        Dim evaporation = control(pavement, "Listresults").Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
+        Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
     End Sub
 
