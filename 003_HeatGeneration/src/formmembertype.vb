@@ -441,6 +441,10 @@ Public Class formmembertype
         End If
 
 
+        ' The seal age's designer range comes back first: a shorter duration in the previous
+        ' analysis may have lowered Maximum (and Minimum with it) below the default.
+        formtoc.frmconstructioninputs.nudsealslabage.Maximum = 336
+        formtoc.frmconstructioninputs.nudsealslabage.Minimum = 22
         formtoc.frmconstructioninputs.nudsealslabage.Value = formtoc.frmGeneral.deffrmconstructioninputsnudsealslagage
         formtoc.frmconstructioninputs.chkwhitebridgeplastic.Checked = formtoc.frmGeneral.deffrmconstructioninputschkwhitebridgeplastic
         formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked = formtoc.frmGeneral.deffrmconstructioninputschkblackbridgeplastic

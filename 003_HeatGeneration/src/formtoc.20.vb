@@ -50,6 +50,8 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.chkwidthformliner.Checked)
         Input(1, frmconstructioninputs.formbottomthick)
         Input(1, frmconstructioninputs.chkfootingsidesshaded.Checked)
+        ' A seal age saved with a longer duration than the one now in place must fit.
+        frmconstructioninputs.nudsealslabage.Maximum = 336
         Input(1, frmconstructioninputs.nudsealslabage.Value)
         Input(1, frmconstructioninputs.cbopavementcure.Text)
         Input(1, frmconstructioninputs.nudapplicationrate.Value)

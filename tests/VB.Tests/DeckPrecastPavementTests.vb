@@ -117,7 +117,7 @@ Public Class DeckPrecastPavementTests
         Return IO.File.ReadAllLines(path)
     End Function
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub DeckHeatsMoreWhenThickerAndShowsAllResults()
         newanalysis("radbridgedeck", 8)
         control(HeatGeneration.formtoc.frmdeckdimensions, "nuddeckthickness").Value = 5
@@ -145,7 +145,7 @@ Public Class DeckPrecastPavementTests
         Assert.Equal(top.Last(), Val(chloride.Last().Split(vbTab(0))(1)), 6)
     End Sub
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub PrecastPanelStaysCoolerThanTheToppingCastOnIt()
         newanalysis("radbridgedeck", 7)
         analyse(deck)
@@ -158,7 +158,7 @@ Public Class DeckPrecastPavementTests
         Assert.Equal(0.0, field(Of Double(,))(deck, "maturity")(bottom, T.GetUpperBound(1)))
     End Sub
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub WoodFormedDeckBottomCoolsOnceTheFormsAreStripped()
         Dim bottomat = Function(strip As Integer)
                            newanalysis("radbridgedeck", 9)
@@ -170,19 +170,19 @@ Public Class DeckPrecastPavementTests
         Assert.True(bottomat(24) < bottomat(200) - 1)
     End Sub
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub TypeIVGirderHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 12)
         heatsandgains(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "chttemp", "chtmature", "chtcompstrength")
     End Sub
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
         heatsandgains(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp", "chtmature", "chtfc")
     End Sub
 
-    <Fact(Skip:="After a deck analysis in the same test host, opening a saved analysis throws in the corrosion reader (issue 13 stays open).")>
+    <Fact>
     Public Sub PavementHeatsAndListsEvaporation()
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
