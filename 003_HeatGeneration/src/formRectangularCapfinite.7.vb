@@ -365,8 +365,8 @@ Partial Public Class formRectangularCapfinite
             calculationlabel = "Calculating Creep Stress"
             calcLLMcreep(Emodulusdist, CInt(starttime / stepspercalculated * creepstepspercalculated), poisson, stepspercalculated, creepstepspercalculated)
             ftensiledist = calcftensiledistribution(CInt(M), CInt(N + 1), totaltime * 24 * 12, CDbl(formtoc.frmmechanicalproperties.nudftcoeff.Value), CDbl(formtoc.frmmechanicalproperties.nudftexp.Value), fcult, taus, betas)
-            principalstress = calcprinciplestresses(CInt(M - 1), CInt(N), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), CreepStress)
-            stresstostrength = calcstresstostrengthratio(CInt(M - 1), CInt(N), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), ftensiledist, principalstress)
+            principalstress = formrectfootsoilfinite.calcprinciplestresses(CInt(M - 1), CInt(N), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), CreepStress)
+            stresstostrength = formrectfootsoilfinite.calcstresstostrengthratio(CInt(M - 1), CInt(N), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), ftensiledist, principalstress)
             getcrackingrisk(CInt(M - 1), CInt(N - 1), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated))
         Else
             performthermalstressanalysis = False
@@ -444,35 +444,6 @@ Partial Public Class formRectangularCapfinite
             Next
         Next
         Return ftensiletemp
-    End Function
-
-    Private Function calcprinciplestresses(numrows As Integer, numcols As Integer, numtimesteps As Integer, CreepStress(,,,) As Double) As Double(,,)
-        Dim principlestresses(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
-        For k As Integer = 1 To numtimesteps
-            For i = 2 To numrows
-                For j = 1 To numcols - 1
-                    principlestresses(i, j, k) = (CreepStress(i, j, k, 0) + CreepStress(i, j, k, 1)) / 2 +
-                        ((((CreepStress(i, j, k, 0) - CreepStress(i, j, k, 1)) / 2) * ((CreepStress(i, j, k, 0) - CreepStress(i, j, k, 1)) / 2) + CreepStress(i, j, k, 2) * CreepStress(i, j, k, 2)) ^ 0.5)
-                Next
-            Next
-        Next
-        Return principlestresses
-    End Function
-
-    Private Function calcstresstostrengthratio(numrows As Integer, numcols As Integer, numtimesteps As Integer, ftensiletemp(,,) As Double, principlestresses(,,) As Double) As Double(,,)
-        Dim localprincipletostrength(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
-        For k As Integer = 1 To numtimesteps
-            For i = 2 To numrows
-                For j = 1 To numcols - 1
-                    If ftensiletemp(i, j, k) > 0 Then
-                        localprincipletostrength(i, j, k) = principlestresses(i, j, k) / ftensiletemp(i, j, k)
-                    Else
-                        localprincipletostrength(i, j, k) = 0
-                    End If
-                Next
-            Next
-        Next
-        Return localprincipletostrength
     End Function
 
     Private Sub getcrackingrisk(numrows As Integer, numcols As Integer, numtimesteps As Integer)

@@ -170,8 +170,8 @@ Partial Public Class formrectfootingfinite
             calculationlabel = "Calculating Creep Stress"
             calcLLMcreep(Emodulusdist, CInt(startstep / stepspercalculated * creepstepspercalculated), stepspercalculated, creepstepspercalculated)
             ftensiledist = calcftensiledistribution(CInt(concbottom + 1), CInt(concside + 2), totaltime * 24 * 12, CDbl(formtoc.frmmechanicalproperties.nudftcoeff.Value), CDbl(formtoc.frmmechanicalproperties.nudftexp.Value))
-            principalstress = calcprinciplestresses(CInt(concbottom), CInt(concside + 1), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), CreepStress)
-            stresstostrength = calcstresstostrengthratio(CInt(concbottom), CInt(concside + 1), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), ftensiledist, principalstress)
+            principalstress = formrectfootsoilfinite.calcprinciplestresses(CInt(concbottom), CInt(concside + 1), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), CreepStress)
+            stresstostrength = formrectfootsoilfinite.calcstresstostrengthratio(CInt(concbottom), CInt(concside + 1), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated), ftensiledist, principalstress)
             getcrackingrisk(CInt(concbottom), CInt(concside), CInt(totaltime * 24 * 12 / stepspercalculated * creepstepspercalculated))
         Else
             performthermalstressanalysis = False
@@ -213,34 +213,6 @@ Partial Public Class formrectfootingfinite
             Next
         Next
         Return ftensiletemp
-    End Function
-
-    ''' <summary>
-    ''' Largest in-plane principal stress, the mean of σx and σy plus the Mohr's circle radius.
-    ''' </summary>
-    Private Function calcprinciplestresses(numrows As Integer, numcols As Integer, numtimesteps As Integer, creep(,,,) As Double) As Double(,,)
-        Dim principlestresses(numrows, numcols, numtimesteps) As Double
-        For k As Integer = 1 To numtimesteps
-            For i As Integer = 2 To numrows
-                For j As Integer = 1 To numcols - 1
-                    principlestresses(i, j, k) = (creep(i, j, k, 0) + creep(i, j, k, 1)) / 2 +
-                        (((creep(i, j, k, 0) - creep(i, j, k, 1)) / 2) ^ 2 + creep(i, j, k, 2) ^ 2) ^ 0.5
-                Next
-            Next
-        Next
-        Return principlestresses
-    End Function
-
-    Private Function calcstresstostrengthratio(numrows As Integer, numcols As Integer, numtimesteps As Integer, ftensiletemp(,,) As Double, principlestresses(,,) As Double) As Double(,,)
-        Dim ratio(numrows, numcols, numtimesteps) As Double
-        For k As Integer = 1 To numtimesteps
-            For i As Integer = 2 To numrows
-                For j As Integer = 1 To numcols - 1
-                    If ftensiletemp(i, j, k) > 0 Then ratio(i, j, k) = principlestresses(i, j, k) / ftensiletemp(i, j, k)
-                Next
-            Next
-        Next
-        Return ratio
     End Function
 
     ''' <summary>

@@ -63,7 +63,7 @@ Partial Public Class formrectfootsoilfinite
 
     End Function
 
-    Private Function calcprinciplestresses(numrows As Integer, numcols As Integer, numtimesteps As Integer, CreepStress(,,,) As Double) As Double(,,)
+    Friend Shared Function calcprinciplestresses(numrows As Integer, numcols As Integer, numtimesteps As Integer, CreepStress(,,,) As Double) As Double(,,)
 
         Dim principlestresses(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
 
@@ -84,7 +84,7 @@ Partial Public Class formrectfootsoilfinite
 
     End Function
 
-    Private Function calcstresstostrengthratio(numrows As Integer, numcols As Integer, numtimesteps As Integer, ftensiletemp(,,) As Double, principlestresses(,,) As Double) As Double(,,)
+    Friend Shared Function calcstresstostrengthratio(numrows As Integer, numcols As Integer, numtimesteps As Integer, ftensiletemp(,,) As Double, principlestresses(,,) As Double) As Double(,,)
 
         Dim localprincipletostrength(,,) As Double = New Double(numrows, numcols, numtimesteps) {}
 
