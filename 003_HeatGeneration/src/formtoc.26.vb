@@ -25,7 +25,16 @@ Partial Public Class formtoc
         If pd Is Nothing Then pd = New System.Drawing.Printing.PrintDocument
         PrintDialog.Document = pd
         If PrintDialog.ShowDialog() = DialogResult.OK Then
-            pd.Print()
+            ' The printer gets the page pictures of exportpdf: Mono clips printed text in the wrong
+            ' units, losing the cells (drawn into rectangles) and all text beyond 595 x 841.
+            Dim pages As New System.Drawing.Printing.PrintDocument With {.PrinterSettings = pd.PrinterSettings, .DefaultPageSettings = pd.DefaultPageSettings}
+            AddHandler pages.BeginPrint, AddressOf pd_BeginPrint
+            AddHandler pages.PrintPage, Sub(s, pe)
+                                            Using page As Bitmap = renderpage(pe.HasMorePages)
+                                                pe.Graphics.DrawImage(page, 0, 0, pwidth, pheight)
+                                            End Using
+                                        End Sub
+            pages.Print()
         End If
     End Sub
 
@@ -75,9 +84,8 @@ Partial Public Class formtoc
     ''' a hundredth of an inch, as on a printer.
     ''' </summary>
     Public Sub exportpdf(pdffile As String)
-        Dim pageargs As System.Drawing.Printing.PrintPageEventArgs
+        Dim morepages As Boolean
         If pd Is Nothing Then pd = New System.Drawing.Printing.PrintDocument
-        Dim margins As System.Drawing.Printing.Margins = pd.DefaultPageSettings.Margins
         pd_BeginPrint(pd, New System.Drawing.Printing.PrintEventArgs)
         ' 100ths of an inch to points.
         Dim document As New iTextSharp.text.Document(New iTextSharp.text.Rectangle(pwidth * 0.72F, pheight * 0.72F), 0, 0, 0, 0)
@@ -85,14 +93,7 @@ Partial Public Class formtoc
             iTextSharp.text.pdf.PdfWriter.GetInstance(document, pdfstream)
             document.Open()
             Do
-                Using page As New Bitmap(pwidth * 2, pheight * 2)
-                    page.SetResolution(100, 100)
-                    Using g As Graphics = Graphics.FromImage(page)
-                        g.Clear(Color.White)
-                        g.ScaleTransform(2, 2)
-                        pageargs = New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(margins.Left, margins.Top, pwidth - margins.Left - margins.Right, pheight - margins.Top - margins.Bottom), New Rectangle(0, 0, pwidth, pheight), pd.DefaultPageSettings)
-                        pd_printpage(pd, pageargs)
-                    End Using
+                Using page As Bitmap = renderpage(morepages)
                     Dim png As New System.IO.MemoryStream
                     page.Save(png, System.Drawing.Imaging.ImageFormat.Png)
                     Dim pageimage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(png.ToArray())
@@ -101,10 +102,28 @@ Partial Public Class formtoc
                     document.NewPage()
                     document.Add(pageimage)
                 End Using
-            Loop While pageargs.HasMorePages
+            Loop While morepages
             document.Close()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The next page of pd_printpage as a page-sized picture at 200 dots per inch, for exportpdf
+    ''' and for printing; morepages tells whether another page follows.
+    ''' </summary>
+    Private Function renderpage(ByRef morepages As Boolean) As Bitmap
+        Dim margins As System.Drawing.Printing.Margins = pd.DefaultPageSettings.Margins
+        Dim page As New Bitmap(pwidth * 2, pheight * 2)
+        page.SetResolution(100, 100)
+        Using g As Graphics = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            g.ScaleTransform(2, 2)
+            Dim pageargs As New System.Drawing.Printing.PrintPageEventArgs(g, New Rectangle(margins.Left, margins.Top, pwidth - margins.Left - margins.Right, pheight - margins.Top - margins.Bottom), New Rectangle(0, 0, pwidth, pheight), pd.DefaultPageSettings)
+            pd_printpage(pd, pageargs)
+            morepages = pageargs.HasMorePages
+        End Using
+        Return page
+    End Function
 
     ''' <summary>
     ''' The report header picture in the 100 units left free below the top margin (see
