@@ -283,6 +283,12 @@ public class StartupFolderTests
         InChild(nameof(ChlorideClasses));
     }
 
+    [Fact]
+    public void MemberDescription_takes_a_typed_rectangular_column_width()
+    {
+        InChild(nameof(RectColumnWidth));
+    }
+
     internal void Cities()
     {
         var member = new MemberDescription();
@@ -312,5 +318,20 @@ public class StartupFolderTests
         Assert.Equal(new[] { 0.8, 0.6, 0.45 }, loading.get_ClOptionsforCity("Iowa, Des Moines").Select(c => c.Csmax));
         Assert.Empty(loading.get_ClOptionsforCity("Iowa, Ames"));
         Assert.Throws<IndexOutOfRangeException>(() => loading.get_ClOptionsforCity("Houston"));
+    }
+
+    internal void RectColumnWidth()
+    {
+        var member = new MemberDescription();
+        var desc = new MemberDescript();
+        desc.assign_mesh(new OneDMesh(2, 200, 0));
+        desc.assign_Location("Iowa, Des Moines", Data.DesMoines);
+        member.load_cities();
+        member.load_description(desc, true);
+        UI.Find<Combobox_w_Labels>(member, "cwlMemberType").AssignValue(1);
+        // Typing 300 over the width passes 3 mm: one node across until the next keystroke.
+        var width = UI.Find<Textbox_with_Labels>(member, "twldepth").Controls.OfType<TextBox>().Single();
+        foreach (var text in new[] { "3", "30", "300" }) width.Text = text;
+        Assert.Equal(new[] { 31, 31 }, new[] { member.descript.meshme.NumNodesX, member.descript.meshme.NumNodesY });
     }
 }

@@ -176,9 +176,8 @@ namespace BYOBServiceInputsSets
                     }
                 }
             }
-            // The y and z passes assume at least two nodes on that axis; with one node they index
-            // -1.
-            if (this.numDimensions >= 1)
+            // The y and z passes are skipped the same way with only one node on their axis.
+            if (this.numDimensions >= 1 && this.NumNodesY > 1)
             {
                 //y - direction
                 for (int k = 0; k < this.NumNodesZ; k++)
@@ -201,7 +200,7 @@ namespace BYOBServiceInputsSets
                     }
                 }
             }
-            if (this.numDimensions == 2)
+            if (this.numDimensions == 2 && this.NumNodesZ > 1)
             {
                 //z - direction
                 for (int i = 0; i < this.NumNodesX; i++)
