@@ -39,12 +39,13 @@ static class Program
         concrete.load_SCMdefaults(limits);
         concrete.load_conc(mix, steels[0], steels, inhibitors[0], inhibitors, metric, percent, "m²/s", "%");
 
-        // Exposure: the classes of the chosen city, no barrier.
+        // Exposure: the classes of the chosen city first, so that load_chloride can pick its class
+        // (Urban Road) among them by name; no barrier.
         var barriers = new List<Barrier> { new Barrier("None", 0, 0, 1000000), new Barrier("Membrane", 20, 10, 20) };
         var chlorideLoading = new Chloride_Loading();
         chlorideLoading.load_defaultBarrier_Types(barriers);
-        chlorideLoading.load_chloride(0, "%", new chloride("Urban Road", 0.6, 0.08, 28, 0, barriers[0], false, false), desc.analysisperiod, metric, percent);
         chlorideLoading.load_defaultClClasses(chlorideLoading.get_ClOptionsforCity(member.descript.projectLocation), "Urban Road");
+        chlorideLoading.load_chloride(0, "%", new chloride("Urban Road", 0.6, 0.08, 28, 0, barriers[0], false, false), desc.analysisperiod, metric, percent);
 
         var weather = new Weather();
         weather.load_weather(12, member.descript.weatherpath, null, "°C", metric, false);

@@ -289,6 +289,12 @@ public class StartupFolderTests
         InChild(nameof(RectColumnWidth));
     }
 
+    [Fact]
+    public void Library_example_shows_the_exposure_class_it_asks_for()
+    {
+        InChild(nameof(ExampleExposureClass));
+    }
+
     internal void Cities()
     {
         var member = new MemberDescription();
@@ -333,5 +339,23 @@ public class StartupFolderTests
         var width = UI.Find<Textbox_with_Labels>(member, "twldepth").Controls.OfType<TextBox>().Single();
         foreach (var text in new[] { "3", "30", "300" }) width.Text = text;
         Assert.Equal(new[] { 31, 31 }, new[] { member.descript.meshme.NumNodesX, member.descript.meshme.NumNodesY });
+    }
+
+    internal void ExampleExposureClass()
+    {
+        // The example's own start; its window closes once it idles.
+        string shown = null;
+        double csmax = 0;
+        Application.Idle += (sender, e) =>
+        {
+            if (shown != null) return;
+            var loading = Application.OpenForms[0].Controls[0].Controls.OfType<Chloride_Loading>().Single();
+            shown = UI.Find<Combobox_w_Labels>(loading, "cwlChlorideLoadingTypes").cboText;
+            csmax = loading.chlor.ClClass.Csmax;
+            Application.OpenForms[0].Close();
+        };
+        System.Reflection.Assembly.Load("LibraryExample").GetType("Program").GetMethod("Main", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Static).Invoke(null, new object[] { new string[0] });
+        Assert.Equal("Urban Road", shown);
+        Assert.Equal(0.6, csmax);
     }
 }
