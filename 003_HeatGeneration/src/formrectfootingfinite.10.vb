@@ -451,9 +451,9 @@ Partial Public Class formrectfootingfinite
 
         End If
 
-        ' Copies the section chosen in nudxsection into the 2D arrays. Strength, stress and
-        ' chloride run after this call.
-        Call convertcalcsto2d(CInt(nudxsection.Value))
+        ' Copies section 1, the one initializexsection then sets nudxsection to, into the 2D arrays.
+        ' Strength, stress and chloride run after this call.
+        Call convertcalcsto2d(1)
         Call calcstrength()
         If performthermalstressanalysis = True Then
             Call calcthermalstresses()

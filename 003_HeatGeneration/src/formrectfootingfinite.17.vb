@@ -10,7 +10,7 @@ Partial Public Class formrectfootingfinite
     End Sub
 
     ''' <summary>
-    ''' A 3-D run shows cross section nudxsection; the frame lets the user pick another one.
+    ''' A 3-D run shows cross section 1; the frame lets the user pick another one.
     ''' </summary>
     Public Sub backgroundCalculator3D_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Call showrunresults()

@@ -148,6 +148,24 @@ Public Class RectFootingTests
         Assert.True(footing.maximum < middlemax - 0.5, "the end section is not cooler")
     End Sub
 
+    ''' <summary>
+    ''' A 3-D run after 2-D and 1-D ones first shows its section 1, whatever the section box holds
+    ''' while it runs; before any 3-D run the box still allows 1 to 100.
+    ''' </summary>
+    <Fact>
+    Public Sub ThreeDimensionalRunAfterTwoAndOneDimensionalRunsShowsItsResults()
+        analyse("2d")
+        analyse("1d")
+        Dim section As NumericUpDown = control(footing, "nudxsection")
+        section.Value = section.Maximum
+        analyse("3d")
+        checkresults()
+        Dim shown = footing.maximum
+        section.Value = 1
+        control(footing, "cmdxsection").PerformClick()
+        Assert.Equal(shown, footing.maximum)
+    End Sub
+
     <Fact>
     Public Sub FootingOnASealSlabHeatsAfterItIsPlaced()
         analyse("seal")
