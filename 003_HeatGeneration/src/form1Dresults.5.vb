@@ -362,6 +362,7 @@ Partial Public Class form1Dresults
         Dim comparisoncharttitle As String
         Dim plotter As New postprocessor
         comparisoncharttitle = plotter.getcomparisoncharttitle(formtoc.frmshape.Choice)
+        plotter.showcomparisonchart(comparisoncharttitle, maxtemp)
     End Sub
 #End Region
 

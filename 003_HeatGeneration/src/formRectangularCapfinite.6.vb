@@ -64,7 +64,7 @@ Partial Public Class formRectangularCapfinite
         Else
             showequivalentage = False
         End If
-
+        postprocess.showcomparisonchart(returnchar, maxtinval)
     End Sub
     Private Sub cmdcomparison_Click(sender As Object, e As EventArgs) Handles cmdcomparison.Click
         showcomparisontempdata()

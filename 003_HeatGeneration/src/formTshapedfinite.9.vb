@@ -128,6 +128,7 @@ Partial Public Class formTshapedfinite
         Dim plotter As New postprocessor
 
         comparisoncharttitle = plotter.getcomparisoncharttitle(formtoc.frmshape.Choice)
+        plotter.showcomparisonchart(comparisoncharttitle, maxtemp)
     End Sub
 
     Private Sub cmdcomparison_Click(sender As Object, e As EventArgs) Handles cmdcomparison.Click

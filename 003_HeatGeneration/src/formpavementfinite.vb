@@ -2415,6 +2415,7 @@ Public Class formpavementfinite
         Dim plotter As New postprocessor
 
         comparisoncharttitle = plotter.getcomparisoncharttitle(formtoc.frmshape.Choice)
+        plotter.showcomparisonchart(comparisoncharttitle, maxtemp)
     End Sub
     Private Sub cmdcomparison_Click(sender As Object, e As EventArgs) Handles cmdcomparison.Click
         showcomparisontempdata()

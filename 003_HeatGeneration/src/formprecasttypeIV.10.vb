@@ -223,6 +223,7 @@ Partial Public Class formprecasttypeIV
         Dim tempdata As postprocessor
         tempdata = New postprocessor
         xchartname = tempdata.getcomparisoncharttitle(formtoc.frmshape.Choice)
+        tempdata.showcomparisonchart(xchartname, maxtemp)
     End Sub
     Private Sub cmdcomparison_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdcomparison.Click
         showcomparisontempdata()

@@ -395,6 +395,7 @@ Partial Public Class formrectfootingfinite
                 Next
             Next
         Next
+        postprocess.showcomparisonchart(title, maxtinval)
     End Sub
 
     Private Sub cmdexportexcel_Click(sender As Object, e As EventArgs) Handles cmdexportexcel.Click

@@ -179,7 +179,7 @@ Partial Public Class formrectprecastfinite
         Dim processor As New postprocessor
         Dim title As String
         title = processor.getcomparisoncharttitle(formtoc.frmshape.Choice)
-
+        processor.showcomparisonchart(title, maxtemp)
     End Sub
     Private Sub cmdcomparison_Click(sender As System.Object, e As System.EventArgs) Handles cmdcomparison.Click
         showcomparisontempdata()

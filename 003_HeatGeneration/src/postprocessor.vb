@@ -75,6 +75,29 @@ Public Class postprocessor
         Return comparisontitle
     End Function
     ''' <summary>
+    ''' Opens a window titled title charting maxtemps, the highest concrete temperature (°C) of
+    ''' each 300 s step from index 1, in the analysis's temperature unit against hours.
+    ''' </summary>
+    Sub showcomparisonchart(title As String, maxtemps() As Double)
+        Dim window As New Form
+        Dim chart As New DataVisualization.Charting.Chart
+        Dim factor As Double = If(formtoc.frmGeneral.unittype = 1, 1.8, 1)
+        Dim offset As Double = If(formtoc.frmGeneral.unittype = 1, 32, 0)
+        chart.ChartAreas.Add("Temperature")
+        chart.Titles.Add(title)
+        chart.Series.Add("Max Concrete Temp").ChartType = DataVisualization.Charting.SeriesChartType.Spline
+        For k As Integer = 1 To maxtemps.GetUpperBound(0)
+            chart.Series(0).Points.AddXY(k / 12, maxtemps(k) * factor + offset)
+        Next
+        chart.ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
+        chart.ChartAreas(0).AxisY.Title = "Max Concrete Temp " & formtoc.frmGeneral.unitdegree
+        chart.Dock = DockStyle.Fill
+        window.Text = title
+        window.Size = New Size(800, 500)
+        window.Controls.Add(chart)
+        window.Show()
+    End Sub
+    ''' <summary>
     ''' c is passed by value, so the caller must continue from the returned counter; a specification
     ''' string that matches no case adds no rows and returns c unchanged.
     ''' </summary>

@@ -145,6 +145,23 @@ Public Class MassConcreteTests
         Assert.True(CType(control(cap, "cmdanimate"), Button).Enabled)
     End Sub
 
+    ''' <summary>
+    ''' Show Comparison Chart opens a window titled for the member that charts the highest
+    ''' concrete temperature of each step, as the form's own temperature chart draws it.
+    ''' </summary>
+    <Fact>
+    Public Sub ComparisonChartShowsTheMaximumTemperatureOfTheRun()
+        newanalysis(4, False)
+        Dim cap = analyse(HeatGeneration.formtoc.frmrectcapfinite)
+        CType(control(cap, "cmdcomparison"), Button).PerformClick()
+        Dim window = Application.OpenForms.Cast(Of Form)().Last()
+        Assert.Equal("Rectangular Bent Cap Comparison", window.Text)
+        Dim curve = series(window.Controls(0), 0), maxima = series(control(cap, "Chtmaxmin"), 0).Skip(1).ToArray()
+        window.Close()
+        Assert.Equal(2 * 24 * 12, curve.Length)
+        Assert.All(curve.Zip(maxima, Function(a, b) a - b), Sub(d) Assert.Equal(0.0, d, 3))
+    End Sub
+
     <Fact>
     Public Sub TShapedCapHeatsAndShowsAllResults()
         newanalysis(5, False)
