@@ -67,12 +67,17 @@ Partial Public Class formtoc
 
     ''' <summary>
     ''' Bogue: cement phases from the oxide analysis (frabogue). Rietveld: measured phases
-    ''' (fraRietveld). Both frames sit at the same place on the material inputs form.
+    ''' (fraRietveld). Both frames sit at the same place on the material inputs form. As choosing the
+    ''' cement type does, the switch loads that method's values for the cement type, unless they are
+    ''' entered by hand, and recomputes the hydration parameters the analyses read.
     ''' </summary>
     Private Sub mnuBogue_Click(sender As Object, e As EventArgs) Handles mnuBogue.Click
         frmmaterialinputs.usebogueequations = True
         frmmaterialinputs.frabogue.Visible = True
         frmmaterialinputs.fraRietveld.Visible = False
+        If Not frmmaterialinputs.cbomanualcement.Checked Then frmmaterialinputs.assignBoguecementchemistry(frmmaterialinputs.cementtype)
+        frmmaterialinputs.assignalphabetatau()
+        frmmaterialinputs.assignsealalphabetatau()
         mnuBogue.Checked = True
         mnuRietveld.Checked = False
     End Sub
@@ -81,6 +86,9 @@ Partial Public Class formtoc
         frmmaterialinputs.usebogueequations = False
         frmmaterialinputs.frabogue.Visible = False
         frmmaterialinputs.fraRietveld.Visible = True
+        If Not frmmaterialinputs.cbomanualcement.Checked Then frmmaterialinputs.assignRietveldcementchemistry(frmmaterialinputs.cementtype)
+        frmmaterialinputs.assignalphabetatau()
+        frmmaterialinputs.assignsealalphabetatau()
         mnuBogue.Checked = False
         mnuRietveld.Checked = True
     End Sub

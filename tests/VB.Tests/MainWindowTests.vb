@@ -91,6 +91,31 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub CementMethodSwitchLoadsThatMethodsChemistryAndHydration()
+        ' File > New, mass concrete, OK.
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        ' The member type OK shows the toolbar of the program's main window.
+        HeatGeneration.My.MyProject.Forms.formtoc.InitializeMyToolBar()
+        item(toc.Menu.MenuItems, "New").PerformClick()
+        CType(control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete"), RadioButton).Checked = True
+        CType(control(HeatGeneration.formtoc.frmmembertype, "cmdok"), Button).PerformClick()
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Dim cement = control(material, "cbocementtype")
+        Dim bogue = material.hu
+        item(toc.Menu.MenuItems, "Rietveld").PerformClick()
+        Dim switched = {material.hu, material.actenergy, CDbl(CType(control(material, "nudalite"), NumericUpDown).Value)}
+        ' The values are those choosing the cement type gives under Rietveld.
+        Dim type = cement.Text
+        cement.Text = ""
+        cement.Text = type
+        Assert.Equal({material.hu, material.actenergy, CDbl(CType(control(material, "nudalite"), NumericUpDown).Value)}, switched)
+        Assert.NotEqual(bogue, material.hu)
+        item(toc.Menu.MenuItems, "Bogue (ASTM C 150)").PerformClick()
+        Assert.Equal(bogue, material.hu)
+    End Sub
+
+    <Fact>
     Public Sub FileMenuOffersSaveAndPrintOnlyWithAnAnalysis()
         Dim opened = general.filebeenopened
         Dim menufile = item(toc.Menu.MenuItems, "File")
