@@ -143,9 +143,13 @@ Partial Public Class formtoc
 
     ''' <summary>
     ''' The input forms refresh themselves in their Enter handlers. Mono raises Activated but not Enter
-    ''' when an MDI child becomes the active window, so there the active child's Enter is raised here.
+    ''' when an MDI child becomes the active window, so there the active child's Enter is raised here,
+    ''' once each time the active child changes (not again when the child's own message box closes).
     ''' </summary>
+    Private enteredchild As Form
     Private Sub formtoc_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If Me.ActiveMdiChild Is enteredchild Then Return
+        enteredchild = Me.ActiveMdiChild
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.ActiveMdiChild IsNot Nothing Then
             GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me.ActiveMdiChild, New Object() {EventArgs.Empty})
         End If
