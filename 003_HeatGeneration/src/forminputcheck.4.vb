@@ -229,6 +229,7 @@ Partial Public Class forminputcheck
             ListView1.Items(c - 1).SubItems.Add("Nurse-Saul")
             ' The method row is marked as a default whenever Nurse-Saul is chosen.
             defaultvalue(1, 1)
+            c = c + 1
             ' a and b are listed only when both are nonzero. With either at zero, only the method
             ' row shows.
             If frmmechanicalproperties.a <> 0 And frmmechanicalproperties.b <> 0 Then
@@ -250,8 +251,6 @@ Partial Public Class forminputcheck
                 c = c + 1
             End If
         Else
-            ' Unlike the Nurse-Saul branch, this one advances c after the method row before adding
-            ' Q.
             ListView1.Items(c - 1).SubItems.Add("Equivalent Age")
 
             c = c + 1

@@ -191,6 +191,18 @@ Public Class DeckPrecastPavementTests
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
     End Sub
 
+    <Fact>
+    Public Sub InputCheckListsNurseSaulAAndBOnTheirOwnRows()
+        newanalysis("radbridgedeck", 8)
+        Dim check = HeatGeneration.formtoc.frminputcheck, mechanical = HeatGeneration.formtoc.frmmechanicalproperties
+        ' The main window raises Enter for the input check when it becomes the active child.
+        GetType(Control).GetMethod("OnEnter", members).Invoke(check, New Object() {EventArgs.Empty})
+        Dim rows = CType(control(check, "ListView1"), ListView).Items.Cast(Of ListViewItem)().
+            Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToList()
+        Assert.Equal({"Maturity Method|Nurse-Saul", "a|-8000|" & control(mechanical, "lblaunit").Text, "b|3500|" & control(mechanical, "lblbunit").Text},
+                     rows.Skip(rows.FindIndex(Function(r) r.StartsWith("Maturity Method"))).Take(3))
+    End Sub
+
     ''' <summary>Chloride into a 200 mm deck over 20 years at a constant 20 °C, surface at most maxCs.</summary>
     Private Shared Function chloride(ByVal maxCs As Decimal, ByVal exposure As String) As HeatGeneration.diffusion1D
         control(HeatGeneration.formtoc.frmcorrosioninputs, "cboexposureclass").Text = exposure
