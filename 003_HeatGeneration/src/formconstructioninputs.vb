@@ -363,9 +363,8 @@ Public Class formconstructioninputs
     End Sub
 
     Private Sub txtplacementtemp_TextChanged(sender As Object, e As EventArgs) Handles txtplacementtemp.TextChanged
-        ' Uses checktext rather than checktextallownegative, which the soil and water boxes use. A
-        ' True result stores 0.
-        If frmGeneral.checktext(txtplacementtemp.Text) = True Then
+        ' A True result stores 0; below-zero temperatures are allowed, as in the soil and water boxes.
+        If frmGeneral.checktextallownegative(txtplacementtemp.Text) = True Then
             placementtemp = 0
         Else
             placementtemp = CDbl(txtplacementtemp.Text)

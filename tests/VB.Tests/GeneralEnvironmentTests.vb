@@ -55,6 +55,12 @@ Public Class GeneralEnvironmentTests
     End Sub
 
     <Fact>
+    Public Sub PlacementTemperatureBelowZeroIsKept()
+        control(HeatGeneration.formtoc.frmconstructioninputs, "txtplacementtemp").Text = "-6.4"
+        Assert.Equal(-6.4, HeatGeneration.formtoc.frmconstructioninputs.placementtemp)
+    End Sub
+
+    <Fact>
     Public Sub CalcweatherTakesTheStationFileForTheDates()
         Dim rows = stationrows("TX, Houston")
         choose("TX, Houston", New Date(2023, 7, 1), 3, 0)
