@@ -67,12 +67,17 @@ Partial Public Class formtoc
 
     ''' <summary>
     ''' Bogue: cement phases from the oxide analysis (frabogue). Rietveld: measured phases
-    ''' (fraRietveld). Both frames sit at the same place on the material inputs form.
+    ''' (fraRietveld). Both frames sit at the same place on the material inputs form. As choosing the
+    ''' cement type does, the switch loads that method's values for the cement type, unless they are
+    ''' entered by hand, and recomputes the hydration parameters the analyses read.
     ''' </summary>
     Private Sub mnuBogue_Click(sender As Object, e As EventArgs) Handles mnuBogue.Click
         frmmaterialinputs.usebogueequations = True
         frmmaterialinputs.frabogue.Visible = True
         frmmaterialinputs.fraRietveld.Visible = False
+        If Not frmmaterialinputs.cbomanualcement.Checked Then frmmaterialinputs.assignBoguecementchemistry(frmmaterialinputs.cementtype)
+        frmmaterialinputs.assignalphabetatau()
+        frmmaterialinputs.assignsealalphabetatau()
         mnuBogue.Checked = True
         mnuRietveld.Checked = False
     End Sub
@@ -81,6 +86,9 @@ Partial Public Class formtoc
         frmmaterialinputs.usebogueequations = False
         frmmaterialinputs.frabogue.Visible = False
         frmmaterialinputs.fraRietveld.Visible = True
+        If Not frmmaterialinputs.cbomanualcement.Checked Then frmmaterialinputs.assignRietveldcementchemistry(frmmaterialinputs.cementtype)
+        frmmaterialinputs.assignalphabetatau()
+        frmmaterialinputs.assignsealalphabetatau()
         mnuBogue.Checked = False
         mnuRietveld.Checked = True
     End Sub
@@ -135,9 +143,13 @@ Partial Public Class formtoc
 
     ''' <summary>
     ''' The input forms refresh themselves in their Enter handlers. Mono raises Activated but not Enter
-    ''' when an MDI child becomes the active window, so there the active child's Enter is raised here.
+    ''' when an MDI child becomes the active window, so there the active child's Enter is raised here,
+    ''' once each time the active child changes (not again when the child's own message box closes).
     ''' </summary>
+    Private enteredchild As Form
     Private Sub formtoc_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If Me.ActiveMdiChild Is enteredchild Then Return
+        enteredchild = Me.ActiveMdiChild
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.ActiveMdiChild IsNot Nothing Then
             GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me.ActiveMdiChild, New Object() {EventArgs.Empty})
         End If

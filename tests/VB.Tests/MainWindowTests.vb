@@ -91,6 +91,60 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub CementMethodSwitchLoadsThatMethodsChemistryAndHydration()
+        ' File > New, mass concrete, OK.
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        ' The member type OK shows the toolbar of the program's main window.
+        HeatGeneration.My.MyProject.Forms.formtoc.InitializeMyToolBar()
+        item(toc.Menu.MenuItems, "New").PerformClick()
+        CType(control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete"), RadioButton).Checked = True
+        CType(control(HeatGeneration.formtoc.frmmembertype, "cmdok"), Button).PerformClick()
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Dim cement = control(material, "cbocementtype")
+        Dim bogue = material.hu
+        item(toc.Menu.MenuItems, "Rietveld").PerformClick()
+        Dim switched = {material.hu, material.actenergy, CDbl(CType(control(material, "nudalite"), NumericUpDown).Value)}
+        ' The values are those choosing the cement type gives under Rietveld.
+        Dim type = cement.Text
+        cement.Text = ""
+        cement.Text = type
+        Assert.Equal({material.hu, material.actenergy, CDbl(CType(control(material, "nudalite"), NumericUpDown).Value)}, switched)
+        Assert.NotEqual(bogue, material.hu)
+        item(toc.Menu.MenuItems, "Bogue (ASTM C 150)").PerformClick()
+        Assert.Equal(bogue, material.hu)
+    End Sub
+
+    ''' <summary>
+    ''' The main window without its start-up (the licence, then data read from beside the running
+    ''' program, which here is the test host), only to hold MDI children.
+    ''' </summary>
+    Private Class MdiHost
+        Inherits HeatGeneration.formtoc
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ChildIsEnteredOnlyWhenItBecomesTheActiveChild()
+        Dim main As New MdiHost With {.IsMdiContainer = True}
+        Dim entered As New List(Of String)
+        Dim check As New Form With {.Text = "Input Check"}, environment As New Form With {.Text = "Environment Inputs"}
+        For Each child In {check, environment}
+            child.MdiParent = main
+            AddHandler child.Enter, Sub(sender, e) entered.Add(sender.Text)
+        Next
+        main.Show()
+        check.Show()
+        ' Activated again, as when its own message box closes: no second Enter.
+        check.Activate()
+        environment.Show()
+        check.Activate()
+        Assert.Equal({"Input Check", "Environment Inputs", "Input Check"}, entered)
+        main.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub FileMenuOffersSaveAndPrintOnlyWithAnAnalysis()
         Dim opened = general.filebeenopened
         Dim menufile = item(toc.Menu.MenuItems, "File")
