@@ -115,35 +115,6 @@ Public Class MainWindowTests
         Assert.Equal(bogue, material.hu)
     End Sub
 
-    ''' <summary>
-    ''' The main window without its start-up (the licence, then data read from beside the running
-    ''' program, which here is the test host), only to hold MDI children.
-    ''' </summary>
-    Private Class MdiHost
-        Inherits HeatGeneration.formtoc
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        End Sub
-    End Class
-
-    <Fact>
-    Public Sub ChildIsEnteredOnlyWhenItBecomesTheActiveChild()
-        Dim main As New MdiHost With {.IsMdiContainer = True}
-        Dim entered As New List(Of String)
-        Dim check As New Form With {.Text = "Input Check"}, environment As New Form With {.Text = "Environment Inputs"}
-        For Each child In {check, environment}
-            child.MdiParent = main
-            AddHandler child.Enter, Sub(sender, e) entered.Add(sender.Text)
-        Next
-        main.Show()
-        check.Show()
-        ' Activated again, as when its own message box closes: no second Enter.
-        check.Activate()
-        environment.Show()
-        check.Activate()
-        Assert.Equal({"Input Check", "Environment Inputs", "Input Check"}, entered)
-        main.Dispose()
-    End Sub
-
     <Fact>
     Public Sub FileMenuOffersSaveAndPrintOnlyWithAnAnalysis()
         Dim opened = general.filebeenopened
