@@ -96,6 +96,9 @@ Partial Public Class formGeneral
 			' after. Example: 50.8 mm / 25.4 = 2.0 in.
 			formtoc.frmcorrosioninputs.nudsteelcover.Value = Math.Round(Convert.ToDouble(formtoc.frmcorrosioninputs.nudsteelcover.Value) / 25.4, 1)
 			formtoc.frmcorrosioninputs.nudsteelcover.Maximum = 3
+			formtoc.frmcorrosioninputs.nudintervaldepth.Minimum = 0.25D
+			formtoc.frmcorrosioninputs.nudintervaldepth.Value = Math.Round(Convert.ToDouble(formtoc.frmcorrosioninputs.nudintervaldepth.Value) / 25.4, 2)
+			formtoc.frmcorrosioninputs.nudintervaldepth.Maximum = 25.5D
 			formtoc.frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (1 gal/yd³)"
 			formtoc.frmcorrosioninputs.lblCNIdoseunits.Text = "gal/yd³"
 			' The dose steps by 1 in English and by 5 in metric, so 1 gal/yd³ is treated as 5
@@ -173,6 +176,9 @@ Partial Public Class formGeneral
             ' multiplied, and the Minimum goes up after.
             formtoc.frmcorrosioninputs.nudsteelcover.Value = Math.Round(Convert.ToDouble(formtoc.frmcorrosioninputs.nudsteelcover.Value) * 25.4, 1)
             formtoc.frmcorrosioninputs.nudsteelcover.Minimum = 12.7D
+            formtoc.frmcorrosioninputs.nudintervaldepth.Maximum = 647.7D
+            formtoc.frmcorrosioninputs.nudintervaldepth.Value = Math.Round(Convert.ToDouble(formtoc.frmcorrosioninputs.nudintervaldepth.Value) * 25.4, 2)
+            formtoc.frmcorrosioninputs.nudintervaldepth.Minimum = 6.35D
 
             converttometric(roundCC)
 

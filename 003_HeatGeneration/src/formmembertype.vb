@@ -712,7 +712,7 @@ Public Class formmembertype
             formtoc.frmcorrosioninputs.nudintervaldepth.Maximum = 25.5
         Else
             formtoc.frmcorrosioninputs.nudintervaldepth.Maximum = 647.7
-            formtoc.frmcorrosioninputs.nudintervaldepth.Value = formtoc.frmGeneral.deffrmcorrosioninputsnudintervaldepth
+            formtoc.frmcorrosioninputs.nudintervaldepth.Value = formtoc.frmGeneral.deffrmcorrosioninputsnudintervaldepth * 25.4
             formtoc.frmcorrosioninputs.nudintervaldepth.Minimum = 6.35
         End If
 
@@ -734,7 +734,7 @@ Public Class formmembertype
             ' 0.5 in = 12.7 mm and 3 in = 76.2 mm. The bound that widens for the current units
             ' comes before Value.
             formtoc.frmcorrosioninputs.nudsteelcover.Minimum = 0.5
-            formtoc.frmcorrosioninputs.nudsteelcover.Value = formtoc.frmGeneral.deffrmcorrosioninputssteelcover
+            formtoc.frmcorrosioninputs.nudsteelcover.Value = formtoc.frmGeneral.deffrmcorrosioninputssteelcover / If(formtoc.frmGeneral.defunittype = unittypeenum.english, 1, 25.4)
             formtoc.frmcorrosioninputs.nudsteelcover.Maximum = 3
             formtoc.frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (1 gal/yd³)"
             formtoc.frmcorrosioninputs.lblCNIdoseunits.Text = "gal/yd³"
@@ -747,7 +747,7 @@ Public Class formmembertype
             formtoc.frmcorrosioninputs.nudCNIdose.Maximum = 6
         Else
             formtoc.frmcorrosioninputs.nudsteelcover.Maximum = 76.2
-            formtoc.frmcorrosioninputs.nudsteelcover.Value = formtoc.frmGeneral.deffrmcorrosioninputssteelcover
+            formtoc.frmcorrosioninputs.nudsteelcover.Value = formtoc.frmGeneral.deffrmcorrosioninputssteelcover * If(formtoc.frmGeneral.defunittype = unittypeenum.english, 25.4, 1)
             formtoc.frmcorrosioninputs.nudsteelcover.Minimum = 12.7
             formtoc.frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (5 L/m³)"
             formtoc.frmcorrosioninputs.lblCNIdoseunits.Text = "L/m³"

@@ -271,8 +271,8 @@ Partial Public Class formtoc
         Dim duration As String
         duration = ""
         Input(1, duration)
-        ' The duration is stored as text. Text not listed here leaves nudtempduration unchanged,
-        ' and that value then sets how many weather entries are read.
+        ' The duration is stored as text ("10 days"), and its number then sets how many weather
+        ' entries are read.
         Select Case duration
             Case "1 day" : frmGeneral.nudtempduration.Value = 1
             Case "2 days" : frmGeneral.nudtempduration.Value = 2
@@ -282,6 +282,7 @@ Partial Public Class formtoc
             Case "6 days" : frmGeneral.nudtempduration.Value = 6
             Case "7 days" : frmGeneral.nudtempduration.Value = 7
             Case "14 days" : frmGeneral.nudtempduration.Value = 14
+            Case Else : frmGeneral.nudtempduration.Value = Val(duration)
         End Select
         Input(1, frmGeneral.cboreliability.Text)
         Input(1, frmGeneral.cboplacementtime.Text)

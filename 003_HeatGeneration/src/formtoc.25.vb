@@ -29,6 +29,8 @@ Partial Public Class formtoc
             End Select
             ' Save writes back to the file that was opened.
             filename = open1.FileName
+            ' As after New, the unit buttons convert the inputs from here on.
+            frmGeneral.changeunits = True
         Catch ex As IO.IOException
             MsgBox("There is an error in opening the file.")
         Finally

@@ -98,6 +98,32 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub MetricDeckOpensOverItselfAndOverAnEnglishAnalysisAndConvertsBack()
+        ' General Inputs > Metric ("Convert To Metric?" OK) on a 10-day wood-formed deck.
+        newanalysis()
+        HeatGeneration.formtoc.frmshape.raddeckwoodforms.Checked = True
+        general.nudtempduration.Value = 10
+        answer("OK")
+        general.optmetric.PerformClick()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        Dim metric = tempfile("metric.dat")
+        menu("mnusaveas_Click", "save1", metric)
+        menu("mnuopen_Click", "open1", metric)
+        ' A new English analysis, units not yet switchable as before any New, stands for a fresh program.
+        newanalysis()
+        general.changeunits = False
+        menu("mnuopen_Click", "open1", metric)
+        Assert.Equal(0, general.unittype)
+        Assert.Equal(10D, general.nudtempduration.Value)
+        Assert.Equal(6.35D, corrosion.nudintervaldepth.Value)
+        Assert.Equal(50.8D, corrosion.nudsteelcover.Value)
+        answer("OK")
+        general.optenglish.PerformClick()
+        Assert.Equal(0.25D, corrosion.nudintervaldepth.Value)
+        Assert.Equal(2D, corrosion.nudsteelcover.Value)
+    End Sub
+
+    <Fact>
     Public Sub OlderHeaderIsReadByItsOwnVersion()
         newanalysis()
         Dim construction = HeatGeneration.formtoc.frmconstructioninputs
