@@ -599,7 +599,7 @@ Partial Public Class formcorrosioninputs
         m = Math.Round(m, 3)
         Return m
     End Function
-    Private Sub nudintervaldepth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudintervaldepth.ValueChanged
+    Friend Sub nudintervaldepth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudintervaldepth.ValueChanged
         Try
             If formtoc.frmGeneral.filebeenopened Then
 

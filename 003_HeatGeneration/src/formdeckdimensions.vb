@@ -175,6 +175,11 @@ Public Class formdeckdimensions
 
     End Sub
 
+    Private Sub nuddeckthickness_ValueChanged(sender As Object, e As EventArgs) Handles nuddeckthickness.ValueChanged
+        ' The initial chloride profile runs to the deck bottom, so it is laid out again, as for a new interval.
+        formtoc.frmcorrosioninputs.nudintervaldepth_ValueChanged(sender, e)
+    End Sub
+
     Private Sub formdeckdimensions_Enter(sender As Object, e As EventArgs) Handles Me.Enter
         ' Unit type 1 shows inches, and any other value shows mm.
         If formtoc.frmGeneral.unittype = 1 Then

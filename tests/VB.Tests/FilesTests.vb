@@ -124,6 +124,17 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub DeckOfAnotherThicknessOpensPastItsChlorideProfile()
+        newanalysis()
+        HeatGeneration.formtoc.frmdeckdimensions.nuddeckthickness.Value = 10
+        HeatGeneration.formtoc.frmcorrosioninputs.nudsteelcover.Value = 2.5D
+        Dim saved = tempfile("thick.dat")
+        menu("mnusaveas_Click", "save1", saved)
+        menu("mnuopen_Click", "open1", saved)
+        Assert.Equal(2.5D, HeatGeneration.formtoc.frmcorrosioninputs.nudsteelcover.Value)
+    End Sub
+
+    <Fact>
     Public Sub OlderHeaderIsReadByItsOwnVersion()
         newanalysis()
         Dim construction = HeatGeneration.formtoc.frmconstructioninputs
