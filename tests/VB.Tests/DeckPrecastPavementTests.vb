@@ -8,6 +8,8 @@ Public Class DeckPrecastPavementTests
     ' The main window is the program's default formtoc instance, which the member type OK uses.
     Private Shared ReadOnly toc As HeatGeneration.formtoc = maintoc()
     Private Shared ReadOnly deck As HeatGeneration.form1Dresults = HeatGeneration.formtoc.frm1Dresults
+    ' A fresh folder for this run's files.
+    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
 
@@ -46,7 +48,7 @@ Public Class DeckPrecastPavementTests
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
         weather()
-        HeatGeneration.formtoc.frmmembertype.Show()
+        toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
         control(HeatGeneration.formtoc.frmmembertype, membertype).Checked = True
         control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(choice)
@@ -99,7 +101,7 @@ Public Class DeckPrecastPavementTests
 
     ''' <summary>Clicks an export button and answers its save dialog with path as a text file.</summary>
     Private Shared Function export(ByVal button As Object, ByVal name As String) As String()
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        Dim path = IO.Path.Combine(folder, name)
         IO.File.Delete(path)
         Dim answer As New Timer With {.Interval = 200}
         AddHandler answer.Tick, Sub()

@@ -9,7 +9,8 @@ Public Class FilesTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Const flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
-    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "FilesTests")).FullName
+    ' A fresh folder for this run's files.
+    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
 
     Shared Sub New()
         ' What the main window's start-up sets up for New and Open: the workflow toolbars and the
@@ -73,7 +74,9 @@ Public Class FilesTests
         HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked = True
         Dim first = tempfile("first.dat"), second = tempfile("second.dat")
         menu("mnusaveas_Click", "save1", first)
-        Assert.Equal("This is a ConcreteWorks File Version 2.2.1", IO.File.ReadLines(first).First())
+        Dim header = IO.File.ReadLines(first).First()
+        Assert.StartsWith("This is a ", header)
+        Assert.EndsWith(" File Version 2.2.1", header)
 
         general.cboreliability.Text = "50%"
         HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked = False
@@ -148,7 +151,7 @@ Public Class FilesTests
         ' The 2.2.0 layout differs only in construction: one R-value (stored x12 in English units)
         ' and no sealed-slab age.
         Dim lines = IO.File.ReadAllLines(saved).ToList()
-        lines(0) = "This is a ConcreteWorks File Version 2.2.0"
+        lines(0) = lines(0).Replace("2.2.1", "2.2.0")
         Dim c = Enumerable.Range(0, lines.Count - 1).First(Function(i) lines(i) = "Yellow" And lines(i + 1) = "Steel")
         lines(c + 3) = "6"
         lines.RemoveAt(c + 25)

@@ -4,15 +4,21 @@
 ''' chloride model behind the footing and the caps. The forms are the program's shared instances.
 ''' </summary>
 Public Class MassConcreteTests
-    Private Shared ReadOnly toc As New HeatGeneration.formtoc
+    Private Shared ReadOnly toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
     ' Exceptions the UI thread reports while the tests pump its messages (Mono ends the
     ' application on one no handler takes, as no message loop runs here).
     Private Shared ReadOnly uierrors As New List(Of Exception)
+    ' A fresh folder for this run's files.
+    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
 
     Shared Sub New()
         AddHandler Application.ThreadException, Sub(sender, e) uierrors.Add(e.Exception)
+        ' What the main window's start-up sets up for New: its workflow toolbars, and forms that
+        ' hide rather than close.
+        toc.InitializeMyToolBar()
+        general.programclose = True
     End Sub
 
     ' Controls and result arrays are Friend or Private members of the program, so they are found by name.
@@ -39,11 +45,9 @@ Public Class MassConcreteTests
         ' The seal-slab age limit follows the duration, so the default duration is put back first.
         control(general, "nudtempduration").Value = 4
         toc.loadpicturefilesfromresources()
-        Dim membertype = HeatGeneration.formtoc.frmmembertype
-        membertype.hideallnotincommon()
-        membertype.setupmassconcretedisplay()
-        membertype.membertypeid = 1
-        membertype.GetType().GetMethod("newfile", members).Invoke(membertype, Nothing)
+        toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(choice)
         control(general, "cboprojectlocation").Text = "TX, Houston"
         control(general, "MonthCalendar1").SelectionStart = New Date(2023, 7, 1)
@@ -95,7 +99,7 @@ Public Class MassConcreteTests
         Dim rows = CType(control(results, "Listresults"), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
         Assert.Contains("Time to steel Corrosion", rows)
 
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "masscon_export.txt")
+        Dim file = IO.Path.Combine(folder, "masscon_export.txt")
         results.exportrectcoltext(file)
         Dim lines = IO.File.ReadAllLines(file)
         Assert.Equal(2 * 24 * 12 + 2, lines.Length)
@@ -118,7 +122,7 @@ Public Class MassConcreteTests
         Assert.True(T(1, col.N, peak) > T(col.M - 1, 2, peak) + 5)
         Assert.True(field(Of Double())(col, "crackingrisk").Max() > 0, "no stresses")
         Assert.Contains(CType(control(col, "Listresults"), ListView).Items.Cast(Of ListViewItem)(), Function(i) i.Text = "Cracking Probability Index")
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "masscon_stress.txt")
+        Dim file = IO.Path.Combine(folder, "masscon_stress.txt")
         col.exportrectcolstressexcel(file)
         Assert.Contains(IO.File.ReadAllLines(file).Skip(2), Function(l) l.Split(ControlChars.Tab).Skip(1).Any(Function(v) Val(v) <> 0))
     End Sub

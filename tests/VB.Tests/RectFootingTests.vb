@@ -6,6 +6,8 @@ Public Class RectFootingTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
     Private Shared ReadOnly footing As HeatGeneration.formrectfootingfinite = HeatGeneration.formtoc.frmrectfootfinite
     Private Shared ReadOnly toc As HeatGeneration.formtoc = startup()
+    ' A fresh folder for this run's files.
+    Private Shared ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
 
     Private Const members As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
 
@@ -44,7 +46,7 @@ Public Class RectFootingTests
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         Assert.NotNull(toc)
         general.resetdefaults()
-        HeatGeneration.formtoc.frmmembertype.Show()
+        toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
         control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete").Checked = True
         control(HeatGeneration.formtoc.frmmembertype, "cmdok").PerformClick()
         HeatGeneration.formtoc.frmshape.optshape(2)
@@ -108,7 +110,7 @@ Public Class RectFootingTests
         Assert.True(core(peak) > footing.freshtemp + 3, "no thermocouple history")
         Assert.True(core(peak) >= edge(peak))
 
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rectfooting_export.txt")
+        Dim file = IO.Path.Combine(folder, "rectfooting_export.txt")
         footing.exportrectcoltext(file)
         Dim lines = IO.File.ReadAllLines(file)
         Assert.Equal(CInt(footing.totaltime * 24 * 12) + 2, lines.Length)
