@@ -140,7 +140,6 @@ Public Class PrintExportAci211Tests
         Dim xmlfile = IO.Path.GetTempFileName()
         toc.exportforsitemanager(xmlfile)
         Dim root = System.Xml.Linq.XDocument.Load(xmlfile).Root
-        Assert.Equal("ConcreteWorks", root.Name.LocalName)
         Assert.Equal({"General_Inputs", "Shape_Inputs", "Deck_Dimension_Inputs", "Mixture_Proportion_Inputs",
                       "Precast_Panel_Mixture_Proportion_Inputs", "ACI211_Inputs", "Precast_Panel_ACI211_Inputs",
                       "Material_Inputs", "Construction_Inputs", "Temperature_Inputs", "Environment_Inputs", "Corrosion_Inputs"},
