@@ -384,18 +384,9 @@ Partial Public Class formrectfootingfinite
     ''' formRectangularCapfinite.
     ''' </summary>
     Public Sub showcomparisontempdata()
-        Dim maxtinval(totaltime * 24 * 3600 / 300) As Double
         Dim postprocess As New postprocessor
         Dim title As String = postprocess.getcomparisoncharttitle(formtoc.frmshape.Choice)
-        For slot As Integer = 1 To totaltime * 24 * 3600 / 300
-            maxtinval(slot) = -1000
-            For i As Integer = 2 To concbottom
-                For j As Integer = 1 To concside
-                    maxtinval(slot) = Math.Max(maxtinval(slot), T(i, j, slot))
-                Next
-            Next
-        Next
-        postprocess.showcomparisonchart(title, maxtinval)
+        postprocess.showcomparisonchart(title, postprocess.stepmaxima(T, concbottom, concside, totaltime * 24 * 3600 / 300))
     End Sub
 
     Private Sub cmdexportexcel_Click(sender As Object, e As EventArgs) Handles cmdexportexcel.Click

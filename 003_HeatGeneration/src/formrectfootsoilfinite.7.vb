@@ -58,16 +58,7 @@ Partial Public Class formrectfootsoilfinite
         Dim plotter As New postprocessor
 
         comparisoncharttitle = plotter.getcomparisoncharttitle(formtoc.frmshape.Choice)
-        Dim maxtinval(totaltime * 24 * 3600 / 300) As Double
-        For slot As Integer = 1 To totaltime * 24 * 3600 / 300
-            maxtinval(slot) = -1000
-            For i As Integer = 2 To concbottom
-                For j As Integer = 1 To concside
-                    maxtinval(slot) = Math.Max(maxtinval(slot), T(i, j, slot))
-                Next
-            Next
-        Next
-        plotter.showcomparisonchart(comparisoncharttitle, maxtinval)
+        plotter.showcomparisonchart(comparisoncharttitle, plotter.stepmaxima(T, concbottom, concside, totaltime * 24 * 3600 / 300))
     End Sub
 
     Private Sub cmdcomparison_Click(sender As Object, e As EventArgs) Handles cmdcomparison.Click

@@ -75,6 +75,22 @@ Public Class postprocessor
         Return comparisontitle
     End Function
     ''' <summary>
+    ''' The highest concrete temperature T(i, j, step), rows 2 to lastrow and columns 1 to lastcol,
+    ''' of each 300 s step from 1 to steps, for showcomparisonchart.
+    ''' </summary>
+    Function stepmaxima(T(,,) As Double, lastrow As Integer, lastcol As Integer, steps As Integer) As Double()
+        Dim maxtinval(steps) As Double
+        For slot As Integer = 1 To steps
+            maxtinval(slot) = -1000
+            For i As Integer = 2 To lastrow
+                For j As Integer = 1 To lastcol
+                    maxtinval(slot) = Math.Max(maxtinval(slot), T(i, j, slot))
+                Next
+            Next
+        Next
+        Return maxtinval
+    End Function
+    ''' <summary>
     ''' Opens a window titled title charting maxtemps, the highest concrete temperature (°C) of
     ''' each 300 s step from index 1, in the analysis's temperature unit against hours.
     ''' </summary>
