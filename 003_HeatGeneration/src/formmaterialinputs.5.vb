@@ -637,14 +637,14 @@ Partial Public Class formmaterialinputs
     Sub assigndiffusionparameters()
         Dim diffusionparameters(2) As Double
         ' When cmdnext reads "OK", the bottom values are set and the last flag is forced False.
-        ' Otherwise the top values use the radio button, and D is capped at 1.
+        ' Otherwise the top values use the radio button, and D is capped at 500.
         If cmdnext.Text = "OK" Then
             diffusionparameters = formtoc.frmcorrosioninputs.assigndiffusionparameters(formtoc.frmmixtureproportioninputs.watertocementitious, formtoc.frmmixtureproportioninputs.silicafumecontent, formtoc.frmmixtureproportioninputs.sackscementtemp, formtoc.frmmixtureproportioninputs.classccontent, formtoc.frmmixtureproportioninputs.classfcontent, formtoc.frmmixtureproportioninputs.ultrafinecontent, formtoc.frmmixtureproportioninputs.slagcontent, False)
             formtoc.frmcorrosioninputs.nudbottomD.Text = diffusionparameters(0)
             formtoc.frmcorrosioninputs.nudbottomm.Text = diffusionparameters(1)
         Else
             diffusionparameters = formtoc.frmcorrosioninputs.assigndiffusionparameters(formtoc.frmmixtureproportioninputs.watertocementitious, formtoc.frmmixtureproportioninputs.silicafumecontent, formtoc.frmmixtureproportioninputs.sackscementtemp, formtoc.frmmixtureproportioninputs.classccontent, formtoc.frmmixtureproportioninputs.classfcontent, formtoc.frmmixtureproportioninputs.ultrafinecontent, formtoc.frmmixtureproportioninputs.slagcontent, formtoc.frmcorrosioninputs.radaminesandesters.Checked)
-            If diffusionparameters(0) > 1 Then diffusionparameters(0) = 1
+            If diffusionparameters(0) > 500 Then diffusionparameters(0) = 500
 
             formtoc.frmcorrosioninputs.nudtopD.Text = diffusionparameters(0)
             formtoc.frmcorrosioninputs.nudtopm.Text = diffusionparameters(1)
