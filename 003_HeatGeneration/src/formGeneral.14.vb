@@ -291,13 +291,13 @@ Partial Public Class formGeneral
                         ' raised before its value is scaled up. At 0.2 × targetconcmass the
                         ' ceiling matches the 20 percent limit of the other unit.
                         formtoc.frmcorrosioninputs.nudmaxCs.Maximum = 0.2 * targetconcmass
-                        ' Mass/volume is value × targetconcmass, cut (not rounded) to two
-                        ' decimals, e.g. 0.05374 × 3900 = 209.586, stored as 209.58.
-                        formtoc.frmcorrosioninputs.nudmaxCs.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudmaxCs.Value * targetconcmass * 100) / 100
+                        ' Mass/volume is value / 100 × targetconcmass, cut (not rounded) to four
+                        ' decimals, e.g. 0.05374 % of 3900 = 2.09586, stored as 2.0958.
+                        formtoc.frmcorrosioninputs.nudmaxCs.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudmaxCs.Value * targetconcmass * 100) / 100 / 100
                         formtoc.frmcorrosioninputs.nudtopClthresshold.Maximum = 0.2 * targetconcmass
-                        formtoc.frmcorrosioninputs.nudtopClthresshold.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudtopClthresshold.Value * targetconcmass * 100) / 100
+                        formtoc.frmcorrosioninputs.nudtopClthresshold.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudtopClthresshold.Value * targetconcmass * 100) / 100 / 100
                         formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum = 0.2 * targetconcmass
-                        formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudbottomClthresshold.Value * targetconcmass * 100) / 100
+                        formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = Math.Truncate(formtoc.frmcorrosioninputs.nudbottomClthresshold.Value * targetconcmass * 100) / 100 / 100
                     ' Percent is value / targetconcmass × 100, with no truncation. targetconcmass
                     ' must be nonzero, because an infinite quotient cannot be stored in the
                     ' Decimal Value and the assignment throws.
