@@ -200,8 +200,6 @@ Public Class formmixtureproportioninputs
         Else
             cementcontent = txtcement.Text
         End If
-        ' For cement, freshtempcalc only runs while cmdnext reads "OK". The other downstream
-        ' updates always run.
         If cmdnext.Text = "OK" Then
             formtoc.frmtempinputs.freshtempcalc()
         End If
@@ -680,9 +678,7 @@ Public Class formmixtureproportioninputs
                         ' / 8.342 = 33.80, and 33.80 / 6.0 = 5.63, which rounds to 5.6.
                         waterpersack = Math.Round((watercontent / 8.342) / sackscement, 1)
                         watertocement = Math.Round(watercontent / cementcontent, 2)
-                        ' Ultra fine ash is left out of this denominator even though it counts
-                        ' toward the sack total above.
-                        watertocementitious = Math.Round(watercontent / (cementcontent + classccontent + classfcontent + slagcontent + silicafumecontent), 2)
+                        watertocementitious = Math.Round(watercontent / (cementcontent + classccontent + classfcontent + slagcontent + silicafumecontent + ultrafinecontent), 2)
                     End If
                 End If
             Case 0
@@ -713,7 +709,7 @@ Public Class formmixtureproportioninputs
                         ' 0.40.
                         waterpersack = Math.Round(watercontent / sackscement, 1)
                         watertocement = Math.Round(watercontent / cementcontent, 2)
-                        watertocementitious = Math.Round(watercontent / (cementcontent + classccontent + classfcontent + slagcontent + silicafumecontent), 2)
+                        watertocementitious = Math.Round(watercontent / (cementcontent + classccontent + classfcontent + slagcontent + silicafumecontent + ultrafinecontent), 2)
                     End If
                 End If
         End Select
