@@ -200,9 +200,7 @@ Public Class formmixtureproportioninputs
         Else
             cementcontent = txtcement.Text
         End If
-        If cmdnext.Text = "OK" Then
-            formtoc.frmtempinputs.freshtempcalc()
-        End If
+        formtoc.frmtempinputs.freshtempcalc()
         calculatemixtureindices()
         formtoc.frmmaterialinputs.assignalphabetatau()
         formtoc.frmmaterialinputs.assignsealalphabetatau()
