@@ -534,7 +534,7 @@ Partial Public Class formcorrosioninputs
         End If
 
         If ultrafinecontent > 0 Then
-            D28 = D28 * (0.17 + (0.829 * Math.Exp((ultrafinecontent / sackscementtemp * 100)) / 6.07))
+            D28 = D28 * (0.17 + (0.829 * Math.Exp((ultrafinecontent / sackscementtemp * 100) / -6.07)))
 
         End If
         If aminesandesters Then
