@@ -698,7 +698,7 @@ Partial Public Class formmaterialinputs
             Else
                 slagterm = 0
             End If
-            result = wcmcoef1 * wtocm / (wcmcoef2 + wtocm) + Math.Round(Math.Exp(constant + c4afcoef * ferrite / 100 * Cemt / weightcem + alkalicoef * (arcanite * 0.658) / 100 * cement / weightcem + facaocoef * perfa * facao + wrretcoef * wrret + pchrwrcoef * pchrwr), 3) + slagterm
+            result = wcmcoef1 * wtocm / (wcmcoef2 + wtocm) + Math.Round(Math.Exp(constant + c4afcoef * ferrite / 100 * Cemt / weightcem + alkalicoef * (arcanite * 0.658) / 100 * Cemt / weightcem + facaocoef * perfa * facao + wrretcoef * wrret + pchrwrcoef * pchrwr), 3) + slagterm
         End If
         ' Clamped the same way as beta: a non-positive sum becomes 0.
         If result > 0 Then
@@ -789,9 +789,8 @@ Partial Public Class formmaterialinputs
             Dim sfcoef As Double = -53280
             Dim wrretcoef As Double = -3016141
             Dim acclcoef As Double = -343309
-            ' Here the sulfate phases are scaled by cemt / Wc and the aluminate by cemt /
-            ' weightcem.
-            result = Math.Round(constant + sulfatecoef * ((gypsum + bassanite + anhydrite + arcanite) / 100 * cemt / Wc) * aluminate / 100 * cemt / weightcem + blainecoef * blaine + facaocoef * perfa * faCao + slagcoef * perslag + sfcoef * persf + wrretcoef * wrret + acclcoef * accl, 3)
+            ' Here the sulfate phases and the aluminate are each scaled by cemt / weightcem.
+            result = Math.Round(constant + sulfatecoef * ((gypsum + bassanite + anhydrite + arcanite) / 100 * cemt / weightcem) * aluminate / 100 * cemt / weightcem + blainecoef * blaine + facaocoef * perfa * faCao + slagcoef * perslag + sfcoef * persf + wrretcoef * wrret + acclcoef * accl, 3)
         End If
         If result < 25000 Then
             result = 25000
