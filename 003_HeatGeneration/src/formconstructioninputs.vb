@@ -774,6 +774,7 @@ Public Class formconstructioninputs
         removalage = CDbl(nudremovalage.Value)
     End Sub
     Private Sub nudblankettime_ValueChanged(sender As Object, e As EventArgs) Handles nudblankettime.ValueChanged
+        blanketcuretime = CDbl(nudblankettime.Value)
         If frmGeneral.changecorrosioninputsnow = True Then
             ' Caps the seal slab age so that it plus the blanket time stays at least one below
             ' nudtempduration times 24. Example: a duration of 7 and a blanket time of 4 give 7 *
