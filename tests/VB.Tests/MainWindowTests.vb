@@ -115,6 +115,107 @@ Public Class MainWindowTests
         Assert.Equal(bogue, material.hu)
     End Sub
 
+    ''' <summary>File > New, mass concrete, OK, then the mix's cement and water contents.</summary>
+    Private Shared Function newmix(ByVal cement As String, ByVal water As String) As HeatGeneration.formmixtureproportioninputs
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        toc.loadpicturefilesfromresources()
+        HeatGeneration.My.MyProject.Forms.formtoc.InitializeMyToolBar()
+        item(toc.Menu.MenuItems, "New").PerformClick()
+        CType(control(HeatGeneration.formtoc.frmmembertype, "radmassconcrete"), RadioButton).Checked = True
+        CType(control(HeatGeneration.formtoc.frmmembertype, "cmdok"), Button).PerformClick()
+        Dim mix = HeatGeneration.formtoc.frmmixtureproportioninputs
+        control(mix, "txtcement").Text = cement
+        control(mix, "txtwater").Text = water
+        Return mix
+    End Function
+
+    <Fact>
+    Public Sub CementTypeAndMethodKeepTheMixDref()
+        ' w/cm 0.40: 2.17e-12 x exp(0.40 / 0.279) = 91.0 x 10^-13 m²/s.
+        newmix("600", "240")
+        Dim dref = CType(control(HeatGeneration.formtoc.frmcorrosioninputs, "nudtopD"), NumericUpDown)
+        Assert.Equal(91D, dref.Value)
+        control(HeatGeneration.formtoc.frmmaterialinputs, "cbocementtype").Text = "Type I"
+        Assert.Equal(91D, dref.Value)
+        Try
+            item(toc.Menu.MenuItems, "Rietveld").PerformClick()
+            Assert.Equal(91D, dref.Value)
+        Finally
+            item(toc.Menu.MenuItems, "Bogue (ASTM C 150)").PerformClick()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ManualSurfaceChloridesConvertToMassPerVolume()
+        ' The default mix weighs 564 + 220 + 1800 + 1100 = 3684 lb/yd³, so 1 % is 36.84 lb/yd³.
+        newmix("564", "220")
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        Dim units = control(general, "cbochlorideunits")
+        Dim csmax = CType(control(corrosion, "nudmaxCs"), NumericUpDown)
+        Dim threshold = CType(control(corrosion, "nudtopClthresshold"), NumericUpDown)
+        CType(control(corrosion, "chkmanualchloridesurface"), CheckBox).Checked = True
+        Dim percent = threshold.Value
+        Try
+            For Each cs In {0.1D, 0.5D}
+                csmax.Value = cs
+                units.Text = "Mass/Volume"
+                Assert.Equal(CDbl(cs) * 36.84, CDbl(csmax.Value), 2)
+                Assert.Equal(CDbl(percent) * 36.84, CDbl(threshold.Value), 2)
+                units.Text = "Percent of Concrete"
+            Next
+        Finally
+            units.Text = "Percent of Concrete"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UltraFineAshCountsInTheRatioAndLowersDref()
+        Dim mix = newmix("500", "240")
+        CType(control(mix, "chkultrafine"), CheckBox).Checked = True
+        control(mix, "txtultrafine").Text = "100"
+        ' 240 / (500 + 100) = 0.40, the ash counted as in the sack total.
+        Assert.Equal(0.4, mix.watertocementitious)
+        ' 16.7 % ash: 91.0 x (0.17 + 0.829 x exp(-16.7 / 6.07)) = 20.3.
+        ' The box's text, as Mono's NumericUpDown can leave Value at an earlier text.
+        Assert.Equal("20.3", control(HeatGeneration.formtoc.frmcorrosioninputs, "nudtopD").Text)
+    End Sub
+
+    <Fact>
+    Public Sub CementContentUpdatesTheConstituentPlacementTemperature()
+        Dim mix = newmix("564", "220")
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        CType(control(construction, "radconstituenttemperatures"), RadioButton).Checked = True
+        control(mix, "txtcement").Text = "1200"
+        Dim shown = construction.placementtemp
+        HeatGeneration.formtoc.frmtempinputs.freshtempcalc()
+        Assert.Equal(construction.placementtemp, shown)
+    End Sub
+
+    <Fact>
+    Public Sub SealMixHydrationUsesTheSealMixAmounts()
+        Dim mix = newmix("600", "220")
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Try
+            item(toc.Menu.MenuItems, "Rietveld").PerformClick()
+            control(HeatGeneration.formtoc.frmprecastpanelmixproportions, "txtcement").Text = "500"
+            Dim seal = {material.sealalpha, material.sealactenergy}
+            ' The main mix with the seal mix's amounts gets the same values.
+            control(mix, "txtcement").Text = "500"
+            Assert.Equal(seal, {material.alpha, material.actenergy})
+        Finally
+            item(toc.Menu.MenuItems, "Bogue (ASTM C 150)").PerformClick()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BlanketTimeBoxSetsTheBlanketCureTime()
+        newmix("564", "220")
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        CType(control(construction, "nudblankettime"), NumericUpDown).Value = 8
+        Assert.Equal(8.0, construction.blanketcuretime)
+    End Sub
+
     <Fact>
     Public Sub FileMenuOffersSaveAndPrintOnlyWithAnAnalysis()
         Dim opened = general.filebeenopened
