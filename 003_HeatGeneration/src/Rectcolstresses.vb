@@ -224,8 +224,7 @@ Public Class Rectcolstresses
                         reloadElasticModrectfoot(time, Emod, tempM, tempN, stepspercalculated)
                         reloadPoissonrectfoot(time, Poisson, tempM, tempN, stepspercalculated)
 
-                    ' Uses the same footing loaders as case 2; the two cases differ only in the
-                    ' row offset used when results are stored.
+                    ' Uses the same footing loaders and stores results as case 2.
                     Case 3
                         formtoc.frmrectfootsoilfinite.backgroundCalculator.ReportProgress(time / TOTALTIME * 100)
                         '   LOAD IN ALL EQUATIONS HERE>...
@@ -314,11 +313,10 @@ Public Class Rectcolstresses
                     For d As Integer = 0 To totalnoNodes - 1
                         noderow = Int(d / NUMCOLS) '+ 1
                         templ = (d - (noderow * NUMCOLS))
-                        ' Same as case 2, except that rows shift by 1 instead of 2.
                         If templ > tempN - 3 Then 'This line changed 11-09-09 (pressure zone start from first free node -3 for side -1,-1,2 and 4
-                            arraytotalstresses(noderow + 2 - 1, templ - tempN + 3, time, 0) = Stress.Array(d)(0) * 0.0001450377377 'added 27-08-09 - code trying to get the node in mm at x divided by length of foot
-                            arraytotalstresses(noderow + 2 - 1, templ - tempN + 3, time, 1) = Stress.Array(d)(1) * 0.0001450377377
-                            arraytotalstresses(noderow + 2 - 1, templ - tempN + 3, time, 2) = Stress.Array(d)(2) * 0.0001450377377
+                            arraytotalstresses(noderow + 2, templ - tempN + 3, time, 0) = Stress.Array(d)(0) * 0.0001450377377 'added 27-08-09 - code trying to get the node in mm at x divided by length of foot
+                            arraytotalstresses(noderow + 2, templ - tempN + 3, time, 1) = Stress.Array(d)(1) * 0.0001450377377
+                            arraytotalstresses(noderow + 2, templ - tempN + 3, time, 2) = Stress.Array(d)(2) * 0.0001450377377
                         End If
                     Next
                 Case 4

@@ -138,6 +138,14 @@ Public Class MassConcreteTests
         ' Without the stress analysis there is no cracking risk to list.
         Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
+        If stresses Then
+            ' The stresses lie on the concrete rows, from the top face (row 2) to the bottom
+            ' (concbottom), and none on the row above the concrete.
+            Dim E = field(Of Double(,,,))(footing, "ElasticStress")
+            Dim stressed = Function(r As Integer) Enumerable.Range(0, E.GetUpperBound(2) + 1).Any(Function(k) E(r, 1, k, 0) <> 0)
+            Assert.False(stressed(1))
+            Assert.True(stressed(CInt(footing.concbottom)))
+        End If
     End Sub
 
     <Fact>
