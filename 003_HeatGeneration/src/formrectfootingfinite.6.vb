@@ -354,9 +354,7 @@ Partial Public Class formrectfootingfinite
 
             For j = 1 To N - 1 'concrete grid lines stop at gridline at N-1
 
-                ' The colder-than-air test here still looks at row 2, while the top surface below
-                ' is row 1.
-                If Ts > oldT(i, j) And i = 2 Then
+                If Ts > oldT(i, j) And i = 1 Then
                     denominator = 10.15
                 Else : denominator = 20.4
                 End If

@@ -234,6 +234,27 @@ Public Class RectFootingTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Under the top blanket, the top face of a footing in steel forms takes the same air film as in
+    ''' timber forms: the weaker one when the air is warmer than the surface, the stronger one when
+    ''' it is colder.
+    ''' </summary>
+    <Fact>
+    Public Sub SteelFormedTopUnderTheBlanketTakesTheAirFilmOfTheTimberFormedTop()
+        Dim f = grid()
+        f.cureblanketontop = True
+        f.GetType().GetField("toproughness", members).SetValue(f, 1.52)
+        f.wind = 2 : f.airemmisivity = 0.8 : f.topblanketabs = 0.65 : f.topblanketemm = 0.95
+        f.calckandCp2d() : f.initializeap12d() : f.calca02d() : f.calca12d() : f.calcap2d()
+        For Each air In {10.0, 30.0}
+            f.Ts = air : f.Tsapp = air
+            f.calcqaftercureblanket2d()
+            Dim timber = f.q(1, 1)
+            f.calcqaftercureblanketsteelforms2d()
+            Assert.Equal(timber, f.q(1, 1), 9)
+        Next
+    End Sub
+
     <Fact>
     Public Sub SideFormAndTopBlanketAreLinkedOnlyWhileTheyAreOn()
         Dim f = grid()
