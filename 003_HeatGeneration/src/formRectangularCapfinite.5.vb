@@ -104,9 +104,9 @@ Partial Public Class formRectangularCapfinite
         Next
     End Sub
     ''' <summary>
-    ''' Surface heat after the forms come off, with a top blanket. The non-precast branch never sets
-    ''' htop, hside or hbottom. It uses whatever values an earlier call left in the fields. The
-    ''' precast branch sets htop and hbottom but still reuses hside.
+    ''' Surface heat after the forms come off, with a top blanket. The non-precast branch sets htop,
+    ''' hside and hbottom at each node as calcqafterformremovalnoblanketontop does. The precast
+    ''' branch sets htop and hbottom but still reuses hside.
     ''' </summary>
     Sub calcqafterformremoval()
         Dim i, j As Integer
@@ -118,10 +118,15 @@ Partial Public Class formRectangularCapfinite
         If formtoc.frmconstructioninputs.cbocapbottom.Text <> "Precast Concrete" Then
             For i = 1 To M - 1
                 For j = 1 To N - 1
+                    If Ts > oldT(i, j) Then roughtop = 10.15 Else roughtop = 20.4
+                    If Ts > oldT(i, j) Then roughbottom = 20.4 Else roughbottom = 10.15
+                    htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hside = sideroughness * 15.89 * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hbottom = bottomroughness * roughbottom * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     If (i = 2 And j < N - 1) Then
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + topblanketemm * bolt * (oldT(i, j) + 273) ^ 4
-                        q(i, j) = deltax(i, j) * (side - ag)
+                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
                     ElseIf (i = 1 And j = N - 1) Then 'top corner node
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + emmconc * bolt * (oldT(i, j) + 273) ^ 4

@@ -158,6 +158,30 @@ Public Class MassConcreteTests
     End Sub
 
     ''' <summary>
+    ''' After the forms come off at 24 h under the top blanket, each exposed node's air film follows
+    ''' its own temperature, whatever film the blanket stage left, and the top concrete row keeps its
+    ''' heat of hydration.
+    ''' </summary>
+    <Fact>
+    Public Sub RectangularBentCapAfterFormRemovalTakesEachNodesAirFilm()
+        newanalysis(4, False)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+        Dim cap = analyse(HeatGeneration.formtoc.frmrectcapfinite)
+        Dim flux = Function(h As Double)
+                       cap.htop = h : cap.hside = h : cap.hbottom = h
+                       cap.calcqafterformremoval()
+                       Return cap.q.Cast(Of Double)().ToArray()
+                   End Function
+        Assert.Equal(flux(0), flux(50))
+        ' Without its generated heat, the top row's flux falls by just that heat.
+        Dim generated = cap.s(2, 1) * cap.deltax(2, 1) * cap.deltay(2, 1), withheat = cap.q(2, 1)
+        Assert.True(generated > 0)
+        cap.s(2, 1) = 0
+        cap.calcqafterformremoval()
+        Assert.Equal(generated, withheat - cap.q(2, 1), 9)
+    End Sub
+
+    ''' <summary>
     ''' Show Comparison Chart opens a window titled for the member that charts the highest
     ''' concrete temperature of each step, as the form's own temperature chart draws it.
     ''' </summary>
