@@ -492,9 +492,9 @@ Partial Public Class formTshapedfinite
         cpsideform = frmconstructioninputs.cpform
         rowsideform = frmconstructioninputs.rowform
 
-        kbottomform = frmconstructioninputs.kform
-        cpbottomform = frmconstructioninputs.cpform
-        rowbottomform = frmconstructioninputs.rowform
+        kbottomform = frmconstructioninputs.kbottomform
+        cpbottomform = frmconstructioninputs.cpbottomform
+        rowbottomform = frmconstructioninputs.rowbottomform
         curing()
 
         calcrowconc()

@@ -201,7 +201,15 @@ Public Class MassConcreteTests
     <Fact>
     Public Sub TShapedCapHeatsAndShowsAllResults()
         newanalysis(5, False)
-        checkresults(analyse(HeatGeneration.formtoc.frmtshapedfinite), "Chttemp", New Point(275, 260), New Point(160, 250))
+        ' Steel side forms (the default) on a timber bottom form.
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cbocapbottom").Text = "Wood"
+        Dim cap = analyse(HeatGeneration.formtoc.frmtshapedfinite)
+        checkresults(cap, "Chttemp", New Point(275, 260), New Point(160, 250))
+        ' The bottom form's cells are timber, not the side forms' steel.
+        Dim M = CInt(cap.M)
+        Assert.Equal({construction.kbottomform, construction.cpbottomform, construction.rowbottomform}, {cap.k(M, 1), cap.Cp(M, 1), cap.row(M, 1)})
+        Assert.NotEqual(construction.kform, cap.k(M, 1))
     End Sub
 
     <Fact>
