@@ -138,6 +138,14 @@ Public Class MassConcreteTests
         ' Without the stress analysis there is no cracking risk to list.
         Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
+        If stresses Then
+            ' The stresses lie on the concrete rows, from the top face (row 2) to the bottom
+            ' (concbottom), and none on the row above the concrete.
+            Dim E = field(Of Double(,,,))(footing, "ElasticStress")
+            Dim stressed = Function(r As Integer) Enumerable.Range(0, E.GetUpperBound(2) + 1).Any(Function(k) E(r, 1, k, 0) <> 0)
+            Assert.False(stressed(1))
+            Assert.True(stressed(CInt(footing.concbottom)))
+        End If
     End Sub
 
     <Fact>
@@ -147,6 +155,30 @@ Public Class MassConcreteTests
         checkresults(cap, "Chtmaxmin", New Point(285, 180), New Point(160, 180))
         Assert.True(field(Of Double())(cap, "crackingrisk").Max() > 0, "no stresses")
         Assert.True(CType(control(cap, "cmdanimate"), Button).Enabled)
+    End Sub
+
+    ''' <summary>
+    ''' After the forms come off at 24 h under the top blanket, each exposed node's air film follows
+    ''' its own temperature, whatever film the blanket stage left, and the top concrete row keeps its
+    ''' heat of hydration.
+    ''' </summary>
+    <Fact>
+    Public Sub RectangularBentCapAfterFormRemovalTakesEachNodesAirFilm()
+        newanalysis(4, False)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+        Dim cap = analyse(HeatGeneration.formtoc.frmrectcapfinite)
+        Dim flux = Function(h As Double)
+                       cap.htop = h : cap.hside = h : cap.hbottom = h
+                       cap.calcqafterformremoval()
+                       Return cap.q.Cast(Of Double)().ToArray()
+                   End Function
+        Assert.Equal(flux(0), flux(50))
+        ' Without its generated heat, the top row's flux falls by just that heat.
+        Dim generated = cap.s(2, 1) * cap.deltax(2, 1) * cap.deltay(2, 1), withheat = cap.q(2, 1)
+        Assert.True(generated > 0)
+        cap.s(2, 1) = 0
+        cap.calcqafterformremoval()
+        Assert.Equal(generated, withheat - cap.q(2, 1), 9)
     End Sub
 
     ''' <summary>
@@ -169,7 +201,15 @@ Public Class MassConcreteTests
     <Fact>
     Public Sub TShapedCapHeatsAndShowsAllResults()
         newanalysis(5, False)
-        checkresults(analyse(HeatGeneration.formtoc.frmtshapedfinite), "Chttemp", New Point(275, 260), New Point(160, 250))
+        ' Steel side forms (the default) on a timber bottom form.
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cbocapbottom").Text = "Wood"
+        Dim cap = analyse(HeatGeneration.formtoc.frmtshapedfinite)
+        checkresults(cap, "Chttemp", New Point(275, 260), New Point(160, 250))
+        ' The bottom form's cells are timber, not the side forms' steel.
+        Dim M = CInt(cap.M)
+        Assert.Equal({construction.kbottomform, construction.cpbottomform, construction.rowbottomform}, {cap.k(M, 1), cap.Cp(M, 1), cap.row(M, 1)})
+        Assert.NotEqual(construction.kform, cap.k(M, 1))
     End Sub
 
     <Fact>
