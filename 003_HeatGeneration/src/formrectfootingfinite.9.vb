@@ -266,7 +266,7 @@ Partial Public Class formrectfootingfinite
         For i = 1 To M
             For j = 1 To N - 1
                 For k = 1 To O - 1
-                    If Ts > oldT3d(i, j, k) And i = 2 Then
+                    If Ts > oldT3d(i, j, k) And i = 1 Then
                         TcoefO = 10.15
                     Else
                         TcoefO = 20.4

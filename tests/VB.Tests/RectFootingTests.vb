@@ -236,8 +236,8 @@ Public Class RectFootingTests
 
     ''' <summary>
     ''' Under the top blanket, the top face of a footing in steel forms takes the same air film as in
-    ''' timber forms: the weaker one when the air is warmer than the surface, the stronger one when
-    ''' it is colder.
+    ''' timber forms, in 2-D and 3-D: the weaker one when the air is warmer than the surface, the
+    ''' stronger one when it is colder.
     ''' </summary>
     <Fact>
     Public Sub SteelFormedTopUnderTheBlanketTakesTheAirFilmOfTheTimberFormedTop()
@@ -252,6 +252,27 @@ Public Class RectFootingTests
             Dim timber = f.q(1, 1)
             f.calcqaftercureblanketsteelforms2d()
             Assert.Equal(timber, f.q(1, 1), 9)
+        Next
+        ' The same in 3-D.
+        For Each setting In {("O", 4.0), ("nodesizez", 0.2), ("z", 0.6)}
+            f.GetType().GetField(setting.Item1, members).SetValue(f, setting.Item2)
+        Next
+        f.redimarrays3d() : f.constantarrays3d()
+        Dim oldT3d = field(Of Double(,,))(f, "oldT3d")
+        For i = 0 To 9
+            For j = 0 To 6
+                For k = 0 To 5
+                    oldT3d(i, j, k) = 20
+                Next
+            Next
+        Next
+        f.calckandCp3d() : f.initializeap13d() : f.calca03d() : f.calca13d() : f.calca23d() : f.calcap3d()
+        For Each air In {10.0, 30.0}
+            f.Ts = air : f.Tsapp = air
+            f.calcqaftercureblanket3d()
+            Dim timber = field(Of Double(,,))(f, "q3d")(1, 1, 1)
+            f.calcqaftercureblanketsteelforms3d()
+            Assert.Equal(timber, field(Of Double(,,))(f, "q3d")(1, 1, 1), 9)
         Next
     End Sub
 
