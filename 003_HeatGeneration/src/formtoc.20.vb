@@ -198,8 +198,11 @@ Partial Public Class formtoc
         Input(1, frmcorrosioninputs.nudagefirstexposure.Value)
         Input(1, frmcorrosioninputs.chkmanualinitialCl.Checked)
         Input(1, frmcorrosioninputs.chkexistingstructure.Checked)
-
+        ' As for the steel cover below, the bound the other units may have left is loosened before
+        ' the read and the other one set after it (0.25 in to 25.5 in, 6.35 mm to 647.7 mm).
+        If frmGeneral.unittype = 1 Then frmcorrosioninputs.nudintervaldepth.Minimum = 0.25D Else frmcorrosioninputs.nudintervaldepth.Maximum = 647.7D
         Input(1, frmcorrosioninputs.nudintervaldepth.Value)
+        If frmGeneral.unittype = 1 Then frmcorrosioninputs.nudintervaldepth.Maximum = 25.5D Else frmcorrosioninputs.nudintervaldepth.Minimum = 6.35D
         Input(1, frmcorrosioninputs.nudexistingstructureage.Value)
 
         ' The initial chloride profile is stored only for shape choices 7 to 10. It has

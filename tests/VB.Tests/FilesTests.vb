@@ -52,12 +52,13 @@ Public Class FilesTests
         GetType(HeatGeneration.formtoc).GetMethod(handler, flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
     End Sub
 
-    ''' <summary>File > New, bridge deck, OK, from the built-in defaults.</summary>
-    Private Shared Sub newanalysis()
+    ''' <summary>File > New, bridge deck (or mass concrete), OK, from the built-in defaults.</summary>
+    Private Shared Sub newanalysis(Optional ByVal massconcrete As Boolean = False)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
         GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
-        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
+        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = Not massconcrete
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = massconcrete
         HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
     End Sub
 
@@ -124,6 +125,22 @@ Public Class FilesTests
         general.optenglish.PerformClick()
         Assert.Equal(0.25D, corrosion.nudintervaldepth.Value)
         Assert.Equal(2D, corrosion.nudsteelcover.Value)
+    End Sub
+
+    <Fact>
+    Public Sub EnglishMassConcreteOpensOverADeckSwitchedToMetricAndSavesTheSameFile()
+        newanalysis(massconcrete:=True)
+        Dim english = tempfile("english.dat"), again = tempfile("again.dat")
+        menu("mnusaveas_Click", "save1", english)
+        ' A new deck, General Inputs > Metric ("Convert To Metric?" OK), then Open of the English file.
+        newanalysis()
+        answer("OK")
+        general.optmetric.PerformClick()
+        menu("mnuopen_Click", "open1", english)
+        Assert.Equal(1, general.unittype)
+        Assert.Equal(0.25D, HeatGeneration.formtoc.frmcorrosioninputs.nudintervaldepth.Value)
+        menu("mnusaveas_Click", "save1", again)
+        Assert.Equal(IO.File.ReadAllLines(english), IO.File.ReadAllLines(again))
     End Sub
 
     <Fact>
