@@ -139,7 +139,7 @@ Partial Public Class formtoc
         INPUT(1, frmconstructioninputs.nudcureremoval.Value)
         INPUT(1, frmconstructioninputs.cbocuremethodcolor.Text)
         INPUT(1, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        INPUT(1, frmconstructioninputs.chkblackplastic.Checked)
+        INPUT(1, frmconstructioninputs.chkblackbridgeplastic.Checked)
 
         INPUT(1, frmconstructioninputs.nudbridgeblankettime.Value)
         INPUT(1, frmconstructioninputs.nudblanketremovalage.Value)

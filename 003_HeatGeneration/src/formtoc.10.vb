@@ -237,9 +237,7 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.nudcureremoval.Value)
         Input(1, frmconstructioninputs.cbocuremethodcolor.Text)
         Input(1, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        ' This checkbox is also read above. The file holds a value at both positions, and the
-        ' control keeps this later one.
-        Input(1, frmconstructioninputs.chkblackplastic.Checked)
+        Input(1, frmconstructioninputs.chkblackbridgeplastic.Checked)
         Input(1, frmconstructioninputs.nudbridgeblankettime.Value)
         Input(1, frmconstructioninputs.nudblanketremovalage.Value)
         Input(1, frmconstructioninputs.nudconcremovalage.Value)

@@ -63,10 +63,7 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.nudcureremoval.Value)
         Input(1, frmconstructioninputs.cbocuremethodcolor.Text)
         Input(1, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        ' Each Input call reads the next field from file 1 whatever its target, so a field read
-        ' twice still uses up a position in the file. Removing or reordering any read shifts every
-        ' later field.
-        Input(1, frmconstructioninputs.chkblackplastic.Checked)
+        Input(1, frmconstructioninputs.chkblackbridgeplastic.Checked)
 
         Input(1, frmconstructioninputs.nudbridgeblankettime.Value)
         Input(1, frmconstructioninputs.nudblanketremovalage.Value)

@@ -241,10 +241,7 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.nudcureremoval.Value)
         Input(1, frmconstructioninputs.cbocuremethodcolor.Text)
         Input(1, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        ' chkblackplastic was already read above, and this second read overwrites that value. Each
-        ' Input call takes one field, so dropping either read would shift every field that
-        ' follows.
-        Input(1, frmconstructioninputs.chkblackplastic.Checked)
+        Input(1, frmconstructioninputs.chkblackbridgeplastic.Checked)
         Input(1, frmconstructioninputs.nudbridgeblankettime.Value)
         Input(1, frmconstructioninputs.nudblanketremovalage.Value)
         Input(1, frmconstructioninputs.nudconcremovalage.Value)

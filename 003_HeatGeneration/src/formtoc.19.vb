@@ -63,7 +63,7 @@ Partial Public Class formtoc
         Input(1, frmconstructioninputs.nudcureremoval.Value)
         Input(1, frmconstructioninputs.cbocuremethodcolor.Text)
         Input(1, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        Input(1, frmconstructioninputs.chkblackplastic.Checked)
+        Input(1, frmconstructioninputs.chkblackbridgeplastic.Checked)
         Input(1, frmconstructioninputs.nudbridgeblankettime.Value)
         Input(1, frmconstructioninputs.nudblanketremovalage.Value)
 

@@ -60,7 +60,7 @@ Partial Public Class formtoc
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputsnudcureremoval", frmGeneral.deffrmconstructioninputsnudcureremoval)
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputscbocuremethodcolortext", frmGeneral.deffrmconstructioninputscbocuremethodcolortext)
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputschkwhitebridgeplastic", frmGeneral.deffrmconstructioninputschkwhitebridgeplastic)
-        sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputschkblackplastic", frmGeneral.deffrmconstructioninputschkblackplastic)
+        sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputschkblackbridgeplastic", frmGeneral.deffrmconstructioninputschkblackbridgeplastic)
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputsnudbridgeblankettime", frmGeneral.deffrmconstructioninputsnudbridgeblankettime)
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputsnudblanketremovalage", frmGeneral.deffrmconstructioninputsnudblanketremovalage)
         sitemanagerwriter.WriteElementString("frmGeneral.deffrmconstructioninputsnudconcremovalage", frmGeneral.deffrmconstructioninputsnudconcremovalage)

@@ -153,7 +153,7 @@ Partial Public Class formtoc
         PrintLine(3, frmconstructioninputs.nudcureremoval.Value)
         PrintLine(3, frmconstructioninputs.cbocuremethodcolor.Text)
         PrintLine(3, frmconstructioninputs.chkwhitebridgeplastic.Checked)
-        PrintLine(3, frmconstructioninputs.chkblackplastic.Checked)
+        PrintLine(3, frmconstructioninputs.chkblackbridgeplastic.Checked)
         PrintLine(3, frmconstructioninputs.nudbridgeblankettime.Value)
         PrintLine(3, frmconstructioninputs.nudblanketremovalage.Value)
         PrintLine(3, frmconstructioninputs.nudconcremovalage.Value)

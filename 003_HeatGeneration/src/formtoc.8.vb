@@ -189,7 +189,7 @@ Partial Public Class formtoc
         Input(1, frmGeneral.deffrmconstructioninputsnudcureremoval)
         Input(1, frmGeneral.deffrmconstructioninputscbocuremethodcolortext)
         Input(1, frmGeneral.deffrmconstructioninputschkwhitebridgeplastic)
-        Input(1, frmGeneral.deffrmconstructioninputschkblackplastic)
+        Input(1, frmGeneral.deffrmconstructioninputschkblackbridgeplastic)
         Input(1, frmGeneral.deffrmconstructioninputsnudbridgeblankettime)
         Input(1, frmGeneral.deffrmconstructioninputsnudblanketremovalage)
         Input(1, frmGeneral.deffrmconstructioninputsnudconcremovalage)

@@ -73,6 +73,7 @@ Public Class FilesTests
         HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 36
         HeatGeneration.formtoc.frmtempinputs.iceamount = 12
         HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked = True
+        HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked = True
         Dim first = tempfile("first.dat"), second = tempfile("second.dat")
         menu("mnusaveas_Click", "save1", first)
         Dim header = IO.File.ReadLines(first).First()
@@ -86,6 +87,7 @@ Public Class FilesTests
         HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 30
         HeatGeneration.formtoc.frmtempinputs.iceamount = 0
         HeatGeneration.formtoc.frmcorrosioninputs.radnobarrier.Checked = True
+        HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked = False
         menu("mnuopen_Click", "open1", first)
         Assert.Equal("95%", general.cboreliability.Text)
         Assert.True(HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked)
@@ -94,6 +96,7 @@ Public Class FilesTests
         Assert.Equal(36D, HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value)
         Assert.Equal(12.0, HeatGeneration.formtoc.frmtempinputs.iceamount)
         Assert.True(HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked)
+        Assert.True(HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked)
         Assert.Equal(2, HeatGeneration.formtoc.frmmembertype.membertypeid)
 
         ' Every section read back in place: saving again gives the same file, line for line.
