@@ -124,8 +124,8 @@ Partial Public Class formtoc
         Else
             minimum = 1.729577206
             maximum = 4186.8
-            ' The CTE maximum is scaled by 1.8 before reading, so 15 becomes 27.
-            frmmaterialinputs.nudCTE.Maximum = CDec(System.Math.Round(frmmaterialinputs.nudCTE.Maximum * 1.8, 4))
+            ' The CTE maximum is raised before reading: 15 per °F is 27 per °C.
+            frmmaterialinputs.nudCTE.Maximum = 27
             frmmaterialinputs.nudaggregateCp.Maximum = CDec(1300)
             frmmaterialinputs.nudconcretek.Maximum = 5
         End If
@@ -133,8 +133,8 @@ Partial Public Class formtoc
         Input(1, frmmaterialinputs.nudconcretek.Value)
         Input(1, frmmaterialinputs.nudaggregateCp.Value)
         If frmGeneral.unittype = 0 Then
-            ' The CTE minimum is scaled only after reading, so 1 becomes 1.8.
-            frmmaterialinputs.nudCTE.Minimum = CDec(System.Math.Round(frmmaterialinputs.nudCTE.Minimum * 1.8, 4))
+            ' The CTE minimum is raised only after reading: 1 per °F is 1.8 per °C.
+            frmmaterialinputs.nudCTE.Minimum = 1.8D
             frmmaterialinputs.nudaggregateCp.Minimum = 400
             frmmaterialinputs.nudconcretek.Minimum = 0.001D
         Else

@@ -265,9 +265,9 @@ Partial Public Class formtoc
             dMin = 1.729577206
             dmax = 4186.8
 
-            ' With unittype 0, the maximums are raised before reading. A CTE maximum of 15 becomes
-            ' 15 x 1.8 = 27.
-            frmmaterialinputs.nudCTE.Maximum = Math.Round((CDbl(frmmaterialinputs.nudCTE.Maximum) * 1.8), 4)
+            ' With unittype 0, the maximums are raised before reading. The CTE maximum of 15 per °F
+            ' is 15 x 1.8 = 27 per °C.
+            frmmaterialinputs.nudCTE.Maximum = 27
             frmmaterialinputs.nudaggregateCp.Maximum = 1300
 
             frmmaterialinputs.nudconcretek.Maximum = 5
@@ -282,7 +282,7 @@ Partial Public Class formtoc
         ' now, after the values are in place.
         If (frmGeneral.unittype = 0) Then
 
-            frmmaterialinputs.nudCTE.Minimum = Math.Round((CDbl(frmmaterialinputs.nudCTE.Minimum) * 1.8), 4)
+            frmmaterialinputs.nudCTE.Minimum = 1.8D
 
             frmmaterialinputs.nudaggregateCp.Minimum = 400
 

@@ -177,9 +177,8 @@ Partial Public Class formtoc
             magicnumberlbktoneumann = 1.729577206
             magicnumberlbkft2Ftoneumanncm2C = 4186.8
 
-            ' This scales the current CTE maximum by 1.8, e.g. 15 becomes 27, so the result
-            ' depends on the maximum already set on the form.
-            frmmaterialinputs.nudCTE.Maximum = Math.Round(CType(frmmaterialinputs.nudCTE.Maximum, Double) * 1.8, 4)
+            ' The English 15 per °F is 27 per °C, and the minimum 1 is 1.8 below.
+            frmmaterialinputs.nudCTE.Maximum = 27
             'change the maximum possible input value to be in line with international values
             frmmaterialinputs.nudaggregateCp.Maximum = 1300
             frmmaterialinputs.nudconcretek.Maximum = 5
@@ -194,7 +193,7 @@ Partial Public Class formtoc
         ' 0.5781759824 ≈ 2.891.
         If frmGeneral.unittype = 0 Then
             'change the min. max. values for thermal expansion for versions 2.1 and higher
-            frmmaterialinputs.nudCTE.Minimum = Math.Round(CType(frmmaterialinputs.nudCTE.Minimum, Double) * 1.8, 4)
+            frmmaterialinputs.nudCTE.Minimum = 1.8D
             'change the maximum possible input value to be in line with international values
             frmmaterialinputs.nudaggregateCp.Minimum = 400
             frmmaterialinputs.nudconcretek.Minimum = 0.001

@@ -124,6 +124,9 @@ Public Class FilesTests
         Assert.Equal(10D, general.nudtempduration.Value)
         Assert.Equal(6.35D, corrosion.nudintervaldepth.Value)
         Assert.Equal(50.8D, corrosion.nudsteelcover.Value)
+        ' The CTE bounds are the metric ones however often a metric file is opened.
+        Assert.Equal(1.8D, HeatGeneration.formtoc.frmmaterialinputs.nudCTE.Minimum)
+        Assert.Equal(27D, HeatGeneration.formtoc.frmmaterialinputs.nudCTE.Maximum)
         answer("OK")
         general.optenglish.PerformClick()
         Assert.Equal(0.25D, corrosion.nudintervaldepth.Value)
