@@ -52,12 +52,13 @@ Public Class FilesTests
         GetType(HeatGeneration.formtoc).GetMethod(handler, flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
     End Sub
 
-    ''' <summary>File > New, bridge deck, OK, from the built-in defaults.</summary>
-    Private Shared Sub newanalysis()
+    ''' <summary>File > New, bridge deck (or mass concrete), OK, from the built-in defaults.</summary>
+    Private Shared Sub newanalysis(Optional ByVal massconcrete As Boolean = False)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
         GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
-        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
+        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = Not massconcrete
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = massconcrete
         HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
     End Sub
 
@@ -72,6 +73,7 @@ Public Class FilesTests
         HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 36
         HeatGeneration.formtoc.frmtempinputs.iceamount = 12
         HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked = True
+        HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked = True
         Dim first = tempfile("first.dat"), second = tempfile("second.dat")
         menu("mnusaveas_Click", "save1", first)
         Dim header = IO.File.ReadLines(first).First()
@@ -85,6 +87,7 @@ Public Class FilesTests
         HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value = 30
         HeatGeneration.formtoc.frmtempinputs.iceamount = 0
         HeatGeneration.formtoc.frmcorrosioninputs.radnobarrier.Checked = True
+        HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked = False
         menu("mnuopen_Click", "open1", first)
         Assert.Equal("95%", general.cboreliability.Text)
         Assert.True(HeatGeneration.formtoc.frmmixtureproportioninputs.chksra.Checked)
@@ -93,6 +96,7 @@ Public Class FilesTests
         Assert.Equal(36D, HeatGeneration.formtoc.frmconstructioninputs.nudsealslabage.Value)
         Assert.Equal(12.0, HeatGeneration.formtoc.frmtempinputs.iceamount)
         Assert.True(HeatGeneration.formtoc.frmcorrosioninputs.radmembrane.Checked)
+        Assert.True(HeatGeneration.formtoc.frmconstructioninputs.chkblackbridgeplastic.Checked)
         Assert.Equal(2, HeatGeneration.formtoc.frmmembertype.membertypeid)
 
         ' Every section read back in place: saving again gives the same file, line for line.
@@ -120,10 +124,29 @@ Public Class FilesTests
         Assert.Equal(10D, general.nudtempduration.Value)
         Assert.Equal(6.35D, corrosion.nudintervaldepth.Value)
         Assert.Equal(50.8D, corrosion.nudsteelcover.Value)
+        ' The CTE bounds are the metric ones however often a metric file is opened.
+        Assert.Equal(1.8D, HeatGeneration.formtoc.frmmaterialinputs.nudCTE.Minimum)
+        Assert.Equal(27D, HeatGeneration.formtoc.frmmaterialinputs.nudCTE.Maximum)
         answer("OK")
         general.optenglish.PerformClick()
         Assert.Equal(0.25D, corrosion.nudintervaldepth.Value)
         Assert.Equal(2D, corrosion.nudsteelcover.Value)
+    End Sub
+
+    <Fact>
+    Public Sub EnglishMassConcreteOpensOverADeckSwitchedToMetricAndSavesTheSameFile()
+        newanalysis(massconcrete:=True)
+        Dim english = tempfile("english.dat"), again = tempfile("again.dat")
+        menu("mnusaveas_Click", "save1", english)
+        ' A new deck, General Inputs > Metric ("Convert To Metric?" OK), then Open of the English file.
+        newanalysis()
+        answer("OK")
+        general.optmetric.PerformClick()
+        menu("mnuopen_Click", "open1", english)
+        Assert.Equal(1, general.unittype)
+        Assert.Equal(0.25D, HeatGeneration.formtoc.frmcorrosioninputs.nudintervaldepth.Value)
+        menu("mnusaveas_Click", "save1", again)
+        Assert.Equal(IO.File.ReadAllLines(english), IO.File.ReadAllLines(again))
     End Sub
 
     <Fact>
