@@ -322,7 +322,7 @@ Partial Public Class formrectprecastfinite
     End Sub
     Public Sub assignsideproperties()
 
-        If formtoc.frmConstructionInputs.cboformtype.Text = "wood" Then
+        If formtoc.frmConstructionInputs.cboformtype.Text = "Wood" Then
             formthick = formtoc.frmConstructionInputs.formthick 'lumber thickness
             If formtoc.frmConstructionInputs.chkcureonsides.Checked = True Then
                 If formtoc.frmConstructionInputs.chkprecastblanket.Checked Then
@@ -684,8 +684,7 @@ Partial Public Class formrectprecastfinite
                 End If
 
                 ' With a bare steel form, the form column is cut off from the first concrete
-                ' column. The text match is exact, including case; the test in
-                ' assignsideproperties looks for lowercase "wood".
+                ' column. The text match is exact, including case.
                 If formtoc.frmConstructionInputs.cboformtype.Text = "Steel" Then
                     If formtoc.frmConstructionInputs.chkprecastblanket.Checked = False Then
                         If j = 3 And i <= concbottom Then

@@ -1,7 +1,7 @@
 ''' <summary>
-''' The bridge deck, the Type IV girder, the box beam and the pavement analysed from the input check
-''' as a user starts them, and the deck's chloride service life through diffusion1D. The forms are
-''' the program's shared instances.
+''' The bridge deck, the Type IV girder, the box and U beams and the pavement analysed from the
+''' input check as a user starts them, and the deck's chloride service life through diffusion1D.
+''' The forms are the program's shared instances.
 ''' </summary>
 Public Class DeckPrecastPavementTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
@@ -182,6 +182,18 @@ Public Class DeckPrecastPavementTests
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
         heatsandgains(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp", "chtmature", "chtfc")
+    End Sub
+
+    <Fact>
+    Public Sub WoodSideFormsOfAUBeamAreAnalysedAsTheLumber()
+        newanalysis("radprecastconcretebeam", 13)
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cboformtype").Text = "Wood"
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        ' Column 3 of the concrete rows is the side form.
+        Assert.Equal(construction.kform, field(Of Double(,))(beam, "k2d")(2, 3), 9)
+        Assert.Equal(construction.cpform, field(Of Double(,))(beam, "Cp")(2, 3), 9)
+        Assert.Equal(construction.rowform, field(Of Double(,))(beam, "row")(2, 3), 9)
     End Sub
 
     <Fact>
