@@ -716,15 +716,15 @@ Partial Public Class formrectprecastfinite
         Dim j, k, time As Integer
 
         ' This local time shadows the step counter, so the loop leaves it unchanged. The loop
-        ' walks 900-second intervals, and 0.25 is 900 s in hours. Example: totaltime 2 gives 192
-        ' intervals.
+        ' walks 900-second intervals, reading every third 300 s temperature, and 0.25 is 900 s in
+        ' hours. Example: totaltime 2 gives 192 intervals.
         For time = 1 To totaltime * 24.0 * 3600 / 900
             For j = 2 To concbottom
                 For k = 4 To N
                     ' Each value adds to the previous interval's value, so slot 0 holds the
                     ' starting maturity and must exist. Only rows 2..concbottom and columns 4..N
                     ' are covered.
-                    maturity(j, k, time) = (T(j, k, time) * unit1 + unit2) * 0.25 / 3 + maturity(j, k, time - 1)
+                    maturity(j, k, time) = (T(j, k, time * 3) * unit1 + unit2) * 0.25 + maturity(j, k, time - 1)
                 Next k
             Next j
         Next time
