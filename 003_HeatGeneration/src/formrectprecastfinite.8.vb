@@ -161,7 +161,7 @@ Partial Public Class formrectprecastfinite
             chtfc.Series(1).Points.AddXY(i / 4, minfc)
             'dont multiply by 3/5 because the conversion doesnt need
             'to be scaled by 3/5.  It is already scaled
-            chtfc.Series(2).Points.AddXY(i / 4, sumfc * 2 / sumar)
+            chtfc.Series(2).Points.AddXY(i / 4, sumfc / sumar)
             If maxfc > maxcompstrength Then maxcompstrength = maxfc
             maxfc = -1000
             minfc = 1000000
@@ -379,7 +379,7 @@ Partial Public Class formrectprecastfinite
             For r = 1 To totaltime * 24 * 3600 / 300
                 linedata = CStr(r * 300 / 3600)
                 For m = 2 To concbottom
-                    For a = 1 To N - 1
+                    For a = 4 To N
                         linedata = linedata & " " & CStr(Math.Round(T(m, a, r), 2))
                     Next
                 Next

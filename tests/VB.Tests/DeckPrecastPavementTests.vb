@@ -181,7 +181,22 @@ Public Class DeckPrecastPavementTests
     <Fact>
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
-        heatsandgains(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp", "chtmature", "chtfc")
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        heatsandgains(beam, "Chttemp", "chtmature", "chtfc")
+        ' Nurse-Saul maturity over the 72 hours lies between 72 hours at the coldest and at the
+        ' hottest concrete temperature charted.
+        Dim hottest = series(control(beam, "Chttemp"), 0).Max(), coldest = series(control(beam, "Chttemp"), 1).Min()
+        Assert.InRange(series(control(beam, "chtmature"), 1).Last(), 72 * coldest, 72 * hottest)
+        Assert.InRange(series(control(beam, "chtmature"), 0).Last(), 72 * coldest, 72 * hottest)
+        ' The average strength of the cross-section lies between its minimum and maximum.
+        Dim most = series(control(beam, "chtfc"), 0), least = series(control(beam, "chtfc"), 1), average = series(control(beam, "chtfc"), 2)
+        Assert.All(Enumerable.Range(2, average.Length - 2), Sub(i) Assert.InRange(average(i), least(i), most(i)))
+        ' The text export writes one value under each heading and holds the charted peak.
+        Dim file = IO.Path.Combine(folder, "boxbeam_temperatures.txt")
+        beam.exportrectcoltext(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.All(lines.Skip(2), Sub(l) Assert.Equal(lines(1).Split(" "c).Length, l.Split(" "c).Length))
+        Assert.Equal(hottest, lines.Skip(2).Max(Function(l) l.Split(" "c).Skip(1).Take(l.Split(" "c).Length - 3).Max(Function(v) Val(v))) * 1.8 + 32, 0)
     End Sub
 
     <Fact>
