@@ -976,7 +976,7 @@ skip:
         End If
 
         Dim intervalfraction As Double = (doubleindex - Tconc(0, indexafter)) / timeintervalsize
-        interpolatedtemp = Tconc(1, indexafter) - (Tconc(1, indexafter) - Tconc(1, indexbefore)) * firstdoubleindex
+        interpolatedtemp = Tconc(1, indexafter) - (Tconc(1, indexafter) - Tconc(1, indexbefore)) * intervalfraction
         Return interpolatedtemp
 
     End Function

@@ -186,6 +186,12 @@ Public Class MassConcreteTests
         Dim age = series(control(circ, "Chtmature"), 0).Last()
         Assert.InRange(age, 40, 48 * Math.Exp(Math.Abs(Q) * (1 / Tr - 1 / hottest)))
         Assert.True(CType(control(circ, "Chtsteel"), Object).Series(0).Points.Count > 1)
+        ' The chloride run takes each step's concrete temperature from the yearly table as the
+        ' 1-D chloride model does, between the table's entries.
+        Dim table = HeatGeneration.formtoc.frmenvironment.Tyearconc, start = general.MonthCalendar1.SelectionStart.DayOfYear
+        Dim deck As New HeatGeneration.diffusion1D
+        deck.calc1Ddiffusion(1, 100, 50, 0.3, 70 * 0.0000000000001, 28, 0, table, 20, start, New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True})
+        Assert.All(Enumerable.Range(1, 500), Sub(i) Assert.Equal(deck.calculatetemperature(i, start, table), circ.calculatetemperature(i, start, table), 9))
         control(circ, "PointSelectionControl1").reloadanalysis(New Point(303, 211), New Point(205, 211))
         Assert.True(field(Of Double())(circ, "coreTemps").Max() > field(Of Double())(circ, "edgeTemps").Max() + 1)
     End Sub
