@@ -1,7 +1,7 @@
 ''' <summary>
-''' The bridge deck, the Type IV girder, the box beam and the pavement analysed from the input check
-''' as a user starts them, and the deck's chloride service life through diffusion1D. The forms are
-''' the program's shared instances.
+''' The bridge deck, the Type IV girder, the box and U beams and the pavement analysed from the
+''' input check as a user starts them, and the deck's chloride service life through diffusion1D.
+''' The forms are the program's shared instances.
 ''' </summary>
 Public Class DeckPrecastPavementTests
     Private Shared ReadOnly general As HeatGeneration.formGeneral = HeatGeneration.formtoc.frmGeneral
@@ -181,7 +181,34 @@ Public Class DeckPrecastPavementTests
     <Fact>
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
-        heatsandgains(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp", "chtmature", "chtfc")
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        heatsandgains(beam, "Chttemp", "chtmature", "chtfc")
+        ' Nurse-Saul maturity over the 72 hours lies between 72 hours at the coldest and at the
+        ' hottest concrete temperature charted.
+        Dim hottest = series(control(beam, "Chttemp"), 0).Max(), coldest = series(control(beam, "Chttemp"), 1).Min()
+        Assert.InRange(series(control(beam, "chtmature"), 1).Last(), 72 * coldest, 72 * hottest)
+        Assert.InRange(series(control(beam, "chtmature"), 0).Last(), 72 * coldest, 72 * hottest)
+        ' The average strength of the cross-section lies between its minimum and maximum.
+        Dim most = series(control(beam, "chtfc"), 0), least = series(control(beam, "chtfc"), 1), average = series(control(beam, "chtfc"), 2)
+        Assert.All(Enumerable.Range(2, average.Length - 2), Sub(i) Assert.InRange(average(i), least(i), most(i)))
+        ' The text export writes one value under each heading and holds the charted peak.
+        Dim file = IO.Path.Combine(folder, "boxbeam_temperatures.txt")
+        beam.exportrectcoltext(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.All(lines.Skip(2), Sub(l) Assert.Equal(lines(1).Split(" "c).Length, l.Split(" "c).Length))
+        Assert.Equal(hottest, lines.Skip(2).Max(Function(l) l.Split(" "c).Skip(1).Take(l.Split(" "c).Length - 3).Max(Function(v) Val(v))) * 1.8 + 32, 0)
+    End Sub
+
+    <Fact>
+    Public Sub WoodSideFormsOfAUBeamAreAnalysedAsTheLumber()
+        newanalysis("radprecastconcretebeam", 13)
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cboformtype").Text = "Wood"
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        ' Column 3 of the concrete rows is the side form.
+        Assert.Equal(construction.kform, field(Of Double(,))(beam, "k2d")(2, 3), 9)
+        Assert.Equal(construction.cpform, field(Of Double(,))(beam, "Cp")(2, 3), 9)
+        Assert.Equal(construction.rowform, field(Of Double(,))(beam, "row")(2, 3), 9)
     End Sub
 
     <Fact>
