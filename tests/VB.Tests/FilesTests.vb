@@ -136,17 +136,25 @@ Public Class FilesTests
     <Fact>
     Public Sub EnglishMassConcreteOpensOverADeckSwitchedToMetricAndSavesTheSameFile()
         newanalysis(massconcrete:=True)
-        Dim english = tempfile("english.dat"), again = tempfile("again.dat")
+        Dim english = tempfile("english.dat"), again = tempfile("again.dat"), metric = tempfile("metricmass.dat")
         menu("mnusaveas_Click", "save1", english)
+        answer("OK")
+        general.optmetric.PerformClick()
+        menu("mnusaveas_Click", "save1", metric)
         ' A new deck, General Inputs > Metric ("Convert To Metric?" OK), then Open of the English file.
         newanalysis()
         answer("OK")
         general.optmetric.PerformClick()
         menu("mnuopen_Click", "open1", english)
         Assert.Equal(1, general.unittype)
-        Assert.Equal(0.25D, HeatGeneration.formtoc.frmcorrosioninputs.nudintervaldepth.Value)
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        Assert.Equal(0.25D, corrosion.nudintervaldepth.Value)
+        ' The corrosion unit labels follow the opened file's units, both ways.
+        Assert.Equal({"in", "in", "gal/yd³", "Amines and Esters (1 gal/yd³)"}, {corrosion.lblsteelcoverunits.Text, corrosion.lblintervaldepth.Text, corrosion.lblCNIdoseunits.Text, corrosion.radaminesandesters.Text})
         menu("mnusaveas_Click", "save1", again)
         Assert.Equal(IO.File.ReadAllLines(english), IO.File.ReadAllLines(again))
+        menu("mnuopen_Click", "open1", metric)
+        Assert.Equal({"mm", "mm", "L/m³", "Amines and Esters (5 L/m³)"}, {corrosion.lblsteelcoverunits.Text, corrosion.lblintervaldepth.Text, corrosion.lblCNIdoseunits.Text, corrosion.radaminesandesters.Text})
     End Sub
 
     <Fact>
