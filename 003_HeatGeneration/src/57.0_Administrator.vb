@@ -125,8 +125,8 @@ Partial Public Class formDefaultValues
         End Try
     End Sub
     ''' <summary>
-    ''' Same conversion as setmixturedefaults, applied to the precast panel mixture. Air content and
-    ''' the fly ash CaO values are read from the same controls that setmixturedefaults uses.
+    ''' Same conversion as setmixturedefaults, applied to the precast panel mixture from the panel's
+    ''' own controls.
     ''' </summary>
     Sub setpanelmixturedefaults()
         Dim weightfactor As Single
@@ -142,11 +142,11 @@ Partial Public Class formDefaultValues
             formtoc.frmGeneral.deffrmprecastpanelmixproportionswatercontent = Math.Round(Convert.ToSingle(nudpanelwater.Value) * weightfactor, 4)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionscoarseaggregatecontent = Math.Round(Convert.ToSingle(nudpanelcoarse.Value) * weightfactor, 4)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionsfineaggregatecontent = Math.Round(Convert.ToSingle(nudpanelfine.Value) * weightfactor, 4)
-            formtoc.frmGeneral.deffrmprecastpanelmixproportionsaircontent = Convert.ToDouble(nudair.Value)
+            formtoc.frmGeneral.deffrmprecastpanelmixproportionsaircontent = Convert.ToDouble(nudpanelair.Value)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassccontent = Math.Round(Convert.ToSingle(nudpanelcashcontent.Value) * weightfactor, 4)
-            formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO = Convert.ToDouble(nudcashCaO.Value)
+            formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO = Convert.ToDouble(nudpanelcashCaO.Value)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfcontent = Math.Round(Convert.ToSingle(nudpanelfashcontent.Value) * weightfactor, 4)
-            formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO = Convert.ToDouble(nudfashCaO.Value)
+            formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO = Convert.ToDouble(nudpanelfashCaO.Value)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionsslagcontent = Math.Round(Convert.ToSingle(nudpanelslagcontent.Value) * weightfactor, 4)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionssilicafumecontent = Math.Round(Convert.ToSingle(nudpanelsilicacontent.Value) * weightfactor, 4)
             formtoc.frmGeneral.deffrmprecastpanelmixproportionsultrafinecontent = Math.Round(Convert.ToSingle(nudpaneluffacontent.Value) * weightfactor, 4)
@@ -192,7 +192,7 @@ Partial Public Class formDefaultValues
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc3sText = Convert.ToDouble(nudtypeIIc3s.Value)
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc2sText = Convert.ToDouble(nudtypeIIc2s.Value)
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc3aText = Convert.ToDouble(nudtypeIIc3a.Value)
-            formtoc.frmGeneral.deffrmmaterialinputsnudtypeIc4afText = Convert.ToDouble(nudtypeIIc4af.Value)
+            formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc4afText = Convert.ToDouble(nudtypeIIc4af.Value)
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIfreecaoText = Convert.ToDouble(nudtypeIIfreecao.Value)
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIso3Text = Convert.ToDouble(nudtypeIIso3.Value)
             formtoc.frmGeneral.deffrmmaterialinputsnudtypeIImgoText = Convert.ToDouble(nudtypeIImgo.Value)

@@ -461,7 +461,7 @@ Partial Public Class formDefaultValues
         nudtypeIIc3s.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc3sText
         nudtypeIIc2s.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc2sText
         nudtypeIIc3a.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc3aText
-        nudtypeIIc4af.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIc4afText
+        nudtypeIIc4af.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIc4afText
         nudtypeIIfreecao.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIfreecaoText
         nudtypeIIso3.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIIso3Text
         nudtypeIImgo.Value = formtoc.frmGeneral.deffrmmaterialinputsnudtypeIImgoText

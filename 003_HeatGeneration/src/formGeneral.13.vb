@@ -44,8 +44,8 @@ Partial Public Class formGeneral
     ''' order. Calling it at the wrong point in the stream puts mixture lines into these fields.
     ''' </summary>
     Sub readdefaultprecastpanelaci211inputs(ByVal fsinput As FileStream, ByVal srinput As StreamReader)
-        formtoc.frmGeneral.deffrmaci211nudslump = srinput.ReadLine()
-        formtoc.frmGeneral.deffrmaci211nudair = srinput.ReadLine()
+        formtoc.frmGeneral.deffrmprecastpanelaci211nudslump = srinput.ReadLine()
+        formtoc.frmGeneral.deffrmprecastpanelaci211nudair = srinput.ReadLine()
         formtoc.frmGeneral.deffrmprecastpanelaci211nudspecifiedstrength = srinput.ReadLine()
         formtoc.frmGeneral.deffrmprecastpanelaci211cbonumberstddevtests = srinput.ReadLine()
         formtoc.frmGeneral.deffrmprecastpanelaci211nudstddev = srinput.ReadLine()

@@ -251,9 +251,9 @@ Partial Public Class formGeneral
         sr.WriteLine(formtoc.frmGeneral.deffrmrectangularfootingchksubmergedChecked)
         sr.WriteLine(formtoc.frmGeneral.deffrmrectangularfootingrectfootwidth)
         sr.WriteLine(formtoc.frmGeneral.deffrmrectangularfootingrectfootdepth)
+        sr.WriteLine(formtoc.frmGeneral.deffrmrectangularfootingrectfootlength)
+        sr.WriteLine(formtoc.frmGeneral.deffrmrectangularfootingnumberdimensions)
         'formpartiallysubmerged
-        sr.WriteLine(formtoc.frmGeneral.deffrmpartiallysubmergedpartsublength)
-        sr.WriteLine(formtoc.frmGeneral.deffrmpartiallysubmergedpartsubnumberdimensions)
         sr.WriteLine(formtoc.frmGeneral.deffrmpartiallysubmergedchksoilChecked)
         sr.WriteLine(formtoc.frmGeneral.deffrmpartiallysubmergedpartsubwidth)
         sr.WriteLine(formtoc.frmGeneral.deffrmpartiallysubmergedpartsubdepth)

@@ -180,6 +180,16 @@ Public Class FilesTests
         defaults.nudrectcolwidth.Value = 5
         defaults.cbotemppointsperyear.Text = "24"
         defaults.nudsteelcover.Value = 2.5D
+        ' The panel mix, panel ACI 211, Type II cement and rectangular footing boxes keep their own
+        ' defaults, apart from their main-mix, Type I and part-submerged siblings.
+        defaults.nudpanelair.Value = 3
+        defaults.nudpanelcashCaO.Value = 25
+        defaults.nudpanelfashCaO.Value = 15
+        defaults.nudpanelslump.Value = 3.5D
+        defaults.nudpanelaircontent.Value = 4
+        defaults.nudtypeIIc4af.Value = 8
+        defaults.nudrectfootlength.Value = 9
+        defaults.cborectfootdimensions.Text = "3"
         defaults.cmdok.PerformClick()
 
         general.resetdefaults()
@@ -190,6 +200,11 @@ Public Class FilesTests
         Assert.Equal(5.0, general.deffrmrectangularcolumnrectcolwidth)
         Assert.Equal(24, general.deffrmenvironmentcbotemppointsperyeartext)
         Assert.Equal(2.5, general.deffrmcorrosioninputssteelcover)
+        Assert.Equal({3.0, 25.0, 15.0}, {general.deffrmprecastpanelmixproportionsaircontent, general.deffrmprecastpanelmixproportionsclasscCaO, general.deffrmprecastpanelmixproportionsclassfCaO})
+        Assert.Equal({3.5, 4.0, 5.0, 6.0}, {general.deffrmprecastpanelaci211nudslump, general.deffrmprecastpanelaci211nudair, general.deffrmaci211nudslump, general.deffrmaci211nudair})
+        Assert.Equal({6.1, 8.0}, {general.deffrmmaterialinputsnudtypeIc4afText, general.deffrmmaterialinputsnudtypeIIc4afText})
+        Assert.Equal(9.0, general.deffrmrectangularfootingrectfootlength)
+        Assert.Equal("3", general.deffrmrectangularfootingnumberdimensions)
 
         ' The dialog shows the saved defaults; Reset puts the built-in ones back.
         Dim again As New HeatGeneration.formDefaultValues
@@ -197,6 +212,8 @@ Public Class FilesTests
         Assert.Equal(600D, again.nudcement.Value)
         Assert.Equal(82D, again.nudplacementtemp.Value)
         Assert.Equal("True", again.cbolrwr.Text)
+        Assert.Equal(3D, again.nudpanelair.Value)
+        Assert.Equal(8D, again.nudtypeIIc4af.Value)
         again.cmdresetdefaults.PerformClick()
         Assert.Equal(75D, again.nudplacementtemp.Value)
         Assert.Equal("False", again.cbolrwr.Text)
