@@ -268,9 +268,9 @@ Partial Public Class forminputcheck
                 defaultvalue(1, 1)
             End If
             c = c + 1
-            ' The strength rows (fcult, τs, βs) appear only when fcult and τs are both nonzero.
-            ' Otherwise they are skipped entirely.
-            If frmmechanicalproperties.nudfult.Value <> 0 And frmmechanicalproperties.nudtaus.Value <> 0 And frmmechanicalproperties.nudtaus.Value <> 0 Then
+            ' The strength rows (fcult, τs, βs) appear only when all three are nonzero, as the
+            ' result forms need them to show strength. Otherwise they are skipped entirely.
+            If frmmechanicalproperties.nudfult.Value <> 0 And frmmechanicalproperties.nudtaus.Value <> 0 And frmmechanicalproperties.nudbetas.Value <> 0 Then
                 ListView1.Items.Add("fcult", c)
                 ListView1.Items(c - 1).SubItems.Add(frmmechanicalproperties.nudfult.Value)
                 ListView1.Items(c - 1).SubItems.Add(frmmechanicalproperties.lblfultunits.Text)

@@ -201,9 +201,9 @@ Partial Public Class forminputcheck
                 c = c + 1
             End If
         End If
-        ' The water temperature row appears only when this box is ticked. The soil temperature row
-        ' below is always listed for a footing.
-        If formtoc.frmrectangularcolumn.chksubmerged.Checked = True Then
+        ' The water temperature row appears only when the footing's Submerged box is ticked. The
+        ' soil temperature row below is always listed for a footing.
+        If formtoc.frmrectangularfooting.chksubmerged.Checked = True Then
             ListView2.Items.Add("Submerged water temperature", c)
             ListView2.Items(c - 1).SubItems.Add(CStr(formtoc.frmconstructioninputs.extwatertemp))
             ListView2.Items(c - 1).SubItems.Add(formtoc.frmGeneral.unitdegree)

@@ -563,7 +563,7 @@ Partial Public Class forminputcheck
             ListView1.Items.Add("Life Cycle Analysis Duration", c)
             ListView1.Items(c - 1).SubItems.Add(CStr(frmGeneral.nudlifecycletime.Value))
             ListView1.Items(c - 1).SubItems.Add("Years")
-            If frmGeneral.cbochlorideunits.Text = frmGeneral.deffrmgeneralcbochlorideunits Then
+            If frmGeneral.nudlifecycletime.Value = frmGeneral.defnudlifecycletime Then
                 Call defaultvalue(1, 1)
             Else
             End If

@@ -134,4 +134,34 @@ Public Class GeneralEnvironmentTests
         control(environment, "chkmanualtemp").Checked = False
         Assert.Equal(stationmax, environment.newminandmaxes(1, 1, 0))
     End Sub
+
+    <Fact>
+    Public Sub InputCheckRowsFollowTheirOwnInputs()
+        ' File > New, mass concrete, OK: a submerged rectangular footing, strength by equivalent
+        ' age with no βs, and a life cycle other than its default.
+        Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        toc.loadpicturefilesfromresources()
+        toc.InitializeMyToolBar()
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        HeatGeneration.formtoc.frmshape.optshape(2)
+        choose("TX, Houston", New Date(2023, 7, 1), 2, general.unittype)
+        control(HeatGeneration.formtoc.frmrectangularfooting, "chksubmerged").Checked = True
+        control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
+        control(HeatGeneration.formtoc.frmmechanicalproperties, "nudbetas").Value = 0
+        control(general, "nudlifecycletime").Value = general.defnudlifecycletime + 5
+
+        ' The main window raises Enter for the input check when it becomes the active child.
+        Dim check = HeatGeneration.formtoc.frminputcheck
+        GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+        Dim inputs = CType(control(check, "ListView1"), ListView).Items.Cast(Of ListViewItem)()
+        Dim construction = CType(control(check, "ListView2"), ListView).Items.Cast(Of ListViewItem)()
+        Assert.Contains(construction, Function(row) row.Text = "Submerged water temperature")
+        Assert.DoesNotContain(inputs, Function(row) row.Text = "fcult" Or row.Text = "βs")
+        Assert.NotEqual(Color.MediumSeaGreen, inputs.First(Function(row) row.Text = "Life Cycle Analysis Duration").BackColor)
+    End Sub
 End Class
