@@ -319,6 +319,9 @@ Public Class formmembertype
         formtoc.frmmaterialinputs.cbocoarseaggtype.Text = formtoc.frmGeneral.deffrmmaterialinputscbocoarseaggtypeText
         formtoc.frmmaterialinputs.cbosecondcoarseagg.Text = formtoc.frmGeneral.deffrmmaterialinputscbosecondcoarseaggtypeText
         formtoc.frmmaterialinputs.cbothirdcoarseagg.Text = formtoc.frmGeneral.deffrmmaterialinputscbothirdcoarseaggtypeText
+        ' Unchanged aggregate types raise no change event, so k and Cp are worked out again here in
+        ' the new analysis's units.
+        formtoc.frmmaterialinputs.calcaggthermalprops()
         ' setdata reads these same five properties again before it writes them back. The copies
         ' taken here are replaced and do not decide what setdata restores.
         tempactenergy = formtoc.frmmaterialinputs.actenergy

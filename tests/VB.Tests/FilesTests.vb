@@ -158,6 +158,17 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub NewAfterAMetricAnalysisWorksOutConductivityAndHeatCapacityInEnglishUnits()
+        newanalysis(massconcrete:=True)
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Dim english = {material.nudconcretek.Value, material.nudaggregateCp.Value}
+        answer("OK")
+        general.optmetric.PerformClick()
+        newanalysis(massconcrete:=True)
+        Assert.Equal(english, {material.nudconcretek.Value, material.nudaggregateCp.Value})
+    End Sub
+
+    <Fact>
     Public Sub DeckOfAnotherThicknessOpensPastItsChlorideProfile()
         newanalysis()
         HeatGeneration.formtoc.frmdeckdimensions.nuddeckthickness.Value = 10
