@@ -95,18 +95,18 @@ Partial Public Class formprecasttypeIV
         Dim k As Integer
         Dim ii As Integer
         Dim unit As Double
-        If formtoc.frmGeneral.unittype = 1 And formtoc.frmmechanicalproperties.radequivalentage.Checked = True Then
+        If formtoc.frmGeneral.unittype = 1 Then
             unit = 145.038
         Else
             unit = 1
         End If
-        ii = totaltime * 24 * 3600 / 900
+        ii = totaltime * 24 * 3600 / 300
         For k = 1 To ii
             For i = 2 To concbottom
                 For j = 1 To N - 1
                     ' The strength is a + b * log10(maturity). The factor 145.038 converts MPa to
-                    ' psi and is applied only for unit type 1 with equivalent age selected. Log10
-                    ' of zero maturity gives negative infinity.
+                    ' psi for unit type 1, where a and b were divided by it. Log10 of zero
+                    ' maturity gives negative infinity.
                     compressstrength(i, j, k) = (Log10(maturity(i, j, k - 1)) * b + a) * unit
                 Next
             Next

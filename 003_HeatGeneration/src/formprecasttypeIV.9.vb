@@ -42,10 +42,10 @@ Partial Public Class formprecasttypeIV
             .Series(0).Legend = "Max Temp in x-section"
             .Series(1).Legend = "Min Temp in x-section"
             .Series(2).Legend = "Max Temp Difference in x-section"
-            ' Each step is 900 s, so four steps make an hour and time / 4 is in hours. For
-            ' example, totaltime = 3 days gives 288 steps and a last point at 72 h. Index 0 is
+            ' Each stored step is 300 s, so twelve steps make an hour and time / 12 is in hours.
+            ' For example, totaltime = 3 days gives 864 steps and a last point at 72 h. Index 0 is
             ' placement and is plotted before the loop.
-            For time = 1 To totaltime * 24 * 3600 / 900
+            For time = 1 To totaltime * 24 * 3600 / 300
                 For vert = 2 To concbottom
                     For hori = 2 To N - 1
                         ' Only nodes matching one of these four conditions count toward the
@@ -70,9 +70,9 @@ Partial Public Class formprecasttypeIV
 
                     Next hori
                 Next vert
-                .Series(0).Points.AddXY(time / 4, hotmat)
-                .Series(1).Points.AddXY(time / 4, coldmat)
-                .Series(2).Points.AddXY(time / 4, hotmat - coldmat)
+                .Series(0).Points.AddXY(time / 12, hotmat)
+                .Series(1).Points.AddXY(time / 12, coldmat)
+                .Series(2).Points.AddXY(time / 12, hotmat - coldmat)
                 If hotmat > maxmaturity Then maxmaturity = hotmat
                 ' The sentinels are reset after every step, so each plotted point is that step's
                 ' own extreme. maxmaturity alone carries the running peak across steps.
@@ -155,7 +155,7 @@ Partial Public Class formprecasttypeIV
             .Series(0).Legend = "Max Comp. Strength in x-section"
             .Series(1).Legend = "Min Comp. Strength in x-section"
             .Series(2).Legend = "Min Comp. Strength in x-section"
-            For time = 1 To totaltime * 24 * 3600 / 900
+            For time = 1 To totaltime * 24 * 3600 / 300
                 For vert = 2 To concbottom
                     For hori = 2 To N - 2
                         If vert >= 12 Then
@@ -189,15 +189,15 @@ Partial Public Class formprecasttypeIV
                     Next hori
                 Next vert
                 If formtoc.frmGeneral.unittype = 1 Then
-                    .Series(0).Points.AddXY(time / 4, maxstrength)
-                    .Series(1).Points.AddXY(time / 4, minstrength)
+                    .Series(0).Points.AddXY(time / 12, maxstrength)
+                    .Series(1).Points.AddXY(time / 12, minstrength)
                     ' The average is weighted by each node's area deltax * deltay. For example, 30
                     ' MPa over area 1 and 40 MPa over area 3 gives (30 + 120) / 4 = 37.5.
-                    .Series(2).Points.AddXY(time / 4, sumstrength / areastrength)
+                    .Series(2).Points.AddXY(time / 12, sumstrength / areastrength)
                 Else
-                    .Series(0).Points.AddXY(time / 4, maxstrength)
-                    .Series(1).Points.AddXY(time / 4, minstrength)
-                    .Series(2).Points.AddXY(time / 4, sumstrength / areastrength)
+                    .Series(0).Points.AddXY(time / 12, maxstrength)
+                    .Series(1).Points.AddXY(time / 12, minstrength)
+                    .Series(2).Points.AddXY(time / 12, sumstrength / areastrength)
                 End If
                 If maxstrength > maxcompstrength Then maxcompstrength = maxstrength
                 maxstrength = -1000
