@@ -570,8 +570,8 @@ Partial Public Class formprecasttypeIV
 
         Dim toproughness As Double
 
-        If formtoc.frmconstructioninputs.chkfootblackplastic.Checked = True Or formtoc.frmconstructioninputs.chkfootclear.Checked = True Then
-            ' Plastic over the footing counts as a smoother surface, with factor 1.0 instead of
+        If formtoc.frmconstructioninputs.chkprecastblackplastic.Checked = True Or formtoc.frmconstructioninputs.chkprecastwhiteplastic.Checked = True Then
+            ' Plastic over the beam counts as a smoother surface, with factor 1.0 instead of
             ' 1.52.
             toproughness = 1.0 'this is a smoother than the ground type surface
         Else
@@ -615,7 +615,7 @@ Partial Public Class formprecasttypeIV
 
         Dim toproughness As Double
 
-        If formtoc.frmconstructioninputs.chkfootblackplastic.Checked = True Or formtoc.frmconstructioninputs.chkfootclear.Checked = True Then
+        If formtoc.frmconstructioninputs.chkprecastblackplastic.Checked = True Or formtoc.frmconstructioninputs.chkprecastwhiteplastic.Checked = True Then
             toproughness = 1.0 'this is a smoother than the ground type surface
         Else
             toproughness = 1.52
