@@ -574,7 +574,8 @@ Public Class formpavementfinite
     End Sub
     Sub getstrengthcoefficients()
         If formtoc.frmGeneral.unittype = 1 Then 'US UNITS
-            ' US a and b are given in psi and scaled to MPa.
+            ' US a and b are given in psi and scaled to MPa; compressivestrength scales the
+            ' strength back to psi.
             a = formtoc.frmmechanicalproperties.a / 145.038
             b = formtoc.frmmechanicalproperties.b / 145.038
         Else
@@ -1820,7 +1821,7 @@ Public Class formpavementfinite
             Next
             If maxtp > maxmaturity Then maxmaturity = maxtp
             Chartm.Series(0).Points.AddXY(j / 12, maxtp)
-            Chartm.Series(1).Points.AddXY(j / 12, T(1, CInt(mintp)))
+            Chartm.Series(1).Points.AddXY(j / 12, mintp)
             Chartm.Series(2).Points.AddXY(j / 12, (maxtp - mintp))
             If Math.Abs(maxtp - mintp) > maxdiff Then
             End If
@@ -1907,12 +1908,13 @@ Public Class formpavementfinite
     End Sub
     Sub compressivestrength()
         Dim i, j As Integer
+        Dim unit As Double = If(formtoc.frmGeneral.unittype = 1, 145.038, 1)
         For j = 1 To (totaltime * 24 * 3600 / 300)
             For i = 2 To pavementbottomnode
                 ' Strength at sample j uses maturity at j − 1. At j = 1 maturity is 0, Log10 gives
                 ' negative infinity, and for positive b that fails the > 0 test and is stored as
                 ' 0. Negative and NaN results are also stored as 0.
-                compressstrength(i, j) = (Math.Log10(maturity(i, CInt(j - 1))) * b + a)
+                compressstrength(i, j) = (Math.Log10(maturity(i, CInt(j - 1))) * b + a) * unit
                 If compressstrength(i, j) > 0 Then
                 Else : compressstrength(i, j) = 0
                 End If
