@@ -175,7 +175,28 @@ Public Class DeckPrecastPavementTests
     <Fact>
     Public Sub TypeIVGirderHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 12)
-        heatsandgains(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "chttemp", "chtmature", "chtcompstrength")
+        Dim girder = analyse(HeatGeneration.formtoc.frmprecasttypeIV)
+        heatsandgains(girder, "chttemp", "chtmature", "chtcompstrength")
+        ' Maturity is charted at every stored sample, as the temperature is, so the hottest spot
+        ' has gathered between 72 h times the coldest and the hottest temperature by the end.
+        Dim temperature = series(control(girder, "chttemp"), 0), maturity = series(control(girder, "chtmature"), 0)
+        Assert.Equal(temperature.Length, maturity.Length)
+        Assert.InRange(maturity.Last(), 72 * series(control(girder, "chttemp"), 1).Min(), 72 * temperature.Max())
+        ' The strength is in psi: a + b log10(M) of the maturity one sample earlier.
+        Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(girder, "chtcompstrength"), 0).Last(), 3)
+    End Sub
+
+    <Fact>
+    Public Sub PlasticOverTheTypeIVGirderChangesItsTemperaturesOnceTheFormsAreOff()
+        Dim coldest = Function(plastic As Boolean)
+                          newanalysis("radprecastconcretebeam", 12)
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "chkprecastblackplastic").Checked = plastic
+                          Return series(control(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "chttemp"), 1)
+                      End Function
+        ' The plastic makes the top smoother for the air flowing over it once the forms are off.
+        Dim bare = coldest(False), covered = coldest(True)
+        Assert.True(bare.Zip(covered, Function(x, y) Math.Abs(x - y)).Skip(12 * 24).Max() > 1)
     End Sub
 
     <Fact>
@@ -191,6 +212,12 @@ Public Class DeckPrecastPavementTests
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
         Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
+        ' The strongest and the weakest strengths are in psi: a + b log10(M) of the strongest and
+        ' the weakest maturity one sample earlier.
+        For extreme = 0 To 1
+            Dim maturity = series(control(pavement, "chtmaturity"), extreme)
+            Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(pavement, "chtcompressivestrength"), extreme).Last(), 3)
+        Next
     End Sub
 
     <Fact>
