@@ -35,9 +35,9 @@ Partial Public Class formrectprecastfinite
         Dim mm, mmm As Integer
         Dim unitcal As Double 'unit change excess
 
-        If formtoc.frmGeneral.unittype = 1 And formtoc.frmmechanicalproperties.radequivalentage.Checked = True Then
-            ' 145.038 is the number of psi in one MPa. Scaling applies only in unit type 1 with
-            ' the equivalent-age option checked.
+        If formtoc.frmGeneral.unittype = 1 Then
+            ' 145.038 is the number of psi in one MPa. In unit type 1, a and b were divided by it
+            ' in getstrengthcoefficients, so the strength is scaled back to psi.
             unitcal = 145.038
         Else
             unitcal = 1

@@ -212,6 +212,9 @@ Public Class DeckPrecastPavementTests
         ' The average strength of the cross-section lies between its minimum and maximum.
         Dim most = series(control(beam, "chtfc"), 0), least = series(control(beam, "chtfc"), 1), average = series(control(beam, "chtfc"), 2)
         Assert.All(Enumerable.Range(2, average.Length - 2), Sub(i) Assert.InRange(average(i), least(i), most(i)))
+        ' The strength is in psi: a + b log10(M) of the maturity one step earlier.
+        Dim maturity = series(control(beam, "chtmature"), 0)
+        Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), most.Last(), 3)
         ' The text export writes one value under each heading and holds the charted peak.
         Dim file = IO.Path.Combine(folder, "boxbeam_temperatures.txt")
         beam.exportrectcoltext(file)
