@@ -42,8 +42,9 @@ Public Class MassConcreteTests
     Private Shared Sub newanalysis(ByVal choice As Integer, ByVal stresses As Boolean)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
-        ' The seal-slab age limit follows the duration, so the default duration is put back first.
-        control(general, "nudtempduration").Value = 4
+        ' The seal-slab age limit follows the duration, so the default duration is put back first,
+        ' as far as a precast analysis before (3 days at most) allows.
+        control(general, "nudtempduration").Value = Math.Min(4, control(general, "nudtempduration").Maximum)
         toc.loadpicturefilesfromresources()
         toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
         HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
