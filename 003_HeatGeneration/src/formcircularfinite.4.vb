@@ -961,8 +961,6 @@ skip:
         'this will interpolate the temp based on where the days is at in between the two temps
         ' i= index after and i-1 =index before
 
-        Dim firstdoubleindex As Double
-
 
         indexafter = indexbefore
         If indexafter = counter - 1 Then
