@@ -1068,7 +1068,8 @@ Partial Public Class formcorrosioninputs
 
     End Sub
     ''' <summary>
-    ''' When newunittype is 1, mass/volume units use lb/yd³ labels; otherwise they use kg/m³.
+    ''' When newunittype is 1, mass/volume units use lb/yd³ labels; otherwise they use kg/m³. The
+    ''' cover, interval depth and corrosion inhibitor dose labels follow unittype.
     ''' </summary>
     Public Sub assignchloridelabels()
         Select Case formtoc.frmGeneral.cbochlorideunits.Text
@@ -1095,8 +1096,12 @@ Partial Public Class formcorrosioninputs
         If formtoc.frmGeneral.unittype = 1 Then
             formtoc.frmcorrosioninputs.lblintervaldepth.Text = "in"
             formtoc.frmcorrosioninputs.lblsteelcoverunits.Text = "in"
+            formtoc.frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (1 gal/yd³)"
+            formtoc.frmcorrosioninputs.lblCNIdoseunits.Text = "gal/yd³"
         Else
             formtoc.frmcorrosioninputs.lblsteelcoverunits.Text = "mm"
+            formtoc.frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (5 L/m³)"
+            formtoc.frmcorrosioninputs.lblCNIdoseunits.Text = "L/m³"
 
             formtoc.frmcorrosioninputs.lblintervaldepth.Text = "mm"
 

@@ -243,18 +243,14 @@ Partial Public Class formtoc
 
         ' The other bound is tightened only after the read. A NumericUpDown pulls Value into range
         ' when its bounds move past it, so a saved metric cover of 10 ends as 12.7. The unit labels
-        ' follow the file's units, as in newcorrosioninputs.
+        ' follow the file's units.
         If frmGeneral.unittype = 1 Then
             frmcorrosioninputs.nudsteelcover.Maximum = 3
             frmcorrosioninputs.nudCNIdose.Maximum = 6D
-            frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (1 gal/yd³)"
-            frmcorrosioninputs.lblCNIdoseunits.Text = "gal/yd³"
         Else
             frmcorrosioninputs.nudsteelcover.Minimum = 12.7D
             frmcorrosioninputs.nudCNIdose.Increment = 5
             frmcorrosioninputs.nudCNIdose.Minimum = 10
-            frmcorrosioninputs.radaminesandesters.Text = "Amines and Esters (5 L/m³)"
-            frmcorrosioninputs.lblCNIdoseunits.Text = "L/m³"
         End If
         frmcorrosioninputs.assignchloridelabels()
 
