@@ -70,6 +70,7 @@ Partial Public Class formDefaultValues
         Dim locationParts() As String = Split(cboprojectlocation.Text, ".")
         formtoc.frmGeneral.deflocation = locationParts(0)
         formtoc.frmGeneral.defduration = Val(cboanalysisduration.Text)
+        formtoc.frmGeneral.defnudlifecycletime = nudlifecycletime.Value
         formtoc.frmGeneral.deftime = cboplacementtime.Text
     End Sub
     ''' <summary>

@@ -73,10 +73,14 @@ Partial Public Class formDefaultValues
         loaddefaultgeneralvalues()
         loadmember()
         loadmemberdefaultvalues()
+        loaddeckpavementandprecastdefaultvalues()
         loadmixturedefaultvalues()
+        loadpanelmixturedefaultvalues()
         loadcementpropertiesdefaultvalues()
         loadconstructioninputs()
         loadaci211inputs()
+        loadpanelaci211inputs()
+        loadcorrosion()
         loadmaterialtemperatures()
         loadmaterialproperties()
         loadmechanical()
@@ -107,6 +111,7 @@ Partial Public Class formDefaultValues
         cbochlorideunits.Text = formtoc.frmGeneral.deffrmgeneralcbochlorideunits
         cboprojectlocation.Text = formtoc.frmGeneral.deflocation
         cboanalysisduration.Text = formtoc.frmGeneral.defduration
+        nudlifecycletime.Value = formtoc.frmGeneral.defnudlifecycletime
     End Sub
     ''' <summary>
     ''' Fills the fixed choice lists, then adds one location for each weather file that carries the

@@ -222,6 +222,7 @@ Public Class FilesTests
         defaults.nudrectcolwidth.Value = 5
         defaults.cbotemppointsperyear.Text = "24"
         defaults.nudsteelcover.Value = 2.5D
+        defaults.nudlifecycletime.Value = 40
         ' The panel mix, panel ACI 211, Type II cement and rectangular footing boxes keep their own
         ' defaults, apart from their main-mix, Type I and part-submerged siblings.
         defaults.nudpanelair.Value = 3
@@ -242,6 +243,7 @@ Public Class FilesTests
         Assert.Equal(5.0, general.deffrmrectangularcolumnrectcolwidth)
         Assert.Equal(24, general.deffrmenvironmentcbotemppointsperyeartext)
         Assert.Equal(2.5, general.deffrmcorrosioninputssteelcover)
+        Assert.Equal(40.0, general.defnudlifecycletime)
         Assert.Equal({3.0, 25.0, 15.0}, {general.deffrmprecastpanelmixproportionsaircontent, general.deffrmprecastpanelmixproportionsclasscCaO, general.deffrmprecastpanelmixproportionsclassfCaO})
         Assert.Equal({3.5, 4.0, 5.0, 6.0}, {general.deffrmprecastpanelaci211nudslump, general.deffrmprecastpanelaci211nudair, general.deffrmaci211nudslump, general.deffrmaci211nudair})
         Assert.Equal({6.1, 8.0}, {general.deffrmmaterialinputsnudtypeIc4afText, general.deffrmmaterialinputsnudtypeIIc4afText})
@@ -256,10 +258,15 @@ Public Class FilesTests
         Assert.Equal("True", again.cbolrwr.Text)
         Assert.Equal(3D, again.nudpanelair.Value)
         Assert.Equal(8D, again.nudtypeIIc4af.Value)
+        Assert.Equal(40D, again.nudlifecycletime.Value)
         again.cmdresetdefaults.PerformClick()
         Assert.Equal(75D, again.nudplacementtemp.Value)
         Assert.Equal("False", again.cbolrwr.Text)
-        again.Close()
+        ' Every tab is reloaded, so OK writes the built-in values back, not the stale boxes.
+        Assert.Equal({75D, 5D, 2D}, {again.nudlifecycletime.Value, again.nudpanelslump.Value, again.nudsteelcover.Value})
+        Assert.Equal("5", again.nudpanelair.Text)
+        again.cmdok.PerformClick()
+        Assert.Equal({2.0, 75.0}, {general.deffrmcorrosioninputssteelcover, general.defnudlifecycletime})
         general.appstartuppath = startup
     End Sub
 
