@@ -68,23 +68,8 @@ Partial Public Class formDefaultValues
     Private Sub cmdresetdefaults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdresetdefaults.Click
         'Reset to program defaults
         formtoc.frmGeneral.resetdefaults()
-        'Load all controls back
-        loadgeneral()
-        loaddefaultgeneralvalues()
-        loadmember()
-        loadmemberdefaultvalues()
-        loaddeckpavementandprecastdefaultvalues()
-        loadmixturedefaultvalues()
-        loadpanelmixturedefaultvalues()
-        loadcementpropertiesdefaultvalues()
-        loadconstructioninputs()
-        loadaci211inputs()
-        loadpanelaci211inputs()
-        loadcorrosion()
-        loadmaterialtemperatures()
-        loadmaterialproperties()
-        loadmechanical()
-        loadenvironment()
+        'Load all controls back, as the dialog's Load does
+        formDefaultValues_Load(Me, EventArgs.Empty)
     End Sub
     ''' <summary>
     ''' These strings become the text of the yes/no combo boxes, so they must match the spelling of
