@@ -23,14 +23,14 @@ namespace BYOBServiceInputSets
         /// </summary>
         public void updateAnimation(string cltype, bool metricselected, bool Clpercentselected, int membertype, double[,,] Conc, double[,,,] depthx, double coverdepth, double totaltime,double timetocorrosion,double maxconc)
         {
-            
-            time = trackBar1.Value;
             lbltotaltime.Text = totaltime.ToString();
             Totaltime = totaltime;
             timetoCorrosion = timetocorrosion;
             // Convert.ToInt16 rounds to the nearest whole year with ties to even, so 74.5 gives 74
             // and 75.5 gives 76. Values above 32767 throw OverflowException.
             trackBar1.Maximum = System.Convert.ToInt16(Totaltime);
+            time = trackBar1.Value;
+            lblageselected.Text = trackBar1.Value.ToString();
 
             // All three drawings sit in the same area, so each is hidden first and only the
             // matching one is shown again.
