@@ -158,8 +158,7 @@ namespace BYOBServiceInputSets
 
             twlcsmax.AssignUnitLabel(csmaxlabel);
             var convert = new UnitConversion();
-            twlcsmax.AssignValue(convert.ConvertToEnglish(metricselected, "density",
-                convert.convertFromPercentCl(metric_selected, percentselected, chlor.ClClass.Csmax)));
+            twlcsmax.AssignValue(convert.convertFromPercentCl(metric_selected, percentselected, chlor.ClClass.Csmax));
             load_chart_chloride();
         }
 
@@ -175,7 +174,7 @@ namespace BYOBServiceInputSets
         public void load_default_values()
         {
             chlor.Assign_Exposure(default_chlor);
-            twlcsmax.AssignValue(chlor.ClClass.Csmax);
+            twlcsmax.AssignValue(new UnitConversion().convertFromPercentCl(metricselected, percentselected, chlor.ClClass.Csmax));
             nwlb.AssignValue(chlor.ClClass.B);
             cwlBarrier.AssignValue(default_chlor.BarrierType);
             load_chart_chloride();
