@@ -174,7 +174,7 @@ namespace BYOBServiceInputSets
             double coloringB;
 
             UnitConversion unitriffle = new UnitConversion();
-            double colordefiner = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, maxConc);
+            double colordefiner = maxConc;
 
             ControlGraphics.FillRectangle(Brushes.White, 0, 0, this.Width, this.Height);
 
@@ -220,7 +220,7 @@ namespace BYOBServiceInputSets
         {
             //Here, we only need the units for conversions rather than names or values.
             UnitConversion unitriffle = new UnitConversion();
-            double colordefiner = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, maxConc);
+            double colordefiner = maxConc;
 
             // Depth[1] is read below, so at least two depth layers are required. The initial 1x1x1
             // arrays skip drawing.
@@ -244,6 +244,8 @@ namespace BYOBServiceInputSets
                 //a little bit higher green and blue at low concentrations - bigger colored highlight around steel bar.
                 coloringB = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (250) / colordefiner * (125) / (250);
                 if (coloringG > 125) coloringG = 130;
+                if (coloringR > 125) coloringR = 125;
+                if (coloringB > 125) coloringB = 125;
 
                 SolidBrush circlebrush = new SolidBrush(Color.FromArgb(
                 Convert.ToInt16(125 - coloringR),
@@ -269,6 +271,8 @@ namespace BYOBServiceInputSets
 
                             if (coloringG > 125) coloringG = 130;
                             coloringB = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (250) / colordefiner * (125) / (250);
+                            if (coloringR > 125) coloringR = 125;
+                            if (coloringB > 125) coloringB = 125;
                             circlebrush = new SolidBrush(Color.FromArgb(
                             (Convert.ToInt16(125 - coloringR)),
                             (Convert.ToInt16(125 + coloringG)),
@@ -334,7 +338,7 @@ namespace BYOBServiceInputSets
                     intermediateClValue = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlevel]);
                     
                     double clValueTotal = 0;
-                    clValueTotal = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, intermediateClValue);
+                    clValueTotal = intermediateClValue;
 
                     //Chart the Cl Concentration
                     cldata.SetValueXY(unitriffle.ConvertToEnglish(metricSelected, "lengthmm", depthhere), clValueTotal);
@@ -365,7 +369,7 @@ namespace BYOBServiceInputSets
             Pen salmon = new Pen(Color.Black);
 
             if (TotalDepth > 0)
-                coloring = Convert.ToInt16(0 * 5 + (coverDepth) / TotalDepth / 1000 * (Height - 40));
+                coloring = Convert.ToInt16(0 * 5 + (coverDepth) / TotalDepth / 1000 * (Height - 40) / 2);
             coloring2 = coloring - 1;
 
             //The white background radius is slightly larger than the steel bars to give them an outline.
