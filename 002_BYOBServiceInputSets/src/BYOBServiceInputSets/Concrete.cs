@@ -327,7 +327,10 @@ namespace BYOBServiceInputSets
 
         private void twlClth_TXTChanged()
         {
-            Steel.assignChlorideThreshold(twlClth.Value);
+            UnitConversion conv = new UnitConversion();
+            // The field shows the value in the selected units, so it is converted back to percent
+            // before storing.
+            Steel.assignChlorideThreshold(twlClth.Value / conv.convertFromPercentCl(metricselected, percentselected, 1.0));
             OnConcValueChanged();
         }
 
