@@ -60,6 +60,7 @@ namespace BYOBServiceInputSets
 
         public void change_units(bool metric)
         {
+            metric_selected = metric;
             if (metric_selected == true)
                 unitLength = "mm";
             else
