@@ -70,6 +70,9 @@ namespace BYOBServiceInputSets
         public void addanalysis(string analysis_name)
         {
             projectView.Nodes.Add(analysis_name);
+            cmdaddAlternative.Enabled = true;
+            cmddeleteAlternative.Enabled = true;
+            cmddeleteProject.Enabled = true;
         }//end definition
 
         public void addalternative(string alternative_name,int analysisnum)
@@ -304,7 +307,7 @@ namespace BYOBServiceInputSets
                     // prompt.
                     if (projectView.Nodes[SelectedParent].Nodes.Count > 1)
                     {
-                        if (MessageBox.Show("Are you sure you want to delete this alternative?", "Delete Alternative?", MessageBoxButtons.OKCancel) == DialogResult.OK)
+                        if (SelectedChild >= 0 && MessageBox.Show("Are you sure you want to delete this alternative?", "Delete Alternative?", MessageBoxButtons.OKCancel) == DialogResult.OK)
                         {
                             // Raised before the removal so handlers still see SelectedChild
                             // pointing at the alternative being deleted.
