@@ -186,7 +186,7 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
             int linespacing = 10;
 
             UnitConversion myConverter = new UnitConversion();
-            double convertedmaxConc =myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, maxConc);
+            double convertedmaxConc = maxConc;
             ControlGraphics.FillRectangle(Brushes.White, 0, 0, Width, Height);
             // Draws 25 bands, with band c at y = 350 - 10c, so band 0 is at the bottom and band 24
             // is at y 110. Colour runs from grey (125,125,125) at c = 0 to (5,255,245) at c = 24.
@@ -221,14 +221,14 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
         public void showdeck(Graphics ControlGraphics)
         {
             UnitConversion myConverter = new UnitConversion();
-            double convertedmaxConc = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, maxConc);
+            double convertedmaxConc = maxConc;
             // Starting colour, taken from element [0,0], used for any cell before a model element
             // matches. Red and blue use conc/max*125, and green uses conc/max*250 capped as on the
             // scale. FromArgb needs 0 to 255, which red meets only for concentrations from zero up
             // to convertedmaxConc.
-            double Value1 = Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125);
+            double Value1 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125), 125);
             double Value2 = Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 250);
-            double Value3 = Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125);
+            double Value3 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125), 125);
             if (Value2 > 125)
             {
                 Value2 = Convert.ToInt32(130);
@@ -292,13 +292,13 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
                                     (column_cumulative_sum_of_depth[column_model_index] / TotalWidth * (Height - 40) >= column_image_index * columns) && 
                                     (column_cumulative_sum_of_depth[column_model_index] / TotalWidth * (Height - 40) <= (column_image_index + 1) * columns))
                                 {
-                                    Value1 = ((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index])) / convertedmaxConc * 125);
+                                    Value1 = Math.Min(((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index])) / convertedmaxConc * 125), 125);
                                     Value2 = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / convertedmaxConc * 250;
                                     if (Value2 > 125)
                                     {
                                         Value2 = 130;
                                     }
-                                    Value3 = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / convertedmaxConc * 125;
+                                    Value3 = Math.Min(myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / convertedmaxConc * 125, 125);
                                     colour = new SolidBrush(Color.FromArgb(System.Convert.ToInt16(125 - Value1), System.Convert.ToInt16(125 + Value2), System.Convert.ToInt16(125 + Value3)));
                                     hold_column_loop = column_model_index;
                                     hold_row_loop = row_model_index;
@@ -357,7 +357,7 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
                 {
                     System.Windows.Forms.DataVisualization.Charting.DataPoint dp = new System.Windows.Forms.DataVisualization.Charting.DataPoint();                        
                     Double Value = 0;
-                    Value = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[Depthy.GetLength(0)-1, row_index]));
+                    Value = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[Depthy.GetLength(0)-1, row_index]);
                     dp.SetValueXY(myConverter.ConvertToEnglish(metricSelected, "lengthmm", depth), Value);
                     series.Points.Add(dp);
                     depth = Depthx[0, row_index] * 1000 + depth;
