@@ -125,9 +125,9 @@ namespace BYOBServiceInputSets
                         }
                         deltax += (Convert.ToInt32(deckme.DeckList[i].description.meshme.deltax[0][0][0][deckme.DeckList[i].Concentration.GetLength(2) - 1] * 2 * 1000));
                         depthme[deckme.DeckList[i].Concentration.GetLength(2) - 1] = deltax;
-                        // Only node 0 is copied after the loop here. The last node's concentration
-                        // stays 0 in concme.
+                        // Node 0 and the last node are copied after the loop here.
                         concme[t, 0, 0] = deckme.DeckList[i].Concentration[t, 0, 0];
+                        concme[t, 0, deckme.DeckList[i].Concentration.GetLength(2) - 1] = deckme.DeckList[i].Concentration[t, 0, (deckme.DeckList[i].Concentration.GetLength(2) - 1)];
                         depthme[0] = 0;
                         deltax = 0;
                     }
@@ -156,6 +156,7 @@ namespace BYOBServiceInputSets
                         deltax += (Convert.ToInt32(deckme.DeckList[i].description.meshme.deltax[0][0][0][deckme.DeckList[i].Concentration.GetLength(2) - 1] * 2 * 1000));
                         depthme[deckme.DeckList[i].Concentration.GetLength(2) - 1] = deltax;
                         concme[t, 0, 0] = deckme.DeckList[i].Concentration[t, 0, 0];
+                        concme[t, 0, deckme.DeckList[i].Concentration.GetLength(2) - 1] = deckme.DeckList[i].Concentration[t, 0, (deckme.DeckList[i].Concentration.GetLength(2) - 1)];
                         depthme[0] = 0;
                         deltax = 0;
                     }
@@ -216,7 +217,7 @@ namespace BYOBServiceInputSets
                     double yaxis = 0;
                     // The age is mapped onto each analysis's own rows. With time 50, Totaltime 100
                     // and 1201 rows, row 600 is used. If Totaltime is 0, Convert.ToInt32 throws.
-                    yaxis = convert.convertFromPercentCl(metricSelected, ClpercentSelected, convert.convertFromPercentCl(metricSelected, ClpercentSelected, ConcMe[b][Convert.ToInt32(time * (ConcMe[b].GetLength(0) - 1) / Totaltime), 0, h]));
+                    yaxis = convert.convertFromPercentCl(metricSelected, ClpercentSelected, ConcMe[b][Convert.ToInt32(time * (ConcMe[b].GetLength(0) - 1) / Totaltime), 0, h]);
                     chartpoints.SetValueXY(convert.ConvertToEnglish(metricSelected, "lengthmm", depth), yaxis);
                     series1.Points.Add(chartpoints);
                 }
@@ -266,9 +267,9 @@ namespace BYOBServiceInputSets
                     using (System.IO.StreamWriter file = new System.IO.StreamWriter(dialog.FileName))
                     {
                         file.WriteLine(path);
-                        path = "Years " + Convert.ToString(time);
                         for (int b = 0; b < (ConcMe.Count()); b++)
                         {
+                            path = "Years " + Convert.ToString(time);
                             file.WriteLine(path);
                             path = "Depth " + lengthtype + ", Cl Conc. " + ClType;
                             file.WriteLine(path);
@@ -278,7 +279,7 @@ namespace BYOBServiceInputSets
                                 System.Windows.Forms.DataVisualization.Charting.DataPoint chartpoints = new System.Windows.Forms.DataVisualization.Charting.DataPoint();
                                 double yaxis = 0;
                                 depth = DepthMe[b][h];
-                                yaxis = convert.convertFromPercentCl(metricSelected, ClpercentSelected, convert.convertFromPercentCl(metricSelected, ClpercentSelected, ConcMe[b][Convert.ToInt32(time * (ConcMe[b].GetLength(0) - 1) / Totaltime), 0, h]));
+                                yaxis = convert.convertFromPercentCl(metricSelected, ClpercentSelected, ConcMe[b][Convert.ToInt32(time * (ConcMe[b].GetLength(0) - 1) / Totaltime), 0, h]);
                                 path = Convert.ToString(convert.ConvertToEnglish(metricSelected, "lengthmm", depth)) + ", " + Convert.ToString(yaxis);
                                 file.WriteLine(path);
                             }
