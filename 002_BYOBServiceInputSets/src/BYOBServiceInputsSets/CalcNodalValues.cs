@@ -125,11 +125,11 @@ namespace BYOBServiceInputsSets
 
             // Completed reapplication cycles; Convert.ToInt16 throws OverflowException above
             // 32767.
-            numberofreapplications = System.Convert.ToInt16(System.Math.Truncate((numerictime) / (reapplication)));
+            numberofreapplications = reapplication > 0 ? System.Convert.ToInt16(System.Math.Truncate((numerictime) / (reapplication))) : 0;
             double intermediate = numerictime - (numberofreapplications) * (reapplication);
             // effectiveness is the time-averaged fraction of exposure that gets through the
             // barrier; each cycle ramps linearly over the degradation period.
-            if (reapplication <= degradation)
+            if (reapplication > 0 && reapplication <= degradation)
             {
                 effectiveness = (0.5 * (reapplication * reapplication) / degradation * numberofreapplications + (0.5) * (intermediate * intermediate) / degradation) / numerictime;
             }
