@@ -282,11 +282,8 @@ namespace BYOBServiceInputsSets
                     newConc1d[j] = oldConc1d[j] + (oldConc1d[j - 1] * a0[j - 1] + oldConc1d[j + 1] * a0[j] - oldConc1d[j] * a0[j - 1] - oldConc1d[j] * a0[j]) * intervaltime / (deck.description.meshme.deltax[0][0][0][j] * dtheta * deck.description.meshme.nodedepth[0][0][0][j]);
                 }
             }
-            // This overwrites the surface node set above from the boundary condition.
-            newConc1d[deck.description.meshme.NumNodesX - 1] = oldConc1d[deck.description.meshme.NumNodesX - 1] + ((oldConc1d[deck.description.meshme.NumNodesX - 2] * a0[deck.description.meshme.NumNodesX - 2] - oldConc1d[deck.description.meshme.NumNodesX - 1] * a0[deck.description.meshme.NumNodesX - 2])) * intervaltime / (deck.description.meshme.deltax[0][0][0][deck.description.meshme.NumNodesX - 1]);
-            // Assigns a reference, not a copy, so both names point at one array; later steps read
-            // values already updated in the same step.
-            oldConc1d = newConc1d;
+            // Copies the values, so the next step reads only the previous step's profile.
+            System.Array.Copy(newConc1d, oldConc1d, newConc1d.Length);
         }
 
         /// <summary>
