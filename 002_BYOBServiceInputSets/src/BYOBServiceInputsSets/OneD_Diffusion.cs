@@ -222,9 +222,9 @@ namespace BYOBServiceInputsSets
             this.newConc1d[deck.description.meshme.NumNodesX - 1] = this.oldConc1d[deck.description.meshme.NumNodesX - 1] + timeConversiontoSEC
                     * (this.oldConc1d[deck.description.meshme.NumNodesX - 2] * a0[deck.description.meshme.NumNodesX - 2] - this.oldConc1d[deck.description.meshme.NumNodesX - 1] * a0[deck.description.meshme.NumNodesX - 2]) / deck.description.meshme.deltax[0][0][0][deck.description.meshme.NumNodesX - 1];
 
-            // Aliases the two arrays, so from here on old and new are the same buffer and each
-            // node update reads values already written this step.
-            this.oldConc1d = this.newConc1d;
+            // Copies the new profile into the old buffer, so the next step reads only values from
+            // this step.
+            Array.Copy(this.newConc1d, this.oldConc1d, this.newConc1d.Length);
         }
         #endregion
     }
