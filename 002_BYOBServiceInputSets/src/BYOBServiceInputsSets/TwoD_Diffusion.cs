@@ -173,17 +173,16 @@ namespace BYOBServiceInputsSets
                         }
                         else if (temp1 == 0.0)
                         {
-                            // The indices on deltax[1] are swapped to [i][j]. This only matches
-                            // [j][i] because the mesh is square and interior widths are uniform.
-                            a0[j, i] = 1.0 / (temp2) * deck.description.meshme.deltax[1][0][i][j];
+                            // The indices on deltax[1] are [j][i], matching the other mesh arrays.
+                            a0[j, i] = 1.0 / (temp2) * deck.description.meshme.deltax[1][0][j][i];
                         }
                         else if (temp2 == 0.0)
                         {
-                            a0[j, i] = 1.0 / (temp1) * deck.description.meshme.deltax[1][0][i][j];
+                            a0[j, i] = 1.0 / (temp1) * deck.description.meshme.deltax[1][0][j][i];
                         }
                         else
                         {
-                            a0[j, i] = 1.0 / (temp1 + temp2) * deck.description.meshme.deltax[1][0][i][j];
+                            a0[j, i] = 1.0 / (temp1 + temp2) * deck.description.meshme.deltax[1][0][j][i];
                         }
                     }
                     catch
@@ -196,15 +195,15 @@ namespace BYOBServiceInputsSets
                         }
                         else if (temp1 == 0.0)
                         {
-                            a0[j, i] = 1.0 / (temp2) * deck.description.meshme.deltax[1][0][i][j];
+                            a0[j, i] = 1.0 / (temp2) * deck.description.meshme.deltax[1][0][j][i];
                         }
                         else if (temp2 == 0.0)
                         {
-                            a0[j, i] = 1.0 / (temp1) * deck.description.meshme.deltax[1][0][i][j];
+                            a0[j, i] = 1.0 / (temp1) * deck.description.meshme.deltax[1][0][j][i];
                         }
                         else
                         {
-                            a0[j, i] = 1.0 / (temp1 + temp2) * deck.description.meshme.deltax[1][0][i][j];
+                            a0[j, i] = 1.0 / (temp1 + temp2) * deck.description.meshme.deltax[1][0][j][i];
                         }
                     }
                 }
@@ -319,9 +318,9 @@ namespace BYOBServiceInputsSets
                     - this.oldConc2d[NumNodesY, NumNodesX] * this.a1[NumNodesY, NumNodesX])
                         / (deck.description.meshme.deltax[0][0][NumNodesY][NumNodesX] * deck.description.meshme.deltax[1][0][NumNodesY][NumNodesX]);
 
-            // Aliases the two arrays as in the 1D version, so updates within a step read values
-            // already written this step.
-            this.oldConc2d = this.newConc2d;
+            // Copies the new values into the old array, so updates within the next step read only
+            // values from this step.
+            Array.Copy(this.newConc2d, this.oldConc2d, this.newConc2d.Length);
         }
         #endregion
     }
