@@ -301,11 +301,11 @@ namespace BYOBServiceLibrary
             double converted_num = 0.0;
             if (metric_selected == true)
             {
-                converted_num = ConvertToMetric(percent_selected, "%wt. conc.", num_to_convert); ;
+                converted_num = ConvertToEnglish(percent_selected, "%wt. conc.", num_to_convert);
             }
             else//english is selected
             {
-                converted_num = ConvertToEnglish(percent_selected, "%wt. conc.", num_to_convert);
+                converted_num = ConvertToMetric(percent_selected, "%wt. conc.", num_to_convert);
             }
             return converted_num;
         }
