@@ -173,6 +173,11 @@ public class ControlTests
         d28.Text = "1E-11";
         d28.Text = "1E-1x";
         Assert.Equal(1e-11, concrete.concmix.get_D28());
+
+        // In kg/m³ a typed threshold is stored back in percent.
+        concrete.load_conc(Data.Mix(20, 5), steels[0], steels, inhibitors[1], inhibitors, true, false, "m²/s", "kg/m³");
+        UI.Find<Textbox_with_Labels>(concrete, "twlClth").Controls.OfType<TextBox>().Single().Text = (39.5 * 0.59327641875).ToString("R");
+        Assert.Equal(1, concrete.Steel.getChlorideThreshold(), 9);
     }
 
     [Fact]
@@ -195,6 +200,13 @@ public class ControlTests
         points = UI.Find<Chart>(loading, "chart1").Series["Default"].Points;
         Assert.Equal(0, points[20].YValues[0]);
         Assert.True(points[25].YValues[0] > 0);
+
+        // In lb/yd³ the box shows Csmax converted once, and a value typed there is stored in percent.
+        loading.change_unit_system(false, false, "lb/yd³");
+        var csmax = UI.Find<Textbox_with_Labels>(loading, "twlcsmax");
+        Assert.Equal(0.45 * 39.5, csmax.Value, 9);
+        csmax.Controls.OfType<TextBox>().Single().Text = "39.5";
+        Assert.Equal(1, loading.chlor.ClClass.Csmax, 9);
     }
 
     [Fact]
