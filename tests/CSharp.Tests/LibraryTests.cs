@@ -115,6 +115,8 @@ public class ModelTests
         var square = new TwoD_Diffusion(Data.Deck(1)).calcDiffusion();
         last = square.GetLength(0) - 1;
         Assert.True(square[last, 1, 1] > Math.Max(square[last, 1, 3], square[last, 3, 1]) && Math.Min(square[last, 1, 3], square[last, 3, 1]) > 0);
+        // Both faces take chloride alike, so the corner is symmetric about its diagonal.
+        Assert.Equal(square[last, 1, 3], square[last, 3, 1], 12);
 
         var circle = new Circular_Column(Data.Deck(2)).calcdiffusion();
         last = circle.GetLength(0) - 1;
@@ -200,6 +202,12 @@ public class ControlTests
         points = UI.Find<Chart>(loading, "chart1").Series["Default"].Points;
         Assert.Equal(0, points[20].YValues[0]);
         Assert.True(points[25].YValues[0] > 0);
+
+        // A reapplication period of 0, the spinner's lowest, charts as a barrier never reapplied.
+        UI.Find<Input_w_Labels>(loading, "iwlReapplication").Controls.OfType<NumericUpDown>().Single().Value = 0;
+        points = UI.Find<Chart>(loading, "chart1").Series["Default"].Points;
+        loading.chlor.barrier.assignreapplication(30000);
+        Assert.Equal(new CalcNodalValues().calcsurfaceconcentration(25, 1, 1, 0, loading.chlor), points[25].YValues[0], 12);
 
         // In lb/yd³ the box shows Csmax converted once, and a value typed there is stored in percent.
         loading.change_unit_system(false, false, "lb/yd³");
