@@ -115,6 +115,8 @@ public class ModelTests
         var square = new TwoD_Diffusion(Data.Deck(1)).calcDiffusion();
         last = square.GetLength(0) - 1;
         Assert.True(square[last, 1, 1] > Math.Max(square[last, 1, 3], square[last, 3, 1]) && Math.Min(square[last, 1, 3], square[last, 3, 1]) > 0);
+        // Both faces take chloride alike, so the corner is symmetric about its diagonal.
+        Assert.Equal(square[last, 1, 3], square[last, 3, 1], 12);
 
         var circle = new Circular_Column(Data.Deck(2)).calcdiffusion();
         last = circle.GetLength(0) - 1;
@@ -173,6 +175,11 @@ public class ControlTests
         d28.Text = "1E-11";
         d28.Text = "1E-1x";
         Assert.Equal(1e-11, concrete.concmix.get_D28());
+
+        // In kg/m³ a typed threshold is stored back in percent.
+        concrete.load_conc(Data.Mix(20, 5), steels[0], steels, inhibitors[1], inhibitors, true, false, "m²/s", "kg/m³");
+        UI.Find<Textbox_with_Labels>(concrete, "twlClth").Controls.OfType<TextBox>().Single().Text = (39.5 * 0.59327641875).ToString("R");
+        Assert.Equal(1, concrete.Steel.getChlorideThreshold(), 9);
     }
 
     [Fact]
@@ -195,6 +202,19 @@ public class ControlTests
         points = UI.Find<Chart>(loading, "chart1").Series["Default"].Points;
         Assert.Equal(0, points[20].YValues[0]);
         Assert.True(points[25].YValues[0] > 0);
+
+        // A reapplication period of 0, the spinner's lowest, charts as a barrier never reapplied.
+        UI.Find<Input_w_Labels>(loading, "iwlReapplication").Controls.OfType<NumericUpDown>().Single().Value = 0;
+        points = UI.Find<Chart>(loading, "chart1").Series["Default"].Points;
+        loading.chlor.barrier.assignreapplication(30000);
+        Assert.Equal(new CalcNodalValues().calcsurfaceconcentration(25, 1, 1, 0, loading.chlor), points[25].YValues[0], 12);
+
+        // In lb/yd³ the box shows Csmax converted once, and a value typed there is stored in percent.
+        loading.change_unit_system(false, false, "lb/yd³");
+        var csmax = UI.Find<Textbox_with_Labels>(loading, "twlcsmax");
+        Assert.Equal(0.45 * 39.5, csmax.Value, 9);
+        csmax.Controls.OfType<TextBox>().Single().Text = "39.5";
+        Assert.Equal(1, loading.chlor.ClClass.Csmax, 9);
     }
 
     [Fact]
