@@ -256,8 +256,8 @@ Partial Public Class formtoc
 
     End Sub
     Sub opengeneralinputsversion2_0_6()
-        Dim oyster As String = " "
-        Dim druid As String = " "
+        Dim state As String = " "
+        Dim location As String = " "
 
         mnusave.Enabled = True
         mnusaveas.Enabled = True
@@ -292,10 +292,10 @@ Partial Public Class formtoc
         Input(1, frmGeneral.cboreliability.Text)
         Input(1, frmGeneral.cboplacementtime.Text)
         ' State and location are read into locals first and only then copied to the combo boxes.
-        Input(1, oyster)
-        Input(1, druid)
-        frmGeneral.cbostate.Text = oyster
-        frmGeneral.cboprojectlocation.Text = druid
+        Input(1, state)
+        Input(1, location)
+        frmGeneral.cbostate.Text = state
+        frmGeneral.cboprojectlocation.Text = location
         Dim openingdate As Date
         Input(1, openingdate)
         frmGeneral.MonthCalendar1.SelectionStart = openingdate
