@@ -18,8 +18,8 @@ Partial Public Class formtoc
         'version 2.2.0
 
         Dim date1 As Date
-        Dim Tbtype As String = " "
-        Dim State As String = " "
+        Dim state As String = " "
+        Dim location As String = " "
 
         mnusave.Enabled = True
         mnusaveas.Enabled = True
@@ -66,11 +66,11 @@ Partial Public Class formtoc
         Input(1, frmGeneral.cboplacementtime.Text)
         ' The two strings are read in file order: the first goes to cbostate and the second to
         ' cboprojectlocation.
-        Input(1, Tbtype)
-        Input(1, State)
+        Input(1, state)
+        Input(1, location)
 
-        frmGeneral.cbostate.Text = Tbtype
-        frmGeneral.cboprojectlocation.Text = State
+        frmGeneral.cbostate.Text = state
+        frmGeneral.cboprojectlocation.Text = location
         Input(1, date1)
         frmGeneral.MonthCalendar1.SelectionStart = date1
 
