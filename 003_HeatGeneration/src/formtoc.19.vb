@@ -253,7 +253,7 @@ Partial Public Class formtoc
         frmGeneral.filebeenopened = True
     End Sub
     Sub opengeneralinputsversion2_2_1()
-        Dim jobname As String = " "
+        Dim state As String = " "
         Dim joblocation As String = " "
         Dim placementdate As Date
 
@@ -287,8 +287,8 @@ Partial Public Class formtoc
         Input(1, frmGeneral.cboreliability.Text)
         Input(1, frmGeneral.cboplacementtime.Text)
         ' Both values are read into locals before being placed in the combo boxes.
-        Input(1, jobname) : Input(1, joblocation)
-        frmGeneral.cbostate.Text = jobname : frmGeneral.cboprojectlocation.Text = joblocation
+        Input(1, state) : Input(1, joblocation)
+        frmGeneral.cbostate.Text = state : frmGeneral.cboprojectlocation.Text = joblocation
         Input(1, placementdate)
         frmGeneral.MonthCalendar1.SelectionStart = placementdate
     End Sub
