@@ -11,7 +11,7 @@ Partial Public Class formtoc
     Public Sub openfrmprecastpanelaci211inputsversion2_0_6()
         Dim rowcount As Integer
         Dim columncount As Integer
-        Dim dummysieverecord As Integer
+        Dim defaultgradation As Integer
         Input(1, frmprecastpanelaci211.nudspecifiedstrength.Value)
         Input(1, frmprecastpanelaci211.cbonumberstddevtests.Text)
         Input(1, frmprecastpanelaci211.nudair.Value)
@@ -19,8 +19,8 @@ Partial Public Class formtoc
         Input(1, frmprecastpanelaci211.nudstandarddeviation.Value)
         ' This integer is not stored in a control. It only selects the default gradation, and it
         ' is applied before the sieve table below is read.
-        Input(1, dummysieverecord)
-        frmprecastpanelaci211.assigndefaultgradation(dummysieverecord)
+        Input(1, defaultgradation)
+        frmprecastpanelaci211.assigndefaultgradation(defaultgradation)
         Input(1, frmprecastpanelaci211.radnegligible.Checked)
         Input(1, frmprecastpanelaci211.chkdeicing.Checked)
         Input(1, frmprecastpanelaci211.chkfreezingthawing.Checked)

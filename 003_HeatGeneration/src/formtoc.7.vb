@@ -30,7 +30,7 @@ Partial Public Class formtoc
         Dim cnt1, cnt2 As Integer
         Dim tempaddmixture As Double
         Dim tempaddsoreg As Boolean
-        Dim tempinclairf As Integer
+        Dim defaultgradation As Integer
 
         ' Input reads the next field from file number 1, so every Input here must stay in the
         ' order the file was written. Adding, dropping or moving a read shifts every later value
@@ -48,9 +48,9 @@ Partial Public Class formtoc
         Input(1, frmaci211.nudair.Value)
         Input(1, frmaci211.nudslump.Value)
         Input(1, frmaci211.nudstandarddeviation.Value)
-        Input(1, tempinclairf)
+        Input(1, defaultgradation)
         'load up gradation table
-        frmaci211.assigndefaultgradation(tempinclairf)
+        frmaci211.assigndefaultgradation(defaultgradation)
 
         Input(1, frmaci211.radnegligible.Checked)
         Input(1, frmaci211.chkdeicing.Checked)

@@ -287,7 +287,7 @@ Partial Public Class formtoc
         Dim yset As Integer 'for loop
         Dim tempadvtechtemp As Double
         Dim tempadvtechground As Boolean
-        Dim temphightempconcrete As Integer
+        Dim defaultgradation As Integer
 
         INPUT(1, frmaci211.nudspecifiedstrength.Value)
         ' The standard-deviation test count is not stored in the file; it always takes the default
@@ -298,10 +298,10 @@ Partial Public Class formtoc
         INPUT(1, frmaci211.nudair.Value)
         INPUT(1, frmaci211.nudslump.Value)
         INPUT(1, frmaci211.nudstandarddeviation.Value)
-        INPUT(1, temphightempconcrete)
+        INPUT(1, defaultgradation)
         ' The default gradation is assigned before the sieve table is read, so sieve values stored
         ' in the file are read after it.
-        frmaci211.assigndefaultgradation(temphightempconcrete)
+        frmaci211.assigndefaultgradation(defaultgradation)
         INPUT(1, frmaci211.radnegligible.Checked)
         INPUT(1, frmaci211.chkdeicing.Checked)
         INPUT(1, frmaci211.chkfreezingthawing.Checked)
