@@ -510,7 +510,7 @@ Partial Public Class formrectfootingfinite
             Ccef = 8.4 * soiltemp + 339
             ' The binder mass is split 60/40 between the temperature-dependent term and a fixed
             ' 1140. Water contributes 4187 J/(kg·K).
-            cpsoil = 1 / rowconc * (Wc * 0.6 * Ccef + Wc * 0.4 * 1140.0 + Wa * Ca + Ww * 4187.0)
+            cpsoil = 1 / rowconc * (Wc * 0.6 * Ccef + Wc * 0.4 * Cc + Wa * Ca + Ww * Cw)
         End If
 
         'hydration analysis constants
