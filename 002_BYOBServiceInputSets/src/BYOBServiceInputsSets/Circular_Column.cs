@@ -297,18 +297,18 @@ namespace BYOBServiceInputsSets
         /// <returns></returns>
         public double[] concatsteel1D(double[,,] Clprofile, double cover, double nodespace, double[][][][] nodedepth, double Clthreshhold)
         {
-            int xplumber = 0;
-            int tplumber = 0;
+            int numdepthnodes = 0;
+            int numtimes = 0;
             int pt = 0;
             int mpt = 0;
-            xplumber = Clprofile.GetLength(2);
-            tplumber = Clprofile.GetLength(0);
+            numdepthnodes = Clprofile.GetLength(2);
+            numtimes = Clprofile.GetLength(0);
 
-            for (int i = 0; i < xplumber - 1; i++)
+            for (int i = 0; i < numdepthnodes - 1; i++)
             {
                 // Finds the pair of nodes that bracket the steel depth, measured inward from the
                 // outer node by cover in mm times 0.001 to give metres.
-                if (nodedepth[0][0][0][xplumber - 1] - cover * .001 >= nodedepth[0][0][0][i] & nodedepth[0][0][0][xplumber - 1] - cover * .001 < nodedepth[0][0][0][i + 1])
+                if (nodedepth[0][0][0][numdepthnodes - 1] - cover * .001 >= nodedepth[0][0][0][i] & nodedepth[0][0][0][numdepthnodes - 1] - cover * .001 < nodedepth[0][0][0][i + 1])
                 {
                     mpt = i;
                 }
@@ -318,12 +318,12 @@ namespace BYOBServiceInputsSets
             double relation;
             // Fraction of the bracket interval lying between the steel and node pt, used for
             // linear interpolation.
-            relation = (cover * .001 - (nodedepth[0][0][0][xplumber - 1] - nodedepth[0][0][0][pt])) / (nodedepth[0][0][0][pt] - nodedepth[0][0][0][mpt]);
+            relation = (cover * .001 - (nodedepth[0][0][0][numdepthnodes - 1] - nodedepth[0][0][0][pt])) / (nodedepth[0][0][0][pt] - nodedepth[0][0][0][mpt]);
 
             double[] concsteel;
-            concsteel = new double[tplumber];
+            concsteel = new double[numtimes];
 
-            for (int i = 0; i < tplumber; i++)
+            for (int i = 0; i < numtimes; i++)
             {
                 // Interpolated concentration at steel depth for every stored time point.
                 concsteel[i] = Clprofile[i, 0, pt] - (Clprofile[i, 0, pt] - Clprofile[i, 0, mpt]) * relation;
