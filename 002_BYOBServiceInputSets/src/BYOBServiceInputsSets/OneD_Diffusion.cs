@@ -53,7 +53,7 @@ namespace BYOBServiceInputsSets
                         // Stored only every timestepsforCalculation sub-steps, so row n holds the
                         // profile at stored point n. Row 0 keeps its default of zero because step
                         // 0 is never written.
-                        this.Conc1d[(int)(timestep / deck.description.timestepsforCalculation), 0, i] = this.newConc1d[i];
+                        this.Conc1d[timestep / deck.description.timestepsforCalculation, 0, i] = this.newConc1d[i];
                     }
                 }
             }

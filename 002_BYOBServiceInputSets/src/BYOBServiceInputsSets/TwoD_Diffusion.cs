@@ -55,7 +55,7 @@ namespace BYOBServiceInputsSets
                             {
                                 // Rows of Conc2d are stored time points. Row 0 is never written
                                 // and stays zero.
-                                this.Conc2d[(int)(timestep / deck.description.timestepsforCalculation), j, i] = this.newConc2d[j,i];
+                                this.Conc2d[timestep / deck.description.timestepsforCalculation, j, i] = this.newConc2d[j,i];
                             }
                         }
                 }
