@@ -44,7 +44,7 @@ namespace BYOBServiceInputSets
 
         private void txtEngineer_TextChanged(object sender, EventArgs e)
         {
-            description.assign_Dngineer(txtEngineer.Text);
+            description.assign_Engineer(txtEngineer.Text);
             OnPDValueChanged();
         }
 

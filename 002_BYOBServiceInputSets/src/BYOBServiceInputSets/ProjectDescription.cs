@@ -41,7 +41,7 @@ namespace BYOBServiceInputSets
         {
             assign_Name(name);
             assign_description(descript);
-            assign_Dngineer(eng);
+            assign_Engineer(eng);
             assign_Date(date);
         }//end definition
 
@@ -49,7 +49,7 @@ namespace BYOBServiceInputSets
         {
             assign_Name(descript.analysisName);
             assign_description(descript.analysisDescription);
-            assign_Dngineer(descript.Engineer);
+            assign_Engineer(descript.Engineer);
             assign_Date(descript.Dateselected);
         }//end definition
 
@@ -63,7 +63,7 @@ namespace BYOBServiceInputSets
             analysisDescription = descript;
         }//end definition
 
-        public void assign_Dngineer(string eng)
+        public void assign_Engineer(string eng)
         {
             Engineer = eng;
         }//end definition
