@@ -155,9 +155,9 @@ namespace BYOBServiceInputSets
         public void change_maxConc(double maxconc)
         {
             //These changes allow for the flyover values to be accurate in terms of cl percentages
-            UnitConversion unitriffle = new UnitConversion();
+            UnitConversion converter = new UnitConversion();
             // Stored already converted. It becomes the chart's Y-axis maximum.
-            maxConc = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, maxconc);
+            maxConc = converter.convertFromPercentCl(metricSelected, ClpercentSelected, maxconc);
         }
         #endregion
 
@@ -172,9 +172,6 @@ namespace BYOBServiceInputSets
             double coloringR;
             double coloringG;
             double coloringB;
-
-            UnitConversion unitriffle = new UnitConversion();
-            double colordefiner = maxConc;
 
             ControlGraphics.FillRectangle(Brushes.White, 0, 0, this.Width, this.Height);
 
@@ -205,13 +202,13 @@ namespace BYOBServiceInputSets
 
             // The top label carries ">" because concentrations at or above this value reach the
             // end of the colour range.
-            ControlGraphics.DrawString(">" + colordefiner, drawFont, drawbrush, 460, (100));
+            ControlGraphics.DrawString(">" + maxConc, drawFont, drawbrush, 460, (100));
 
-            ControlGraphics.DrawString(" " + (colordefiner / 25 * 20), drawFont, drawbrush, 460, 100 + (Inc) * 5);
-            ControlGraphics.DrawString(" " + (colordefiner / 25 * 15), drawFont, drawbrush, 460, 100 + (Inc) * 10);
-            ControlGraphics.DrawString(" " + (colordefiner / 25 * 10), drawFont, drawbrush, 460, 100 + (Inc) * 15);
-            ControlGraphics.DrawString(" " + (colordefiner / 25 * 5), drawFont, drawbrush, 460, 100 + (Inc) * 20);
-            ControlGraphics.DrawString(" " + (colordefiner / 25 * 0), drawFont, drawbrush, 460, 100 + (Inc) * 25);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 20), drawFont, drawbrush, 460, 100 + (Inc) * 5);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 15), drawFont, drawbrush, 460, 100 + (Inc) * 10);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 10), drawFont, drawbrush, 460, 100 + (Inc) * 15);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 5), drawFont, drawbrush, 460, 100 + (Inc) * 20);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 0), drawFont, drawbrush, 460, 100 + (Inc) * 25);
         }
         #endregion
 
@@ -219,8 +216,7 @@ namespace BYOBServiceInputSets
         public virtual void showdeck(Graphics ControlGraphics)
         {
             //Here, we only need the units for conversions rather than names or values.
-            UnitConversion unitriffle = new UnitConversion();
-            double colordefiner = maxConc;
+            UnitConversion converter = new UnitConversion();
 
             // Depth[1] is read below, so at least two depth layers are required. The initial 1x1x1
             // arrays skip drawing.
@@ -235,14 +231,14 @@ namespace BYOBServiceInputSets
                 double depthRatio = Depth[1] * (Height - 40) / TotalDepth;
 
                 //First set of colors to draw our circles with
-                coloringR = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (125) / colordefiner;
-                // At a concentration equal to colordefiner the ring colour is (0,255,250),
+                coloringR = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (125) / maxConc;
+                // At a concentration equal to maxConc the ring colour is (0,255,250),
                 // matching the top of the scale.
-                coloringG = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (250) / colordefiner;
+                coloringG = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (250) / maxConc;
 
                 //Blue uses half the colored value - this expression means we're choosing
                 //a little bit higher green and blue at low concentrations - bigger colored highlight around steel bar.
-                coloringB = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (250) / colordefiner * (125) / (250);
+                coloringB = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[0]) * (250) / maxConc * (125) / (250);
                 if (coloringG > 125) coloringG = 130;
                 if (coloringR > 125) coloringR = 125;
                 if (coloringB > 125) coloringB = 125;
@@ -266,11 +262,11 @@ namespace BYOBServiceInputSets
                         if ((x / TotalDepth) / 2 * (Height - 40) > (ii) * jj &
                         (x / TotalDepth) * (Height - 40) / 2 < (ii + 1) * jj)
                         {
-                            coloringR = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (125) / colordefiner;
-                            coloringG = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (250) / colordefiner;
+                            coloringR = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (125) / maxConc;
+                            coloringG = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (250) / maxConc;
 
                             if (coloringG > 125) coloringG = 130;
-                            coloringB = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (250) / colordefiner * (125) / (250);
+                            coloringB = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlayer]) * (250) / maxConc * (125) / (250);
                             if (coloringR > 125) coloringR = 125;
                             if (coloringB > 125) coloringB = 125;
                             circlebrush = new SolidBrush(Color.FromArgb(
@@ -302,7 +298,7 @@ namespace BYOBServiceInputSets
         {
             chtCLconc.Series.Clear();
             //This charts the Cl vs. Depth at the current time step.
-            UnitConversion unitriffle = new UnitConversion();
+            UnitConversion converter = new UnitConversion();
 
             //We'll display the unit with the axis title
             string unitLength = "";
@@ -334,14 +330,10 @@ namespace BYOBServiceInputSets
                     System.Windows.Forms.DataVisualization.Charting.DataPoint cldata = new System.Windows.Forms.DataVisualization.Charting.DataPoint();
 
                     //convert from percent if necessary
-                    double intermediateClValue = 0;
-                    intermediateClValue = unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlevel]);
-                    
-                    double clValueTotal = 0;
-                    clValueTotal = intermediateClValue;
+                    double clValueTotal = converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[depthlevel]);
 
                     //Chart the Cl Concentration
-                    cldata.SetValueXY(unitriffle.ConvertToEnglish(metricSelected, "lengthmm", depthhere), clValueTotal);
+                    cldata.SetValueXY(converter.ConvertToEnglish(metricSelected, "lengthmm", depthhere), clValueTotal);
                     CLchartlevelDeck.Points.Add(cldata);
 
                     //Increment the depth
@@ -359,14 +351,11 @@ namespace BYOBServiceInputSets
         /// </summary>
         protected virtual void showSteel(Graphics ControlGraphics)
         {
-            UnitConversion unitriffle = new UnitConversion();
-
             int coloring2 = 0;
             int coloring = 0;
             SolidBrush coloreclips = new SolidBrush(Color.Black);
             SolidBrush coloreclips2 = new SolidBrush(Color.White);
             SolidBrush coloreclipsActiveCorrode = new SolidBrush(Color.OrangeRed);
-            Pen salmon = new Pen(Color.Black);
 
             if (TotalDepth > 0)
                 coloring = Convert.ToInt16(0 * 5 + (coverDepth) / TotalDepth / 1000 * (Height - 40) / 2);

@@ -19,15 +19,14 @@ namespace BYOBServiceLibrary
         {
             // As in the other drawings, the initial 1x1x1 arrays draw nothing.
             if (Concentration.GetLength(2) < 2) return;
-            UnitConversion unitriffle = new UnitConversion();
-            double colordefiner = maxConc;
+            UnitConversion converter = new UnitConversion();
             double pixelsPerMetre = (Height - 40) / TotalDepth;
             double top = 0;
             for (int layer = 0; layer < Depth.Length && top < Height - 40; layer++)
             {
                 // animation_Values runs from the surface down; Depth is in the stored order.
                 double thickness = Depth[Depth.Length - 1 - layer] * pixelsPerMetre;
-                double share = Math.Min(unitriffle.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[layer]) / colordefiner, 1);
+                double share = Math.Min(converter.convertFromPercentCl(metricSelected, ClpercentSelected, animation_Values[layer]) / maxConc, 1);
                 double coloringG = share * 250;
                 if (coloringG > 125) coloringG = 130;
                 SolidBrush band = new SolidBrush(Color.FromArgb(Convert.ToInt16(125 - share * 125),
