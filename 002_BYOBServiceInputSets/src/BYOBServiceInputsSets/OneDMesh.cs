@@ -100,8 +100,9 @@ namespace BYOBServiceInputsSets
             }
             else if(this.numDimensions == 1)
             {
-                // In two dimensions the node spacing is doubled: 50 mm at 2 mm spacing gives 12 +
-                // 1 = 13 nodes per axis, which keeps the grid smaller.
+                // In two dimensions the grid is one quarter of the section, from the two exposed
+                // faces to the centre lines, so each axis spans half the width: 50 mm at 2 mm
+                // spacing gives 12 + 1 = 13 nodes per axis.
                 this.NumNodesX = System.Convert.ToInt16(Math.Truncate(this.Dimensions.coord[0] / this.spacing / 2.0) + 1.0);
                 this.NumNodesY = System.Convert.ToInt16(Math.Truncate(this.Dimensions.coord[1] / this.spacing / 2.0) + 1.0);
                 this.NumNodesZ = System.Convert.ToInt16(Math.Truncate(this.Dimensions.coord[2] / this.spacing / 2.0) + 1.0);
