@@ -185,8 +185,6 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
             Font drawFont = new Font(this.Font, FontStyle.Regular);
             int linespacing = 10;
 
-            UnitConversion myConverter = new UnitConversion();
-            double convertedmaxConc = maxConc;
             ControlGraphics.FillRectangle(Brushes.White, 0, 0, Width, Height);
             // Draws 25 bands, with band c at y = 350 - 10c, so band 0 is at the bottom and band 24
             // is at y 110. Colour runs from grey (125,125,125) at c = 0 to (5,255,245) at c = 24.
@@ -209,26 +207,25 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
             // Labels step by fifths of the maximum, 50 px apart, and line up with the bands. The
             // label for (25 - 5k)/25 of the maximum sits at y = 100 + 50k, where the top edge of
             // band 25 - 5k falls. With a maximum of 5 the labels read 5, 4, 3, 2, 1 and 0.
-            ControlGraphics.DrawString(">" + convertedmaxConc, drawFont, color, 460, 100);
-            ControlGraphics.DrawString(" " + (convertedmaxConc / 25 * 20),drawFont, color, 460, 100 + linespacing * 5);
-            ControlGraphics.DrawString(" " + (convertedmaxConc / 25 * 15), drawFont, color, 460, 100 + linespacing * 10);
-            ControlGraphics.DrawString(" " + (convertedmaxConc / 25 * 10), drawFont, color, 460, 100 + linespacing * 15);
-            ControlGraphics.DrawString(" " + (convertedmaxConc / 25 * 5), drawFont, color, 460, 100 + linespacing * 20);
-            ControlGraphics.DrawString(" " + (convertedmaxConc / 25 * 0), drawFont, color, 460, 100 + linespacing * 25);
+            ControlGraphics.DrawString(">" + maxConc, drawFont, color, 460, 100);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 20),drawFont, color, 460, 100 + linespacing * 5);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 15), drawFont, color, 460, 100 + linespacing * 10);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 10), drawFont, color, 460, 100 + linespacing * 15);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 5), drawFont, color, 460, 100 + linespacing * 20);
+            ControlGraphics.DrawString(" " + (maxConc / 25 * 0), drawFont, color, 460, 100 + linespacing * 25);
         }
 
         /// <summary>Draws the concrete deck.</summary>
         public void showdeck(Graphics ControlGraphics)
         {
             UnitConversion myConverter = new UnitConversion();
-            double convertedmaxConc = maxConc;
             // Starting colour, taken from element [0,0], used for any cell before a model element
             // matches. Red and blue use conc/max*125, and green uses conc/max*250 capped as on the
             // scale. FromArgb needs 0 to 255, which red meets only for concentrations from zero up
-            // to convertedmaxConc.
-            double Value1 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125), 125);
-            double Value2 = Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 250);
-            double Value3 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / convertedmaxConc * 125), 125);
+            // to maxConc.
+            double Value1 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / maxConc * 125), 125);
+            double Value2 = Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / maxConc * 250);
+            double Value3 = Math.Min(Convert.ToInt32((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[0, 0])) / maxConc * 125), 125);
             if (Value2 > 125)
             {
                 Value2 = Convert.ToInt32(130);
@@ -292,13 +289,13 @@ double[, , ,] depthx, double coverdepth, double totaldepth, double totalwidth, d
                                     (column_cumulative_sum_of_depth[column_model_index] / TotalWidth * (Height - 40) >= column_image_index * columns) && 
                                     (column_cumulative_sum_of_depth[column_model_index] / TotalWidth * (Height - 40) <= (column_image_index + 1) * columns))
                                 {
-                                    Value1 = Math.Min(((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index])) / convertedmaxConc * 125), 125);
-                                    Value2 = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / convertedmaxConc * 250;
+                                    Value1 = Math.Min(((myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index])) / maxConc * 125), 125);
+                                    Value2 = myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / maxConc * 250;
                                     if (Value2 > 125)
                                     {
                                         Value2 = 130;
                                     }
-                                    Value3 = Math.Min(myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / convertedmaxConc * 125, 125);
+                                    Value3 = Math.Min(myConverter.convertFromPercentCl(this.metricSelected, this.ClpercentSelected, animation_Values[row_model_index, column_model_index]) / maxConc * 125, 125);
                                     colour = new SolidBrush(Color.FromArgb(System.Convert.ToInt16(125 - Value1), System.Convert.ToInt16(125 + Value2), System.Convert.ToInt16(125 + Value3)));
                                     hold_column_loop = column_model_index;
                                     hold_row_loop = row_model_index;
