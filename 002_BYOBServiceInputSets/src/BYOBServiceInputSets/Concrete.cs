@@ -327,10 +327,9 @@ namespace BYOBServiceInputSets
 
         private void twlClth_TXTChanged()
         {
-            UnitConversion conv = new UnitConversion();
             // The field shows the value in the selected units, so it is converted back to percent
-            // before storing.
-            Steel.assignChlorideThreshold(twlClth.Value / conv.convertFromPercentCl(metricselected, percentselected, 1.0));
+            // before storing, as Chloride_Loading does for Csmax.
+            Steel.assignChlorideThreshold(new UnitConversion().convertToPercentCl(metricselected, percentselected, twlClth.Value));
             OnConcValueChanged();
         }
 
