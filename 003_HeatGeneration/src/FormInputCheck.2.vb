@@ -355,11 +355,11 @@ Partial Public Class forminputcheck
                 questionablevalue(3, 1)
             End If
             ' Metric limits are 1.5 ft and 0.75 ft times 0.3048, which is 0.4572 m and 0.2286 m.
-            ' This branch compares the difference without rounding.
-            If frmTshapedcap.Tshapewidth - frmTshapedcap.Tshapetopwidth < 0.4572 Or frmTshapedcap.Tshapetopwidth < 0.4572 Then
+            ' This branch rounds the difference the same way as the feet branch.
+            If Math.Round(frmTshapedcap.Tshapewidth - frmTshapedcap.Tshapetopwidth, 4) < 0.4572 Or frmTshapedcap.Tshapetopwidth < 0.4572 Then
                 questionablevalue(2, 1)
             End If
-            If frmTshapedcap.Tshapeheight - frmTshapedcap.Tshapeseatheight < 0.4572 Or frmTshapedcap.Tshapeseatheight < 0.2286 Then
+            If Math.Round(frmTshapedcap.Tshapeheight - frmTshapedcap.Tshapeseatheight, 4) < 0.4572 Or frmTshapedcap.Tshapeseatheight < 0.2286 Then
                 questionablevalue(1, 1)
             End If
         End If
