@@ -649,7 +649,7 @@ Partial Public Class formrectfootsoilfinite
             For i = 1 To concside
                 elasticstrain = calcelasticstrain(j, i, totaltime * 12 * 24, ElasticStress, Emodulustemp, poisson, stepspercalculated, creepstepspercalculated)
                 ' Progress runs from 0 to 100 over the concrete nodes.
-                backgroundCalculator.ReportProgress(CInt(((j - 2) * (N - 1) + i - 1) / ((concbottom - 1) * (N - 1)) * 100))
+                backgroundCalculator.ReportProgress(CInt(((j - 2) * concside + i) / ((concbottom - 1) * concside) * 100))
 
                 For tn = 1 To totaltime * 12 * 24
                     ' A one-dimensional copy of this node's Poisson history is passed to the creep
