@@ -665,8 +665,8 @@ Partial Public Class formrectfootsoilfinite
 
         Dim tdif As Double = t1 - t2
         Dim rhdif As Double = rh1 - rh2
-        Dim rhdif2 As Double
-        Dim rhdif1 As Double
+        Dim rhdif2 As Double = If(Decimal.Truncate(time * deltatconc / 3600) + starttime = 0, newweatherdata(Decimal.Truncate(realtime) + starttime, 2), newweatherdata(Decimal.Truncate(realtime) + starttime - 1, 2))
+        Dim rhdif1 As Double = newweatherdata(Decimal.Truncate(realtime) + starttime, 2)
         Dim humiditydif As Double = rhdif1 - rhdif2
 
         Dim wsdif As Double = ws1 - ws2
@@ -675,7 +675,7 @@ Partial Public Class formrectfootsoilfinite
         'variables at deltatconc time
         Ts = t2 + (tdif * modfrac)
         solar = rh2 + (rhdif * modfrac)
-        humidity = rhdif2 + (humiditydif * modfrac)
+        humidity = (rhdif2 + (humiditydif * modfrac)) / 100
         wind = ws2 + (wsdif * modfrac)
         'interpolation of terms dependent on fluctuating varibles to give temperature dependent terms for each 1 hr time step up to numtimes
         If (time / numtimes) = Decimal.Truncate(time / numtimes) Then
