@@ -7,6 +7,7 @@ Partial Public Class formtoc
 
     Public Sub printrectcolresults(itm As Integer, startitem As Integer, sitm As Integer, caption As String, itemfont As Font, totwidth As Integer, txtsize As SizeF, sf As SizeF, e As PrintPageEventArgs, fmt As StringFormat, itembrush As Brush, rf As RectangleF)
         Dim j As Integer
+        Dim borderpen As New Pen(printbordercolor)
         ' The shared form for this table and frminputcheck must be assigned. pd, pagewidth,
         ' pheight, y and ytop must describe the current page before the call. Rows print from
         ' startitem until the list ends or the page is full.
@@ -55,9 +56,9 @@ Partial Public Class formtoc
             If pd.DefaultPageSettings.Landscape Then
                 ' The rule under each row runs the full pagewidth from the left margin in either
                 ' orientation.
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
             Else
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
             End If
             ' This is checked after the row is drawn, so the row that crosses the limit stays on
             ' this page and may reach below it. For example, pheight 1100 and bottom margin 100
@@ -68,24 +69,26 @@ Partial Public Class formtoc
                 ' row, one at the left edge of each column. This loop runs over Columns.Count, not
                 ' SubItems.Count, so colwidths needs an entry per column as well.
                 For j = 0 To frmrectcolfinite.Listresults.Columns.Count - 1
-                    e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+                    e.Graphics.DrawLine(borderpen, x, ytop, x, y)
                     cellwidth = Convert.ToInt32(colwidths(j) * (pagewidth - frminputcheck.ListView1.Columns.Count * printcolumnpadding) / totwidth)
                     x = x + cellwidth + printcolumnpadding
                 Next
                 ' This closes the right edge after the last column.
-                e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, x, ytop, x, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 ' This makes PrintDocument raise PrintPage again for the next page. x, y and ytop
                 ' are fields, so they keep this page's values into that call unless the caller
                 ' resets them.
                 e.HasMorePages = True
                 startitem = itm + 1
+                borderpen.Dispose()
                 Return
             End If
         Next
         ' This is reached only when every row from startitem on has been drawn with no page break.
         ' That includes an empty list or a startitem past its end. HasMorePages is then left as
         ' the caller set it.
+        borderpen.Dispose()
         printlistview2 = False
         printlistview1 = True
         printcalculatedresults = False
@@ -361,6 +364,7 @@ Partial Public Class formtoc
 
     Public Sub printbridgeresults(itm As Integer, startitem As Integer, sitm As Integer, caption As String, itemfont As Font, totwidth As Integer, txtsize As SizeF, sf As SizeF, e As PrintPageEventArgs, fmt As StringFormat, itembrush As Brush, rf As RectangleF)
         Dim j As Integer
+        Dim borderpen As New Pen(printbordercolor)
         ' This uses the same layout, width sharing, line cap and page break as
         ' printrectcolresults, reading the frm1Dresults list.
         For itm = startitem To frm1Dresults.Listresults.Items.Count - 1
@@ -387,24 +391,26 @@ Partial Public Class formtoc
             Next
             y = y + itmheight + vspacing
             If pd.DefaultPageSettings.Landscape Then
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
             Else
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
             End If
             If y > 0.95 * (pheight - pd.DefaultPageSettings.Margins.Bottom) Then
                 x = pd.DefaultPageSettings.Margins.Left
                 For j = 0 To frm1Dresults.Listresults.Columns.Count - 1
-                    e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+                    e.Graphics.DrawLine(borderpen, x, ytop, x, y)
                     cellwidth = Convert.ToInt32(colwidths(j) * (pagewidth - frminputcheck.ListView1.Columns.Count * printcolumnpadding) / totwidth)
                     x = x + cellwidth + printcolumnpadding
                 Next
-                e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
-                e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                e.Graphics.DrawLine(borderpen, x, ytop, x, y)
+                e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 e.HasMorePages = True
                 startitem = itm + 1
+                borderpen.Dispose()
                 Return
             End If
         Next
+        borderpen.Dispose()
         printlistview2 = False
         printlistview1 = True
         printcalculatedresults = False
