@@ -21,8 +21,8 @@ Public Class IowaSpecs
 
         '---------- temperature checks ----------
         For i = 1 To selectedTempDifference.GetLength(0) - 1
-            ' Both loops start at 1, so history entry 0 and limit row 0 are never checked.
-            For j = 1 To speclimits.GetLength(0) - 1
+            ' The history loop starts at 1, so history entry 0 is never checked.
+            For j = 0 To speclimits.GetLength(0) - 1
                 ' Example: i = 30 gives 2.5, so every row whose column 0 is above 2.5 applies its
                 ' column-1 limit.
                 If (i / 12.0 < speclimits(j, 0) And selectedTempDifference(i) > speclimits(j, 1)) Then
