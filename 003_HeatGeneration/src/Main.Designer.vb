@@ -709,7 +709,7 @@ Partial Class Main
         'Main
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
-        Me.ClientSize = New System.Drawing.Size(526, 516)
+        Me.ClientSize = New System.Drawing.Size(636, 516)
         Me.Controls.Add(Me.txtLoadFile)
         Me.Controls.Add(Me.Label15)
         Me.Controls.Add(Me.Label17)
