@@ -94,11 +94,19 @@ Partial Public Class Main
             FIXED_Vs(i) = CInt(lstNV.Items(i)) + (totalnoNodes) - 1
         Next
 
-        ' Each list entry is subtracted, so this count matches the rows ModifyGCM keeps only when
-        ' no node is listed twice in the same list. Empty lists give zero-length arrays, and the
-        ' search loops then run zero times.
-        ReducedMATDIM = MATRIXDIM - FIXED_Us.GetLength(0) - FIXED_Vs.GetLength(0)
+        ' Each distinct list entry is subtracted once, so this count matches the rows ModifyGCM
+        ' keeps even when a node is listed twice in the same list. Empty lists give zero-length
+        ' arrays, and the search loops then run zero times.
+        ReducedMATDIM = MATRIXDIM - CountDistinct(FIXED_Us) - CountDistinct(FIXED_Vs)
     End Sub
+
+    Private Function CountDistinct(ByVal values() As Integer) As Integer
+        Dim count As Integer = 0
+        For i As Integer = 0 To values.GetUpperBound(0)
+            If System.Array.IndexOf(values, values(i)) = i Then count += 1
+        Next
+        Return count
+    End Function
 
 #End Region
 
@@ -158,6 +166,7 @@ Partial Public Class Main
         lblInfo.Text = "Analyzing, please wait..."
         Application.DoEvents()
 
+        Try
         For t = 1 To TOTALTIME
             stepper += 1
 
@@ -189,6 +198,16 @@ Partial Public Class Main
             End If
             Application.DoEvents()
         Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "File Reading Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            mywriter.Close()
+            fsDump.Close()
+            rILoad.Close()
+            fsILoad.Close()
+            btnOK.Enabled = True
+            Me.Cursor = Cursors.Default
+            Return
+        End Try
 
         mywriter.Close()
         fsDump.Close()
@@ -456,7 +475,7 @@ Partial Public Class Main
     ''' <summary>
     ''' The file must hold one block of totalnoNodes lines per step, in node order. The temperature
     ''' is the second field, split on comma, tab or semicolon. A shorter line or end of file throws
-    ''' here, outside any Try.
+    ''' here, and btnOK_Click reports it.
     ''' </summary>
     Public Sub ReadLoadingData()
         Dim sep() As Char = {","c, ControlChars.Tab, ";"c}
@@ -791,7 +810,7 @@ Partial Public Class Main
         Stress.Array(totalnoNodes - 1)(1) = (2 * Mu + Lambda) * ((-V_NN + 4 * V_N - 3 * V_C) / (2 * hy)) _
                                                             + Lambda * ((U_WW - 4 * U_W + 3 * U_C) / (2 * hx))
         Stress.Array(totalnoNodes - 1)(2) = Mu * ((-U_NN + 4 * U_N - 3 * U_C) / (2 * hy) _
-                                                            + (V_C - V_W) / hx)
+                                                            + (V_WW - 4 * V_W + 3 * V_C) / (2 * hx))
 
         'case 8
         U_EE = modDisp.Array(2)(0)
