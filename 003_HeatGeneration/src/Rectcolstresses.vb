@@ -183,6 +183,7 @@ Public Class Rectcolstresses
         ' ReadLoadingData reads back, starting from its third field.
         Dim fs As New System.IO.FileStream(Application.StartupPath & "\ResultStress.txt", IO.FileMode.Create)
         Dim sw As New System.IO.StreamWriter(fs)
+        Try
         Dim delimiter As Char = ","
 
         Dim count As Integer = 0
@@ -336,8 +337,10 @@ Public Class Rectcolstresses
             sw.Write(temprecord)
 
         Next ' time
-        sw.Close()
-        fs.Close()
+        Finally
+            sw.Close()
+            fs.Close()
+        End Try
         Return arraytotalstresses
     End Function 'Heat
 
@@ -1559,7 +1562,7 @@ Public Class Rectcolstresses
 
         Stress.Array(totalnoNodes - 1)(1) = (((2 * Mu(totalnoNodes - 1) + Lambda(totalnoNodes - 1)) * ((-Vim2jm1 + (4 * Vijm1) - (3 * Vim1j)) / (2 * hy))) + (Lambda(totalnoNodes - 1) * ((Uim2j - (4 * Uip1j) + (3 * Uim1j)) / (2 * hx))))
 
-        Stress.Array(totalnoNodes - 1)(2) = (Mu(totalnoNodes - 1) * (((-Uim2jm1 + (4 * Uijm1) - (3 * Uim1j)) / (2 * hy)) + ((Vim1j - Vip1j) / hx)))
+        Stress.Array(totalnoNodes - 1)(2) = (Mu(totalnoNodes - 1) * (((-Uim2jm1 + (4 * Uijm1) - (3 * Uim1j)) / (2 * hy)) + ((Vim2j - (4 * Vip1j) + (3 * Vim1j)) / (2 * hx))))
 
         ' top left corner
 
