@@ -85,6 +85,7 @@ Public Class Unit_Conversion
             toReturn = "December"
             theDay = Convert.ToInt16(numToConvert - 334)
         End If
+        If theDay = 0 AndAlso toReturn <> "" Then theDay = 1
         ' Input above 365 matches no branch and yields " 0".
         toReturn = toReturn & " " & theDay.ToString
         Return toReturn
