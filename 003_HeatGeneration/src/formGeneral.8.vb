@@ -82,9 +82,9 @@ Partial Public Class formGeneral
 			'construction inputs
 			formtoc.frmconstructioninputs.nudrvalue.Maximum = 11.348931798D
 			' R-values are rounded to 2 decimals, unlike the 4 used for lengths.
-			formtoc.frmconstructioninputs.nudrvalue.Value = Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Value) * convfactor_BTUhrftFtoJsmK, 2)
+			formtoc.frmconstructioninputs.nudrvalue.Value = Math.Min(Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Value) * convfactor_BTUhrftFtoJsmK, 2), Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Maximum))
 			formtoc.frmconstructioninputs.nudformRvalue.Maximum = 11.348931798D
-			formtoc.frmconstructioninputs.nudformRvalue.Value = Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Value) * convfactor_BTUhrftFtoJsmK, 2)
+			formtoc.frmconstructioninputs.nudformRvalue.Value = Math.Min(Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Value) * convfactor_BTUhrftFtoJsmK, 2), Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Maximum))
 			formtoc.frmconstructioninputs.nudrvalue.Minimum = 0.25D
 			'Now convert the constriction input data
 
@@ -164,10 +164,10 @@ Partial Public Class formGeneral
 
 			'construction inputs
 			formtoc.frmconstructioninputs.nudrvalue.Minimum = 0.0440570098489898D  'r value
-			formtoc.frmconstructioninputs.nudrvalue.Value = Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Value) * convfactor_BTUhrftFtoJsmK, 2) '(°C*m²/W)
+			formtoc.frmconstructioninputs.nudrvalue.Value = Math.Max(Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Value) * convfactor_BTUhrftFtoJsmK, 2), Convert.ToDouble(formtoc.frmconstructioninputs.nudrvalue.Minimum)) '(°C*m²/W)
 			formtoc.frmconstructioninputs.nudrvalue.Maximum = 2
 			formtoc.frmconstructioninputs.nudformRvalue.Minimum = 0.0440570098489898D  'r value
-			formtoc.frmconstructioninputs.nudformRvalue.Value = Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Value) * convfactor_BTUhrftFtoJsmK, 2) '(°C*m²/W)
+			formtoc.frmconstructioninputs.nudformRvalue.Value = Math.Max(Math.Round(Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Value) * convfactor_BTUhrftFtoJsmK, 2), Convert.ToDouble(formtoc.frmconstructioninputs.nudformRvalue.Minimum)) '(°C*m²/W)
 			formtoc.frmconstructioninputs.nudformRvalue.Maximum = 2
 
             'change data that is not affected by convert to metric for some reason
