@@ -130,14 +130,14 @@ Partial Public Class formGeneral
         If numdecimal > 1 Then
             checktextallownegative = True
         End If
-        ' One minus sign in otherwise valid text longer than one character keeps the result as it
-        ' is, so "-3" stays valid.
-        If numnegative = 1 And checktextallownegative = False And Len(txt) > 1 Then
+        ' One leading minus sign in otherwise valid text longer than one character, other than
+        ' "-.", keeps the result as it is, so "-3" stays valid.
+        If numnegative = 1 And checktextallownegative = False And Len(txt) > 1 And Mid(txt, 1, 1) = "-" And txt <> "-." Then
         ElseIf numnegative > 1 Then
             ' Two or more minus signs are invalid whatever else the text holds.
             checktextallownegative = True
-        ElseIf numnegative = 1 And Len(txt) = 1 Then
-            ' A minus sign on its own is invalid, as it has no digits after it.
+        ElseIf numnegative = 1 Then
+            ' A minus sign on its own, with only a decimal point, or not in first place is invalid.
             checktextallownegative = True
         End If
     End Function
