@@ -170,7 +170,7 @@ Public Class formMaturityCalculator
             chtmaturity.Series(0).Points.AddXY(maturity(i), strength(i))
 
             ' The fitted curve is only drawn at the maturities that were entered.
-            chtmaturity.Series(1).Points.AddXY(maturity(i), trenda + Math.Log10(maturity(i)) * trendb)
+            If Not Double.IsNaN(trenda) Then chtmaturity.Series(1).Points.AddXY(maturity(i), trenda + Math.Log10(maturity(i)) * trendb)
 
         Next
         chtmaturity.Series(0).ChartType = DataVisualization.Charting.SeriesChartType.Line
@@ -183,7 +183,7 @@ Public Class formMaturityCalculator
             End If
             .Titles(0).Text = "Maturity"
 
-            .ChartAreas(0).AxisY.Title = "Strength " & "(" & strengthunit & ")"
+            .ChartAreas(0).AxisY.Title = "Strength " & strengthunit
 
             .ChartAreas(0).AxisX.Title = "Maturity " & "(" & maturityunit & ")"
 
@@ -220,6 +220,14 @@ Public Class formMaturityCalculator
         ' Least-squares fit of strength = a + b*log10(maturity); sumerror holds Sum(x), sumysquare
         ' Sum(x^2), both on log10 of maturity. Example: points (10, 1000) and (100, 2000) give x =
         ' 1, 2, denominator 2*5 - 3^2 = 1, a = 0, b = 1000.
+        ' The arrays are sorted, so equal first and last maturities mean no distinct x values.
+        If currentseries = 0 OrElse maturity(0) = maturity(currentseries - 1) Then
+            trenda = Double.NaN
+            trendb = Double.NaN
+            lbla.Text = "a= "
+            lblb.Text = "b= "
+            Exit Sub
+        End If
         trenda = (sumysquare * sumstrengths - sumerror * sumstrengthxmaturity) / (currentseries * sumysquare - sumerror * sumerror)
         trendb = (currentseries * sumstrengthxmaturity - sumerror * sumstrengths) / (currentseries * sumysquare - sumerror * sumerror)
         If formtoc.frmGeneral.unittype = 1 Then   'when unittype = english
@@ -281,7 +289,7 @@ Public Class formMaturityCalculator
 
     Private Sub cmdUpdateMaturityParameters_Click(sender As Object, e As EventArgs) Handles cmdUpdateMaturityParameters.Click
         ' Fewer than two points leaves the fit undefined.
-        If currentseries < 2 Then
+        If currentseries < 2 OrElse Double.IsNaN(trenda) Then
             MsgBox("You do not have enough data points entered to properly fit the maturity parameters", MsgBoxStyle.Information)
         Else
             ' Passes the fitted values to the mechanical-properties form as numbers and as text.
