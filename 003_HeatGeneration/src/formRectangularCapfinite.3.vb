@@ -304,7 +304,7 @@ Partial Public Class formRectangularCapfinite
 		End If
 
 		If formtoc.frmconstructioninputs.formthick = 0 Then
-
+			MsgBox("You chose the side form thickness to be 0. Please Re-enter the side form thickness.")
 			loopagain = False
 		End If
 
