@@ -139,16 +139,16 @@ Partial Public Class formRectangularCapfinite
         'if solar this hour is above 0 and next hour is 0 this finds the time where the solar value drops to zero
         If solar1 > 0 And solar2 = 0 Then
 
-            Dim timedifference As Double = newweatherdata(Math.Truncate(CDec(timehours)) + starttime - 1, 0) - solar1
+            Dim timedifference As Double = newweatherdata(Math.Truncate(CDec(timehours)) + starttime - 2, 0) - solar1
 
-            Dim timeofka As Double = CDec(Math.Truncate(CDec(timehours))) + 1 - solar1 / timedifference
+            Dim timeofka As Double = CDec(Math.Truncate(CDec(timehours))) + solar1 / timedifference
             If timehours > timeofka Then
                 solar = 0
             Else
                 Dim timeofinf As Double = timeofka - timehours
 
 
-                solar = solar1 - timeofinf * timedifference
+                solar = timeofinf * timedifference
             End If
         End If
 
@@ -626,6 +626,7 @@ Partial Public Class formRectangularCapfinite
                     qqsside = hside * oldT(i, j) + emmform * (bolt) * (oldT(i, j) + 273) ^ 4
 
                     q(i, j) = deltax(i, j) * (ahsc - rhs) + deltay(i, j) * (qconvside - qqsside)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                 ElseIf (i > 2 And j = widthloopend And i < bottomloopend) Then
                     'sidemetal
@@ -637,6 +638,7 @@ Partial Public Class formRectangularCapfinite
                     qqsside = hside * oldT(i, j) + emmform * (bolt) * (oldT(i, j) + 273) ^ 4
 
                     q(i, j) = deltay(i, j) * (qconvside - qqsside)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                 ElseIf (i = bottomloopend And j < widthloopend) Then
                     'q bottom
@@ -655,6 +657,7 @@ Partial Public Class formRectangularCapfinite
                     qqsside = hbottom * oldT(i, j) + emmbottomform * (bolt) * (oldT(i, j) + 273) ^ 4
 
                     q(i, j) = deltax(i, j) * (qconvside - qqsside)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                 ElseIf (i = bottomloopend And j = widthloopend) Then
                     If Ts > oldT(i, j) Then
@@ -677,6 +680,7 @@ Partial Public Class formRectangularCapfinite
                     qqsside = hside * oldT(i, j) + emmform * (bolt) * (oldT(i, j) + 273) ^ 4
 
                     q(i, j) = deltax(i, j) * (ahsc - rhs) + deltay(i, j) * (qconvside - qqsside)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                 ElseIf (i > 2 And j < N And i < M) Then
                     '***************************************************************************************************************
