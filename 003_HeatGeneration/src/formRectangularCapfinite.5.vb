@@ -111,7 +111,7 @@ Partial Public Class formRectangularCapfinite
     Sub calcqafterformremoval()
         Dim i, j As Integer
         Dim side, ag, side2 As Double
-        Dim ag2 As Single
+        Dim ag2 As Double
         Dim roughbottom, roughtop As Double
         ' Precast caps run the loop to row M and treat M as the bottom face. Other caps stop at M
         ' − 1.
@@ -123,8 +123,8 @@ Partial Public Class formRectangularCapfinite
                     htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     hside = sideroughness * 15.89 * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     hbottom = bottomroughness * roughbottom * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
-                    If (i = 2 And j < N - 1) Then
-                        side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
+                    If (i = 1 And j < N - 1) Then
+                        side = htop * Ts + topblanketabs * bolt * (Tsapp + 273) ^ 4 + topblanketabs * solar
                         ag = htop * oldT(i, j) + topblanketemm * bolt * (oldT(i, j) + 273) ^ 4
                         q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
                     ElseIf (i = 1 And j = N - 1) Then 'top corner node
@@ -226,7 +226,7 @@ Partial Public Class formRectangularCapfinite
                         htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + emmconc * bolt * (oldT(i, j) + 273) ^ 4
-                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
+                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                     ElseIf (i = 2 And j = N - 1) Then 'top corner node
                         If Ts > oldT(i, j) Then
@@ -292,7 +292,7 @@ Partial Public Class formRectangularCapfinite
                         htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + emmconc * bolt * (oldT(i, j) + 273) ^ 4
-                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
+                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                     ElseIf (i = 2 And j = N - 1) Then 'top corner node
                         If Ts > oldT(i, j) Then
