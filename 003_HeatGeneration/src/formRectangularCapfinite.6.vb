@@ -21,7 +21,8 @@ Partial Public Class formRectangularCapfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Export")
             Finally
 
             End Try
@@ -226,7 +227,8 @@ Partial Public Class formRectangularCapfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Export")
             Finally
 
             End Try
