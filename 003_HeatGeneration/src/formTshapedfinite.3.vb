@@ -605,13 +605,13 @@ Partial Public Class formTshapedfinite
         End If
         If prevsolar > 0 And cursolar = 0 Then
             Dim noonext As Double
-            Dim nexthour As Double = newweatherdata(CInt(Decimal.Truncate(CDec(oldtime)) + CDec(starttime) - 1), 0) - prevsolar
-            noonext = CDbl(Decimal.Truncate(CDec(oldtime)) + 1) - prevsolar / nexthour
+            Dim nexthour As Double = newweatherdata(CInt(Decimal.Truncate(CDec(oldtime)) + CDec(starttime) - 2), 0) - prevsolar
+            noonext = CDbl(Decimal.Truncate(CDec(oldtime))) + prevsolar / nexthour
             If oldtime > noonext Then
                 solar = 0
             Else
                 Dim hoursfromnext As Double = noonext - oldtime
-                solar = prevsolar - hoursfromnext * nexthour
+                solar = hoursfromnext * nexthour
             End If
         End If
         ' Tinf is written only on record steps, and its index counts records. In the later phases
