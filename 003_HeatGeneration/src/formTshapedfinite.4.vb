@@ -276,7 +276,7 @@ Partial Public Class formTshapedfinite
 
 
             For a = 1 To M
-                For b = 1 To N - 2
+                For b = 1 To N - 1
                     Try 'Trap DivideByZero Errors
                         temp1 = dx(a, b) / k(a, b)
                         temp2 = dx(a, b + 1) / k(a, b + 1)
