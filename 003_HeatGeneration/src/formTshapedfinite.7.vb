@@ -310,9 +310,9 @@ Partial Public Class formTshapedfinite
             For j = 2 To M - 1
                 For i = 1 To N - 1
                     If j <= bottomcorner And i >= topcorner Then Continue For
-                    ' Log-linear strength a + b*log10(maturity), read from the previous 15-minute
-                    ' step k-1. It replaces any values equivage wrote.
-                    compressstrength(j, i, k) = ((Math.Log10(maturity(j, i, k - 1)) * b + a) * s)
+                    ' Log-linear strength a + b*log10(maturity), read from the same 15-minute
+                    ' step k. It replaces any values equivage wrote.
+                    compressstrength(j, i, k) = ((Math.Log10(maturity(j, i, k)) * b + a) * s)
                 Next i
             Next j
         Next k
