@@ -149,9 +149,9 @@ Partial Public Class formTshapedfinite
             Chtsteel.Series(0).Points.AddXY(CDbl(i * averagegap) / CDbl(j - 1) * numyears, steelCl(i * averagegap))
             ' Points above Clthreshhold are drawn orange, the rest black.
             If steelCl(i * averagegap) > Clthreshhold Then
-                Chtsteel.Series(0).Points(i).Color = Color.Orange
+                Chtsteel.Series(0).Points(i + 1).Color = Color.Orange
             Else
-                Chtsteel.Series(0).Points(i).Color = Color.Black
+                Chtsteel.Series(0).Points(i + 1).Color = Color.Black
             End If
         Next
     End Sub
@@ -407,6 +407,7 @@ Partial Public Class formTshapedfinite
         Dim i, j, x, counter As Integer
 
         xlapp = CreateObject("Excel.application")
+        Try
         xlwkbk = xlapp.workbooks.add
         ' Each row holds time, one column per cell, then gradient and ambient, hence the extra
         ' columns.
@@ -451,8 +452,11 @@ Partial Public Class formTshapedfinite
         xlwksh.range("A3").resize(actualcells, actualcolumn + 3).value = cellsgood
 
         xlwkbk.saveas(filenamerectcol)
-        ' Excel runs as its own process, so it is quit after the workbook is saved.
-        xlapp.quit()
+        Finally
+            ' Excel runs as its own process, so it is quit once the export ends, saved or not.
+            xlapp.DisplayAlerts = False
+            xlapp.quit()
+        End Try
 
     End Sub
 End Class
