@@ -538,13 +538,13 @@ Partial Public Class formcircularfinite
         'At sunset, the solar radiation stops within the hour, following the slope of the previous hour:
         If solarprev > 0 And solarnext = 0 Then
             Dim sunset As Double
-            Dim solarset As Double = newweatherdata(Decimal.Truncate(fractionhour) + starttime - 1, 0) - solarprev
-            sunset = Decimal.Truncate(fractionhour) + 1 - solarprev / solarset
+            Dim solarset As Double = newweatherdata(Decimal.Truncate(fractionhour) + starttime - 2, 0) - solarprev
+            sunset = Decimal.Truncate(fractionhour) + solarprev / solarset
             If fractionhour > sunset Then
                 solar = 0
             Else
                 Dim hoursbeforeset As Double = sunset - fractionhour
-                solar = solarprev - hoursbeforeset * solarset
+                solar = hoursbeforeset * solarset
             End If
         End If
 
