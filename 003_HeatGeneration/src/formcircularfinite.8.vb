@@ -54,8 +54,12 @@ Partial Public Class formcircularfinite
         ' Rows 1 and 2 hold the headers, so data starts at A3. The range is TimeSteps rows by M+2
         ' columns, which matches columns 0 to M+1 of Array.
         xlWorkSheet.range("A3").resize(TimeSteps, Positions + 3).value = Array
-        xlWorkBook.saveas(filenamerectcol)
-        xlApp.quit()
+        Try
+            xlWorkBook.saveas(filenamerectcol)
+        Finally
+            xlApp.DisplayAlerts = False
+            xlApp.quit()
+        End Try
     End Sub
     Public Sub exportrectexcel2()
 
@@ -71,8 +75,8 @@ Partial Public Class formcircularfinite
         SaveFile.DefaultExt = ".xls"
 
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application
-        Dim xlWorkSheet As New Microsoft.Office.Interop.Excel.Worksheet
-        Dim xlChart As New Microsoft.Office.Interop.Excel.Chart
+        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Dim xlChart As Microsoft.Office.Interop.Excel.Chart
 
         ' Adds a fresh worksheet to a new workbook, and the export writes to that sheet.
         xlWorkSheet = xlApp.Workbooks.Add.Worksheets.Add()
@@ -118,6 +122,8 @@ Partial Public Class formcircularfinite
             End Try
             xlApp.Workbooks.Close()
         End If
+        xlApp.DisplayAlerts = False
+        xlApp.Quit()
     End Sub
     Public Sub exportrectcoltext(filenamerectcol As String)
         'Put all this into a text file.
@@ -155,6 +161,8 @@ Partial Public Class formcircularfinite
             FileClose(4)
         Catch exio As IO.IOException
             MsgBox("You have the file already open.  You must close the file in order to write over it.")
+        Finally
+            FileClose(4)
         End Try
     End Sub
 
@@ -177,7 +185,8 @@ Partial Public Class formcircularfinite
                 Else
                     exportrectcoltext(SaveFile.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
 
             End Try
@@ -373,7 +382,8 @@ Partial Public Class formcircularfinite
                 Else
                     exportrectcoltext(SaveFile.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
 
             End Try
