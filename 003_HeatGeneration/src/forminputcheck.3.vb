@@ -564,24 +564,6 @@ Partial Public Class forminputcheck
         End If
         'list the aggregate types in input check form
         listaggregatetype()
-        'list in input check form
-        ListView1.Items.Add("Coarse Agg. type", c)
-        'list in input check form
-        ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.cbocoarseaggtype.Text)
-        If frmmaterialinputs.cbocoarseaggtype.Text = frmGeneral.deffrmmaterialinputscbocoarseaggtypeText Then
-            'list default values
-            defaultvalue(1, 1)
-        End If
-        c = c + 1
-        'list in input check form
-        ListView1.Items.Add("Fine Agg. type", c)
-        'list in input check form
-        ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.cbofineaggtype.Text)
-        If frmmaterialinputs.cbofineaggtype.Text = frmGeneral.deffrmmaterialinputscbofineaggtypeText Then
-            'list default values
-            defaultvalue(1, 1)
-        End If
-        c = c + 1
     End Sub
     ''' <summary>
     ''' Selects on the combo text. Only "1", "2" or "3" coarse types and "1" or "2" fine types add a
