@@ -137,7 +137,7 @@ Partial Public Class forminputcheck
         End If
         'if this is a model versus predicted comparinson
         If formtoc.frmcorrosioninputs.chkexistingstructure.Checked = True Then
-            ListView2.Items.Add("Initial Cl Conc. Entered", c)
+            ListView2.Items.Add("Existing Structure Comparison", c)
             'no need to input the information as that would affect the concentration, used as a marker in the excel file.
             c += 1
         End If
