@@ -453,13 +453,13 @@ Partial Public Class forminputcheck
             If formtoc.frmconstructioninputs.formbottomthick = formtoc.frmGeneral.deffrmconstructioninputstxtformthickness Then
                 Call defaultvalue(1, 2)
             End If
-            If (formtoc.frmconstructioninputs.formbottomthick <= 0.04 Or formtoc.frmconstructioninputs.precastthickness > 2) And formtoc.frmGeneral.unittype = 0 Then
+            If (formtoc.frmconstructioninputs.formbottomthick <= 0.04 Or formtoc.frmconstructioninputs.formbottomthick > 2) And formtoc.frmGeneral.unittype = 0 Then
                 Call questionablevalue(1, 2)
             End If
             ' These limits equal the unittype 0 limits divided by 0.3048 (0.04 / 0.3048 =
             ' 0.13123…, 2 / 0.3048 = 6.5617…), so both branches test the same bounds in two length
             ' units. Change the two branches together.
-            If (formtoc.frmconstructioninputs.formbottomthick <= 0.13123359580052493 Or formtoc.frmconstructioninputs.precastthickness > 6.561679790026246) And formtoc.frmGeneral.unittype = 1 Then
+            If (formtoc.frmconstructioninputs.formbottomthick <= 0.13123359580052493 Or formtoc.frmconstructioninputs.formbottomthick > 6.561679790026246) And formtoc.frmGeneral.unittype = 1 Then
                 Call questionablevalue(1, 2)
             End If
             c = c + 1
