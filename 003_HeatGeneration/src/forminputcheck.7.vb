@@ -41,10 +41,10 @@ Partial Public Class forminputcheck
             ListView2.Items(c - 1).SubItems.Add(frmGeneral.unitlength)
             If frmconstructioninputs.precastthickness = frmGeneral.deffrmconstructioninputstxtformthickness Then defaultvalue(1, 2)
             ' These two lines test the same band in both unit systems, because 0.13123359580052493
-            ' and 6.561679790026246 are 0.04 and 2 divided by 0.3048. Only the upper bound is tied
-            ' to unittype. The lower-bound test on each line runs whatever the unit type is.
-            If frmconstructioninputs.precastthickness <= 0.04 Or (frmconstructioninputs.precastthickness > 2 And frmGeneral.unittype = 0) Then questionablevalue(1, 2)
-            If frmconstructioninputs.precastthickness <= 0.13123359580052493 Or (frmconstructioninputs.precastthickness > 6.561679790026246 And frmGeneral.unittype = 1) Then questionablevalue(1, 2)
+            ' and 6.561679790026246 are 0.04 and 2 divided by 0.3048. The upper bound is tied
+            ' to unittype. The lower-bound test on each line is tied to it as well.
+            If (frmconstructioninputs.formbottomthick <= 0.04 Or frmconstructioninputs.formbottomthick > 2) And frmGeneral.unittype = 0 Then questionablevalue(1, 2)
+            If (frmconstructioninputs.formbottomthick <= 0.13123359580052493 Or frmconstructioninputs.formbottomthick > 6.561679790026246) And frmGeneral.unittype = 1 Then questionablevalue(1, 2)
             c += 1
         End If
         ' With no side method checked, only this warning row is added and the delay row below is
