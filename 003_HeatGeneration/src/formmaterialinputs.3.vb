@@ -574,7 +574,7 @@ Partial Public Class formmaterialinputs
             nudalpha.Value = alpha
             ' Slag lowers beta. A 50% slag share multiplies it by Exp(−0.3235) ≈ 0.724.
             beta = 181.4 * Pow(d, 0.146) * Pow(b, 0.227) * Pow(blaine, -0.535) * Pow(g, 0.558) * Exp(-0.647 * slagfactor / total)
-            If beta > 0 Then
+            If beta > 0 AndAlso Not Double.IsInfinity(beta) Then
             Else
                 beta = 0
             End If
@@ -584,7 +584,7 @@ Partial Public Class formmaterialinputs
             ' multiplies tau by Exp(1.0935) ≈ 2.99.
             tau = 66.78 * Pow(d, -0.154) * Pow(b, -0.401) * Pow(blaine, -0.804) * Pow(g, -0.758) *
                 Exp(2.187 * slagfactor / total + 9.5 * cfactor * classccao / total + 9.5 * ffactor * classfcao / total)
-            If tau > 0 Then
+            If tau > 0 AndAlso Not Double.IsInfinity(tau) Then
             Else
                 tau = 0
             End If
