@@ -474,14 +474,14 @@ Partial Public Class formmaterialinputs
     End Sub
 
     ''' <summary>
-    ''' The first share is whatever the other two leave. Second plus third must therefore keep it
-    ''' within the first control's range, or the assignment throws. Example: second 30 gravel and
+    ''' The first share is whatever the other two leave. It is held at the first control's Minimum
+    ''' when second plus third leave less than that. Example: second 30 gravel and
     ''' third 20 granite leave 50 limestone, and cp = 910*0.5 + 770*0.3 + 780*0.2 = 842.
     ''' </summary>
     Sub calcpercentcoarseagg()
 
         'Subtract those given percents from 100 and that answer is the first coarse aggregate percent
-        nudfirstcoarsepercent.Value = 100 - nudsecondcoarsepercent.Value - nudthirdcoarsepercent.Value
+        nudfirstcoarsepercent.Value = Math.Max(nudfirstcoarsepercent.Minimum, 100 - nudsecondcoarsepercent.Value - nudthirdcoarsepercent.Value)
         'then add each aggregate's property multiplied by its percent of use in the total coarse aggregate together to get the mixed coarse aggregate properties 
         cpcoarse = cpcoarse1 * nudfirstcoarsepercent.Value / 100 + cpcoarse2 * nudsecondcoarsepercent.Value / 100 + cpcoarse3 * nudthirdcoarsepercent.Value / 100
         kcoarse = kcoarse1 * nudfirstcoarsepercent.Value / 100 + kcoarse2 * nudsecondcoarsepercent.Value / 100 + kcoarse3 * nudthirdcoarsepercent.Value / 100
