@@ -817,6 +817,8 @@ Public Class formmembertype
         ' Placement temperature is captured here and written back before its text box is filled,
         ' so the calls in between cannot change it.
         tempplacementtemp = formtoc.frmconstructioninputs.placementtemp
+        surroundtemp = formtoc.frmshape.surrounded
+        tempRvalue = formtoc.frmconstructioninputs.rvalue
 
         'General 
         formtoc.frmGeneral.initialize = 0
