@@ -99,7 +99,7 @@ Public Class formpavementdimensions
 
 		Dim subgradematerial As System.Drawing.Color
 
-		g = Me.CreateGraphics
+		g = frapavementsystemdrawing.CreateGraphics
 
 		bkcolor = New SolidBrush(Color.White)
 		linecolor = New SolidBrush(Color.FromArgb(0, 0, 0))
@@ -116,31 +116,31 @@ Public Class formpavementdimensions
 
 		' Painting the frame's interior white first clears the previous drawing, so a thinner
 		' system leaves no old strips behind.
-		frapavementsystemdrawing.CreateGraphics.FillRectangle(bkcolor, 15, 20, frapavementsystemdrawing.Width - 30, frapavementsystemdrawing.Height - 35)
+		g.FillRectangle(bkcolor, 15, 20, frapavementsystemdrawing.Width - 30, frapavementsystemdrawing.Height - 35)
 
 		For i = 1 To pavementthickness
 			layerabovestart = i * scalefactor + 30
-			frapavementsystemdrawing.CreateGraphics.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+			g.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 		Next
 		' Labels use the white background brush so they stand out against the coloured strips.
-		frapavementsystemdrawing.CreateGraphics.DrawString("Concrete", Font, bkcolor, 60, 35)
+		g.DrawString("Concrete", Font, bkcolor, 60, 35)
 
 		For i = 1 To subbase1thickness
 			layerabovestart = i * scalefactor + pavementthickness * scalefactor + 30
 			Select Case cbosubbase1type.Text
 				Case "Asphalt Concrete"
-					frapavementsystemdrawing.CreateGraphics.FillRectangle(linecolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+					g.FillRectangle(linecolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 				Case "Cement Stabilized"
-					frapavementsystemdrawing.CreateGraphics.FillRectangle(greencolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+					g.FillRectangle(greencolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 				Case "Asphalt Stabilized"
-					frapavementsystemdrawing.CreateGraphics.FillRectangle(browncolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+					g.FillRectangle(browncolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 				Case "Granular"
-					frapavementsystemdrawing.CreateGraphics.FillRectangle(darkyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+					g.FillRectangle(darkyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 				Case "Existing Concrete (Bonded Overlay)"
-					frapavementsystemdrawing.CreateGraphics.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+					g.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 			End Select
 		Next
-		frapavementsystemdrawing.CreateGraphics.DrawString(cbosubbase1type.Text, Font, bkcolor, 60, 30 + pavementthickness * scalefactor)
+		g.DrawString(cbosubbase1type.Text, Font, bkcolor, 60, 30 + pavementthickness * scalefactor)
 
 
 		'Draw the second subbase depending on if the check box is checked
@@ -150,18 +150,18 @@ Public Class formpavementdimensions
 				layerabovestart = i * scalefactor + pavementthickness * scalefactor + 30 + subbase1thickness * scalefactor
 				Select Case cbosubbase2type.Text
 					Case "Asphalt Concrete"
-						frapavementsystemdrawing.CreateGraphics.FillRectangle(linecolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+						g.FillRectangle(linecolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 					Case "Cement Stabilized"
-						frapavementsystemdrawing.CreateGraphics.FillRectangle(greencolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+						g.FillRectangle(greencolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 					Case "Asphalt Stabilized"
-						frapavementsystemdrawing.CreateGraphics.FillRectangle(browncolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+						g.FillRectangle(browncolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 					Case "Granular"
-						frapavementsystemdrawing.CreateGraphics.FillRectangle(darkyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+						g.FillRectangle(darkyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 					Case "Existing Concrete (Unbonded Overlay)"
-						frapavementsystemdrawing.CreateGraphics.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
+						g.FillRectangle(lightyellowcolor, 25, layerabovestart, frapavementsystemdrawing.Width - 50, scalefactor)
 				End Select
 			Next
-			frapavementsystemdrawing.CreateGraphics.DrawString(cbosubbase2type.Text, Font, bkcolor, 60, 30 + pavementthickness * scalefactor + subbase1thickness * scalefactor)
+			g.DrawString(cbosubbase2type.Text, Font, bkcolor, 60, 30 + pavementthickness * scalefactor + subbase1thickness * scalefactor)
 		End If
 
 		' Text that matches no case leaves subgradematerial at its default, which is Color.Empty
@@ -192,9 +192,19 @@ Public Class formpavementdimensions
 		' layerabovestart still holds the top of the last strip drawn by whichever loop ran last,
 		' so the subgrade starts one strip below it. Its height reaches down to 20 pixels above
 		' the frame bottom.
-		frapavementsystemdrawing.CreateGraphics.FillRectangle(SoilColor, 25, layerabovestart + scalefactor, frapavementsystemdrawing.Width - 50, frapavementsystemdrawing.Height - layerabovestart - scalefactor - 20)
+		g.FillRectangle(SoilColor, 25, layerabovestart + scalefactor, frapavementsystemdrawing.Width - 50, frapavementsystemdrawing.Height - layerabovestart - scalefactor - 20)
 
-		frapavementsystemdrawing.CreateGraphics.DrawString(cbosubgrade.Text, Font, bkcolor, 60, layerabovestart + scalefactor + 5)
+		g.DrawString(cbosubgrade.Text, Font, bkcolor, 60, layerabovestart + scalefactor + 5)
+
+		SoilColor.Dispose()
+		grayfont.Dispose()
+		lightyellowcolor.Dispose()
+		darkyellowcolor.Dispose()
+		browncolor.Dispose()
+		greencolor.Dispose()
+		linecolor.Dispose()
+		bkcolor.Dispose()
+		g.Dispose()
 
 	End Sub
 
