@@ -19,10 +19,7 @@ Partial Public Class formprecasttypeIV
             j = 0
             For m = 2 To concbottom
                 For k = 1 To N - 1
-                    If m >= 12 Then texti = texti + " " + CStr(m) + "/" + CStr(k)
-                    If (k = 3 Or k = 9) And (m < 6 Or m > 10) Then texti = texti + " " + CStr(m) + "/" + CStr(k)
-                    If (k = 4 Or k = 8) And (m < 7 Or m > 9) Then texti = texti + " " + CStr(m) + "/" + CStr(k)
-                    If k = 5 Or k = 6 Or k = 7 Then texti = texti + " " + CStr(m) + "/" + CStr(k)
+                    texti = texti + " " + CStr(m) + "/" + CStr(k)
                 Next
             Next
             texti = texti + " Gradient Ambient"
@@ -126,8 +123,12 @@ Partial Public Class formprecasttypeIV
         ' the header row.
         oSheets.range("A3").resize(row, col + 3).value = data
 
-        oBooks.SaveAs(filenamerectcol)
-        xcl.quit()
+        Try
+            oBooks.SaveAs(filenamerectcol)
+        Finally
+            xcl.DisplayAlerts = False
+            xcl.quit()
+        End Try
 
     End Sub
 
@@ -187,8 +188,10 @@ Partial Public Class formprecasttypeIV
                 MsgBox("Error 7. You have the file already open.  You must close the file in order to write over it.")
 
             End Try
-            xlApp.Workbooks.Close()
         End If
+        xlApp.DisplayAlerts = False
+        xlApp.Workbooks.Close()
+        xlApp.Quit()
     End Sub
     Private Sub cmdexportexcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdexportexcel.Click
         Dim SaveFileDialog1 As New SaveFileDialog()
@@ -209,7 +212,8 @@ Partial Public Class formprecasttypeIV
 
                         exportrectcoltext(SaveFileDialog1.FileName)
                     End If
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             Finally
 
