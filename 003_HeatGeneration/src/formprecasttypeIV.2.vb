@@ -528,13 +528,13 @@ Partial Public Class formprecasttypeIV
             End If
         End If
         If solar1 > 0 And solar2 = 0 Then
-            xafter = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 0) - solar1
-            newyatone = Decimal.Truncate(tempday) + 1 - (solar1 / xafter)
+            xafter = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 2), 0) - solar1
+            newyatone = Decimal.Truncate(tempday) + (solar1 / xafter)
             If tempday > newyatone Then
                 solar = 0
             Else
                 xdist = newyatone - tempday
-                solar = solar1 - xdist * xafter
+                solar = xdist * xafter
             End If
         End If
         If Decimal.Truncate(tempday) + starttime > 2 Then
