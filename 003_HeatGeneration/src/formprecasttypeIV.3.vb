@@ -720,8 +720,8 @@ Partial Public Class formprecasttypeIV
                     deltay(i, j) = 0.08255
                 End If
                 If i = 16 Then
-                    dy(i, j) = 0.0381
-                    deltay(i, j) = 0.01905
+                    dy(i, j) = 0.01905
+                    deltay(i, j) = 0.0381
                 End If
                 If i = 17 Or i = 18 Then
                     dy(i, j) = 0.25
