@@ -245,7 +245,7 @@ Partial Public Class formprecasttypeIV
                     If j = 2 And d < 12 Then
                         a0(d, j) = 0
                     End If
-                    If j = 3 And (d > 5 Or d < 11) Then
+                    If j = 3 And (d > 5 And d < 11) Then
                         a0(d, j) = 0
                     End If
                     If j = 4 And (d = 7 Or d = 8 Or d = 9) Then
@@ -262,7 +262,7 @@ Partial Public Class formprecasttypeIV
                     If j = 9 And d < 12 Then
                         a0(d, j) = 0
                     End If
-                    If j = 8 And (d > 5 Or d < 11) Then
+                    If j = 8 And (d > 5 And d < 11) Then
                         a0(d, j) = 0
                     End If
                     If j = 7 And (d = 7 Or d = 8 Or d = 9) Then
@@ -392,7 +392,7 @@ Partial Public Class formprecasttypeIV
                     If j = 2 And d < 12 Then
                         a0(d, j) = 0
                     End If
-                    If j = 3 And (d > 5 Or d < 11) Then
+                    If j = 3 And (d > 5 And d < 11) Then
                         a0(d, j) = 0
                     End If
                     If j = 4 And (d = 7 Or d = 8 Or d = 9) Then
@@ -409,7 +409,7 @@ Partial Public Class formprecasttypeIV
                     If j = 9 And d < 12 Then
                         a0(d, j) = 0
                     End If
-                    If j = 8 And (d > 5 Or d < 11) Then
+                    If j = 8 And (d > 5 And d < 11) Then
                         a0(d, j) = 0
                     End If
                     If j = 7 And (d = 7 Or d = 8 Or d = 9) Then
