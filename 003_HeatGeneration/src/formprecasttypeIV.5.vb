@@ -169,7 +169,7 @@ Partial Public Class formprecasttypeIV
                     ' temperature rather than Tsapp.
                     r1 = Re * Ts + alphaform * 0.92 * bolt * (oldT(j, i) + 273) ^ 4
                     a2 = Re * oldT(j, i) + emmform * bolt * (oldT(j, i) + 273) ^ 4
-                    q(j, i) = (dx(j, i)) * (r1 - a2) + dy(j, i) + s(j, i) * deltax(j, i) * deltay(j, i)
+                    q(j, i) = (dx(j, i)) * (r1 - a2) + s(j, i) * deltax(j, i) * deltay(j, i)
                 Else
                     ' Interior nodes and any node not listed above get only their own heat of
                     ' hydration.
@@ -320,7 +320,7 @@ Partial Public Class formprecasttypeIV
                     Re = Re * sideroughness / 10
                     r1 = Re * Ts + alphaform * 0.92 * bolt * (oldT(j, i) + 273) ^ 4
                     a2 = Re * oldT(j, i) + emmform * bolt * (oldT(j, i) + 273) ^ 4
-                    q(j, i) = (dx(j, i)) * (r1 - a2) + dy(j, i) + s(j, i) * deltax(j, i) * deltay(j, i)
+                    q(j, i) = (dx(j, i)) * (r1 - a2) + s(j, i) * deltax(j, i) * deltay(j, i)
                 Else
                     q(j, i) = s(j, i) * deltax(j, i) * deltay(j, i)
                 End If
