@@ -50,7 +50,7 @@ Partial Public Class formprecasttypeIV
         maxthickness = 10
 
         Dim g As Graphics
-        g = Me.CreateGraphics
+        g = tabtempanimation.CreateGraphics
 
         ' These 41 brushes run from blue through cyan, green and yellow to red, in steps of 25 in
         ' one channel. Brushes 0 to 39 cover the 40 bands and brush40 covers values at or above
@@ -139,125 +139,125 @@ Partial Public Class formprecasttypeIV
                     ' Bands are tested from hottest down. Band k covers mintemp plus k/40 of the
                     ' range, up to the next boundary. Anything at or above maxtemp takes brush40.
                     If temp >= maxtemp Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush40, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush40, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 39 + mintemp And temp < maxtemp Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush39, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush39, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 38 + mintemp And temp < (maxtemp - mintemp) / 40 * 39 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush38, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush38, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 37 + mintemp And temp < (maxtemp - mintemp) / 40 * 38 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush37, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush37, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 36 + mintemp And temp < (maxtemp - mintemp) / 40 * 37 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush36, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush36, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 35 + mintemp And temp < (maxtemp - mintemp) / 40 * 36 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush35, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush35, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 34 + mintemp And temp < (maxtemp - mintemp) / 40 * 35 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush34, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush34, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 33 + mintemp And temp < (maxtemp - mintemp) / 40 * 34 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush33, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush33, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 32 + mintemp And temp < (maxtemp - mintemp) / 40 * 33 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush32, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush32, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 31 + mintemp And temp < (maxtemp - mintemp) / 40 * 32 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush31, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush31, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 30 + mintemp And temp < (maxtemp - mintemp) / 40 * 31 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush30, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush30, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 29 + mintemp And temp < (maxtemp - mintemp) / 40 * 30 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush29, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush29, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 28 + mintemp And temp < (maxtemp - mintemp) / 40 * 29 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush28, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush28, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 27 + mintemp And temp < (maxtemp - mintemp) / 40 * 28 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush27, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush27, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 26 + mintemp And temp < (maxtemp - mintemp) / 40 * 27 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush26, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush26, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 25 + mintemp And temp < (maxtemp - mintemp) / 40 * 26 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush25, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush25, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 24 + mintemp And temp < (maxtemp - mintemp) / 40 * 25 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush24, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush24, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 23 + mintemp And temp < (maxtemp - mintemp) / 40 * 24 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush23, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush23, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 22 + mintemp And temp < (maxtemp - mintemp) / 40 * 23 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush22, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush22, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 21 + mintemp And temp < (maxtemp - mintemp) / 40 * 22 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush21, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush21, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 20 + mintemp And temp < (maxtemp - mintemp) / 40 * 21 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush20, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush20, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 19 + mintemp And temp < (maxtemp - mintemp) / 40 * 20 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush19, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush19, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 18 + mintemp And temp < (maxtemp - mintemp) / 40 * 19 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush18, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush18, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 17 + mintemp And temp < (maxtemp - mintemp) / 40 * 18 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush17, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush17, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 16 + mintemp And temp < (maxtemp - mintemp) / 40 * 17 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush16, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush16, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 15 + mintemp And temp < (maxtemp - mintemp) / 40 * 16 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush15, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush15, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 14 + mintemp And temp < (maxtemp - mintemp) / 40 * 15 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush14, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush14, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 13 + mintemp And temp < (maxtemp - mintemp) / 40 * 14 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush13, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush13, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * steelheightbetweencrossbraces + mintemp And temp < (maxtemp - mintemp) / 40 * 13 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush12, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush12, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 11 + mintemp And temp < (maxtemp - mintemp) / 40 * steelheightbetweencrossbraces + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush11, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush11, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 10 + mintemp And temp < (maxtemp - mintemp) / 40 * 11 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush10, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush10, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 9 + mintemp And temp < (maxtemp - mintemp) / 40 * 10 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush9, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush9, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 8 + mintemp And temp < (maxtemp - mintemp) / 40 * 9 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush8, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush8, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 7 + mintemp And temp < (maxtemp - mintemp) / 40 * 8 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush7, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush7, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 6 + mintemp And temp < (maxtemp - mintemp) / 40 * 7 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush6, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush6, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 5 + mintemp And temp < (maxtemp - mintemp) / 40 * 6 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush5, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush5, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 4 + mintemp And temp < (maxtemp - mintemp) / 40 * 5 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush4, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush4, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 3 + mintemp And temp < (maxtemp - mintemp) / 40 * 4 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush3, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush3, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 2 + mintemp And temp < (maxtemp - mintemp) / 40 * 3 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush2, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush2, leftcolumn, rowstart, columnwidth, rowadvance)
                     ElseIf temp >= (maxtemp - mintemp) / 40 * 1 + mintemp And temp < (maxtemp - mintemp) / 40 * 2 + mintemp _
                     Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush1, leftcolumn, rowstart, columnwidth, rowadvance)
-                    ElseIf temp >= 0 And temp < (maxtemp - mintemp) / 40 * 1 + mintemp Then
-                        tabtempanimation.CreateGraphics.FillRectangle(brush0, leftcolumn, rowstart, columnwidth, rowadvance)
+                        g.FillRectangle(brush1, leftcolumn, rowstart, columnwidth, rowadvance)
+                    ElseIf temp < (maxtemp - mintemp) / 40 * 1 + mintemp Then
+                        g.FillRectangle(brush0, leftcolumn, rowstart, columnwidth, rowadvance)
                     End If
                     ' The next cell starts where this one ends. The Double is rounded to Integer
                     ' on assignment.
@@ -266,6 +266,13 @@ Partial Public Class formprecasttypeIV
             Next cont2
             rowstart = rowstart + deltay(cont1, 6) * 200
         Next cont1
+        g.Dispose()
+        For Each b As SolidBrush In New SolidBrush() {brush0, brush1, brush2, brush3, brush4, brush5, brush6, brush7, _
+            brush8, brush9, brush10, brush11, brush12, brush13, brush14, brush15, brush16, brush17, brush18, brush19, _
+            brush20, brush21, brush22, brush23, brush24, brush25, brush26, brush27, brush28, brush29, brush30, _
+            brush31, brush32, brush33, brush34, brush35, brush36, brush37, brush38, brush39, brush40}
+            b.Dispose()
+        Next
     End Sub
 
     ''' <summary>
@@ -313,14 +320,22 @@ Partial Public Class formprecasttypeIV
             Sun(d) = New SolidBrush(Color.FromArgb(220 + (d * 35 / steelheightbetweencrossbraces), 220 + (d * 35 / steelheightbetweencrossbraces), (steelheightbetweencrossbraces - d) * 220 / steelheightbetweencrossbraces))
         Next
         cont = CInt(Decimal.Truncate(solar / 50))
-        tabtempanimation.CreateGraphics.FillEllipse(Sun(cont), 75, 25, 50, 50)
+        Dim sg As Graphics = tabtempanimation.CreateGraphics
+        sg.FillEllipse(Sun(cont), 75, 25, 50, 50)
 
         ' Only an exact zero shows Moon; any positive value shows Sun.
         If solar = 0 Then
-            tabtempanimation.CreateGraphics.DrawString("Moon", F, M, 82, 40)
+            sg.DrawString("Moon", F, M, 82, 40)
         Else
-            tabtempanimation.CreateGraphics.DrawString("Sun", F, M, 87, 40)
+            sg.DrawString("Sun", F, M, 87, 40)
         End If
+
+        sg.Dispose()
+        F.Dispose()
+        M.Dispose()
+        For d = 0 To steelheightbetweencrossbraces
+            Sun(d).Dispose()
+        Next
 
     End Sub
 
@@ -497,8 +512,6 @@ Partial Public Class formprecasttypeIV
             .Text = "Concrete Temperatures"
 
             With chttemp
-                .Titles.Add("Concrete Temperatures")
-
                 .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
                 .ChartAreas(0).AxisX.Minimum = 0
                 .ChartAreas(0).AxisX.Maximum = totaltime * 24
