@@ -136,23 +136,23 @@ Public Class formrectangularfooting
     End Sub
 
     Private Sub chksoil_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chksoil.CheckedChanged
-        ' Only chksoil decides the result here. Checked gives 3 and hides the analysis choices.
-        ' Unchecked gives 7 and shows them.
+        ' The result uses the same codes as the enter handler. Checked hides the analysis choices.
+        ' Unchecked shows them.
         If chksoil.Checked = False Then
-            If chksoil.Checked = False Then
-                rad1danalysis.Visible = True
-                rad2danalysis.Visible = True
-                rad3danalysis.Visible = True
+            rad1danalysis.Visible = True
+            rad2danalysis.Visible = True
+            rad3danalysis.Visible = True
+            If chksubmerged.Checked = False Then
                 frmshape.surrounded = 7
             Else
-                frmshape.surrounded = 2
+                frmshape.surrounded = 4
             End If
         Else
             rad1danalysis.Visible = False
             rad2danalysis.Visible = False
             rad3danalysis.Visible = False
-            If chksoil.Checked = False Then
-                frmshape.surrounded = 4
+            If chksubmerged.Checked = False Then
+                frmshape.surrounded = 2
             Else
                 frmshape.surrounded = 3
             End If
