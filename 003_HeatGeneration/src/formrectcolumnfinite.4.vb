@@ -131,13 +131,13 @@ Partial Public Class formrectcolumnfinite
             Dim starting As Double
             Dim startsolar As Double
             Dim Et As Double
-            startsolar = newweatherdata(CType(Decimal.Truncate(CDec(timetoconsider)) + starttime - 1, Integer), 0) - solarnot
-            starting = Decimal.Truncate(CDec(timetoconsider)) + 1 - solarnot / startsolar
+            startsolar = newweatherdata(CType(Decimal.Truncate(CDec(timetoconsider)) + starttime - 2, Integer), 0) - solarnot
+            starting = Decimal.Truncate(CDec(timetoconsider)) + solarnot / startsolar
             If timetoconsider > starting Then
                 solar = 0
             Else
                 Et = starting - timetoconsider
-                solar = solarnot - Et * startsolar
+                solar = Et * startsolar
             End If
         End If
 
