@@ -429,7 +429,7 @@ Partial Public Class formrectcolumnfinite
         Next
         'change water
         If formtoc.frmrectangularcolumn.chksubmerged.Checked = True Then
-            If usewidthform = False Or formbeenremoved = True Then
+            If usedepthform = False Or formbeenremoved = True Then
                 For Row = 1 To M
                     newT(Row, 2) = watertemp
                 Next
@@ -439,7 +439,7 @@ Partial Public Class formrectcolumnfinite
                 Next
             End If
 
-            If usedepthform = False Or formbeenremoved = True Then
+            If usewidthform = False Or formbeenremoved = True Then
                 For Column = 1 To N
                     newT(M - 1, Column) = watertemp
                 Next
@@ -717,6 +717,7 @@ Partial Public Class formrectcolumnfinite
         emmform = afterconcemm
         deltatconc = blankettimestep
         deltatform = blankettimestep
+        constantarrays()
 
         Dim row, column As Integer
         For row = 1 To M
