@@ -164,12 +164,13 @@ Partial Public Class formrectcolumnfinite
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Try
                     ' Only the Excel filter writes a file. Any error during export is caught and
-                    ' dropped without a message.
+                    ' shown to the user in a message.
                     If oSaveFileDialog.FilterIndex = 1 Then
                         exportrectcolstressexcel(.FileName)
                     Else
                     End If
-                Catch
+                Catch ex As System.Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message, "Export", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 Finally
 
                 End Try
@@ -192,7 +193,8 @@ Partial Public Class formrectcolumnfinite
                         exportrectcoltensilestrengthexcel(.FileName)
                     Else
                     End If
-                Catch
+                Catch ex As System.Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message, "Export", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 Finally
 
                 End Try
