@@ -146,9 +146,9 @@ Partial Public Class formrectfootingfinite
         For cntr = 0 To Math.Round((ncPnts / x) - 1, 0)
             chtsteel.Series(0).Points.AddXY(cntr * x / (ncPnts - 1) * numyears, steelCl(cntr * x))
             If steelCl(cntr * x) > Clthreshhold Then
-                chtsteel.Series(0).Points(cntr).Color = Drawing.Color.Orange
+                chtsteel.Series(0).Points(cntr + 1).Color = Drawing.Color.Orange
             Else
-                chtsteel.Series(0).Points(cntr).Color = Drawing.Color.Black
+                chtsteel.Series(0).Points(cntr + 1).Color = Drawing.Color.Black
             End If
 
         Next
