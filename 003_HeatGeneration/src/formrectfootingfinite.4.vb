@@ -29,6 +29,9 @@ Partial Public Class formrectfootingfinite
                 If formtoc.frmpartiallysubmerged.rad3danalysis.Checked Then
                     backgroundCalculator3D.CancelAsync()
                 Else
+                    If IsNothing(backgroundCalculator2D) = False Then
+                        backgroundCalculator2D.CancelAsync()
+                    End If
                     If formtoc.frmrectangularfooting.rad1danalysis.Checked Then
                         If IsNothing(backgroundCalculator1D) = True Then
                         Else
@@ -90,12 +93,11 @@ Partial Public Class formrectfootingfinite
 
     End Sub
     Public Sub intializeprogressbar()
-        prgcalculating.Minimum = 1
-        prgcalculating.Value = 1
+        prgcalculating.Minimum = 0
+        prgcalculating.Value = 0
         prgcalculating.Step = 1
-        ' totaltime is in days, so the maximum is the run length in hours. Example: 3 days gives
-        ' 72.
-        prgcalculating.Maximum = totaltime * 24
+        ' Progress is reported as a percentage of the run length, so the bar runs from 0 to 100.
+        prgcalculating.Maximum = 100
     End Sub
     Private Sub formrectfootingfinite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The four timers must be assigned before the form first loads, or AddHandler fails on
@@ -268,13 +270,13 @@ Partial Public Class formrectfootingfinite
         End If
 
         If firstSolar > 0 And secondSolar = 0 Then
-            Dim deltamoveleft As Double = newweatherdata(Decimal.Truncate(hours) + starttime - 1, 0) - firstSolar
-            Dim deltamoverleftday As Double = Decimal.Truncate(hours) + 1 - firstSolar / deltamoveleft
+            Dim deltamoveleft As Double = newweatherdata(Decimal.Truncate(hours) + starttime - 2, 0) - firstSolar
+            Dim deltamoverleftday As Double = Decimal.Truncate(hours) + firstSolar / deltamoveleft
             If hours > deltamoverleftday Then
                 solar = 0
             Else
                 Dim amttoremove As Double = deltamoverleftday - hours
-                solar = firstSolar - amttoremove * deltamoveleft
+                solar = amttoremove * deltamoveleft
             End If
         End If
 
@@ -538,10 +540,10 @@ Partial Public Class formrectfootingfinite
             Et = 16.4 * Math.Sin(Math.PI * (originaldate1 - Etrange3 - 1) / 113)
         End If
         Et = Et
+        declination = 23.45 * Math.Sin(2 * Math.PI * (284 + originaldate1) / Etrange4)
         Dim studu As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
         '                                    in minutes
         AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - studu)
-        declination = 23.45 * Math.Sin(2 * Math.PI * (284 + originaldate1) / Etrange4)
         solarbeta = Math.Asin(Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Cos(AST * 0.25 * Math.PI / 180) + Math.Sin(latitude * Math.PI / 180) * Math.Sin(declination * Math.PI / 180)) * 180 / Math.PI
         solarphi = Math.Acos((Math.Sin(solarbeta * Math.PI / 180) * Math.Sin(latitude * Math.PI / 180) - Math.Sin(declination * Math.PI / 180)) / (Math.Cos(solarbeta * Math.PI / 180) * Math.Cos(latitude * Math.PI / 180))) * 180 / Math.PI
         If AST > 0 Then
@@ -553,7 +555,7 @@ Partial Public Class formrectfootingfinite
         If solarpsiwidth > 90 Then
             solarpsilength = (360 - solarpsiwidth - 90) * -1
         ElseIf solarpsiwidth < -90 Then
-            solarpsilength = (360 + solarpsiwidth - 90) * -1
+            solarpsilength = 360 + solarpsiwidth - 90
         Else
             solarpsilength = solarpsiwidth - 90
         End If
