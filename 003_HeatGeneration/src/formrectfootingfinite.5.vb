@@ -92,7 +92,7 @@ Partial Public Class formrectfootingfinite
                     MsgBox("You chose a member dimension not allowed.  Please re-enter the member dimensions.")
                     inputsvalid = False
                 End If
-                If frmpartiallysubmerged.partsublength < 0.9144 Or frmpartiallysubmerged.partsublength < 0.9144 And frmpartiallysubmerged.rad3danalysis.Checked = True Then
+                If (frmpartiallysubmerged.partsublength < 0.9144 Or frmpartiallysubmerged.partsublength < 0.9144) And frmpartiallysubmerged.rad3danalysis.Checked = True Then
                     MsgBox("You chose a member dimension not allowed.  Please re-enter the member dimensions.")
                     inputsvalid = False
                 End If
