@@ -60,7 +60,7 @@ Partial Public Class formrectfootingfinite
                 ElseIf i = 1 And J = topcorner Then
                     exteriorair = characlength * 0.27820808696020616 * ((Ts + oldT(i, J)) / 2 + 17.8) ^ -0.181 * Abs(oldT(i, J) - Ts) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5 'slope horizontal surface
                     exteriorair = exteriorair * toproughness
-                    exterioradtotconvection = exteriorair * Ts + alphaform * bolt * (airemmisivity + 0) * (Tsapp + 273) ^ 4 + topblanketabs * solar
+                    exterioradtotconvection = exteriorair * Ts + alphaform * bolt * (airemmisivity + 0) * (Tsapp + 273) ^ 4 + alphaform * solar
                     exteriorradiationtotemp1 = exteriorair * oldT(i, J) + emmform * bolt * (oldT(i, J) + 273) ^ 4
                     intheattotconvection = exteriorair * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * solarshadedornot
                     inteionradiationtotemp1 = exteriorair * oldT(i, J) + emmform * bolt * (oldT(i, J) + 273) ^ 4
@@ -192,7 +192,7 @@ Partial Public Class formrectfootingfinite
                     intheattotconvection = exteriorair * Ts + alphaconc * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar * solarshadedornot
                     inteionradiationtotemp1 = exteriorair * oldT(i, J) + emmconc * bolt * (oldT(i, J) + 273) ^ 4
                     q(i, J) = deltay(i, J) * (intheattotconvection - inteionradiationtotemp1) + s(i, J) * deltax(i, J) * deltay(i, J)
-                ElseIf i > 1 And i <= bottomcorner And J < topcorner - 2 Then ' These are the nodes corresponding to the void space in the centerline thermal bridge
+                ElseIf i > 1 And i <= bottomcorner And J < topcorner - 1 Then ' These are the nodes corresponding to the void space in the centerline thermal bridge
                     q(i, J) = s(i, J) * deltax(i, J) * deltay(i, J)
                 ElseIf i > bottomcorner + 1 And i <= sealslabbottom And J < N - 1 Then
                     q(i, J) = s(i, J) * deltax(i, J) * deltay(i, J)
@@ -235,11 +235,11 @@ Partial Public Class formrectfootingfinite
                 If J = N - 1 Or J = topcorner - 1 And i < bottomcorner Then ' 15.89 is the characteristic length of the columns or beams with the more restrictive aspect ratio excluding the corner element
                     characlength = 15.89
                 End If
-                ' And binds tighter than Or, so this reads (i = 2 And J < topcorner) Or (i =
-                ' bottomcorner + 1 And J >= topcorner). Since the first matching branch wins,
-                ' every node of column bottomcorner + 1 from topcorner onward is handled here, J =
-                ' N - 1 included.
-                If i = 2 And J < topcorner Or i = bottomcorner + 1 And J >= topcorner Then
+                ' And binds tighter than Or, so this reads (i = 2 And J < topcorner - 1) Or (i =
+                ' bottomcorner + 1 And J >= topcorner And J < N - 1). The corner nodes at i = 2,
+                ' J = topcorner - 1 and at bottomcorner + 1, N - 1 are left to their own
+                ' branches below.
+                If i = 2 And J < topcorner - 1 Or i = bottomcorner + 1 And J >= topcorner And J < N - 1 Then
                     ' This part is problematic and the results are far off because the slab form connection is not well represented with a 2d approximation.
 
                     exteriorair = characlength * 0.27820808696020616 * ((Ts + oldT(i, J)) / 2 + 17.8) ^ -0.181 * Abs(oldT(i, J) - Ts) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
@@ -369,7 +369,7 @@ Partial Public Class formrectfootingfinite
                     q3d(i, J, K) = deltay3d(i, J, K) * deltax3d(i, J, K) * (intheattotconvection - inteionradiationtotemp1)
                 ElseIf J = N And K = O And i > 2 Then 'This is the vertical corner beyond concbottom
                     exteriorair = characlength * 0.27820808696020616 * ((Ts + oldT3d(i, J, K)) / 2 + 17.8) ^ -0.181 * Abs(oldT3d(i, J, K) - Ts) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
-                    exteriorair = exteriorair * toproughness
+                    exteriorair = exteriorair * sideroughness
                     intheattotconvection = exteriorair * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcalwidth
                     inteionradiationtotemp1 = exteriorair * oldT3d(i, J, K) + emmform * bolt * (oldT3d(i, J, K) + 273) ^ 4
                     exteriorradiationtotemp2 = exteriorair * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcallength
