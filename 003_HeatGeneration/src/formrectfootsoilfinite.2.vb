@@ -621,13 +621,13 @@ Partial Public Class formrectfootsoilfinite
 
         Next i
 
-        For j = 1 To concside
+        For j = 1 To N
             ycum = 0
-            For i = 2 To concbottom
-                ' Positions start at 0 at row 2, the concrete top, and grow downward to
-                ' concbottom.
+            For i = 2 To M
+                ' Positions start at 0 at row 2, the concrete top, and grow downward through the
+                ' concrete and the soil rows below it to M.
                 ylocation(i, j) = ycum
-                If Not i = concbottom Then
+                If Not i = M Then
                     ycum = dy(i, j) + dy(i + 1, j) + ycum
                 End If
             Next i
