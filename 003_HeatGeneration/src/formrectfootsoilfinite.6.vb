@@ -95,7 +95,8 @@ Partial Public Class formrectfootsoilfinite
                 Else
                     exportrectcoltext(dlgSave.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MessageBox.Show("The export could not be saved: " & ex.Message, "Export", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
         End If
