@@ -326,13 +326,13 @@ Partial Public Class formrectprecastfinite
             Dim xtowatchsun As Double
             Dim slopeofxsun As Double
             Dim sunupextrapolated As Double
-            xtowatchsun = newweatherdata(Decimal.Truncate(timechange) + starttime - 1, 0) - oldsolartemp
-            slopeofxsun = (Decimal.Truncate(timechange) + 1) - (oldsolartemp / xtowatchsun)
+            xtowatchsun = newweatherdata(Decimal.Truncate(timechange) + starttime - 2, 0) - oldsolartemp
+            slopeofxsun = Decimal.Truncate(timechange) + (oldsolartemp / xtowatchsun)
             If timechange > slopeofxsun Then
                 solar = 0
             Else
                 sunupextrapolated = slopeofxsun - timechange
-                solar = oldsolartemp - (sunupextrapolated * xtowatchsun)
+                solar = sunupextrapolated * xtowatchsun
             End If
         End If
 
