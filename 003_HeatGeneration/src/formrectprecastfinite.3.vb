@@ -339,10 +339,10 @@ Partial Public Class formrectprecastfinite
 
                 ElseIf formtoc.frmConstructionInputs.chkprecastwhiteplastic.Checked Or formtoc.frmConstructionInputs.chkprecastblackplastic.Checked Then
 
-                    kform = 1 / (formthick / kform + 0.003802281368821293) * (formthick + 0.1)
-                    cpform = (formtoc.frmConstructionInputs.cpform * formthick + 0.1007) / (formthick + 0.1)
-                    rowform = (formtoc.frmConstructionInputs.rowform * formthick + 1161.4 * 0.0001) / (formthick + 0.1)
-                    formthick = formtoc.frmConstructionInputs.formthick + 0.0001 * 1000
+                    kform = 1 / (formthick / kform + 0.003802281368821293) * (formthick + 0.0001)
+                    cpform = (formtoc.frmConstructionInputs.cpform * formthick + 0.1007) / (formthick + 0.0001)
+                    rowform = (formtoc.frmConstructionInputs.rowform * formthick + 1161.4 * 0.0001) / (formthick + 0.0001)
+                    formthick = formtoc.frmConstructionInputs.formthick + 0.0001
                 End If
             End If
         Else 'steel
