@@ -261,7 +261,7 @@ Partial Public Class formrectprecastfinite
 
         windspeed = 15.89
 
-        For i = 2 To M
+        For i = 1 To M
             For j = 1 To N
                 If Ts > oldT(i, j) And i = 2 Then
                     k = 10.15
@@ -308,7 +308,7 @@ Partial Public Class formrectprecastfinite
                     qright = (Nusselt * oldT(i, j)) + (emmform * bolt * ((oldT(i, j) + 273) ^ 4))
                     q(i, j) = (dx(i, j) * (qleft - qright)) + (s(i, j) * deltax(i, j) * deltay(i, j))
 
-                ElseIf (i = concbottom + 1 And j < 3) Then
+                ElseIf (i = concbottom + 1 And j <= 3) Then
                     Nusselt = k * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ (-0.181)) * ((Math.Abs(oldT(i, j) - Ts)) ^ 0.266) * ((1 + (2.8566 * wind)) ^ 0.5)
                     Nusselt = Nusselt * toproughness
                     qleft = (Nusselt * Ts) + (alphaconc * 0.92 * bolt * (((oldT(i, j) + 273) ^ 4))) + (alphaconc * solar)
@@ -343,7 +343,7 @@ Partial Public Class formrectprecastfinite
         Dim curewaterheatloss As Double
 
         windspeed = 15.89
-        For i = 2 To M
+        For i = 1 To M
             For j = 1 To N
                 If Ts > oldT(i, j) And i = 2 Then
                     k = 10.15
@@ -430,7 +430,7 @@ Partial Public Class formrectprecastfinite
 
         windspeed = 15.89
 
-        For i = 2 To M
+        For i = 1 To M
             For j = 1 To N
                 If Ts > oldT(i, j) And i = 2 Then
                     k = 10.15
