@@ -11,7 +11,7 @@ Partial Public Class formrectprecastfinite
         toprough = 15.89
         '---for all nodes above concrete---
 
-        For i = 2 To M
+        For i = 1 To M
             For j = 1 To N
                 ' Uhb is 10.15 only on row 2 when the ambient is warmer than the node; every other
                 ' case uses 20.4.
@@ -160,9 +160,9 @@ Partial Public Class formrectprecastfinite
                 ElseIf (i = 10 And j = 6) Or (i = 11 And j = 7) Or (i = 12 And j = 8) Then
                     uhall = Uhb * 0.27820808696020616 * ((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181 * Math.Abs(oldT(i, j) - Ts) ^ (0.266) * (1 + 2.8566 * wind) ^ (0.5)
                     uhall = uhall * sideroughness
-                    q00a = uhall * Ts + alphaform * 0.92 * bolt * (oldT(i, j) + 273) ^ 4 + alphaform * solar * solarshaded2
+                    q00a = uhall * Ts + alphaform * airemmisivity * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * solarshaded2
                     q00b = uhall * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
-                    Uhf = uhall * Ts + alphaform * 0.92 * bolt * (oldT(i, j) + 273) ^ 4 + alphaform * solar * solarshaded2
+                    Uhf = uhall * Ts + alphaform * airemmisivity * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * solarshaded2
                     Uhf2 = uhall * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = dx(i, j) * (q00a - q00b) + dy(i, j) * (Uhf - Uhf2) +
                               0.75 * s(i, j) * deltax(i, j) * deltay(i, j)
@@ -409,6 +409,7 @@ Partial Public Class formrectprecastfinite
         assignruntimesforconstructionstages()
         calcfinitewithforms2d()
         calcfiniteafterremovingforms2d()
+        calcfinitecuremethodwithoutblanket2d()
 
         blanketon = True
         calcstrength()
@@ -477,6 +478,8 @@ Partial Public Class formrectprecastfinite
             If formtoc.frmconstructioninputs.cboformtype.Text = "Steel" Then
                 If Not formtoc.frmconstructioninputs.chkprecastblanket.Checked Then
                     calcqbeforeblanketwithoutform()
+                Else
+                    calcqbeforeblanketwithform()
                 End If
             Else
                 calcqbeforeblanketwithform()
@@ -610,6 +613,8 @@ Partial Public Class formrectprecastfinite
                 calcap2d()
 
                 calcteetc2d()
+
+                calcqbeforeblanketwithoutform()
 
                 calctempafterformremoval2d()
                 time = time + 1
