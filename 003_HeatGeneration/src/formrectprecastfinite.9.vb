@@ -27,6 +27,7 @@ Partial Public Class formrectprecastfinite
         cols = (concbottom - 1) * (N - 1)
         'writing the column data
         objExcel = CreateObject("Excel.application")
+        Try
         objBook = objExcel.workbooks.add
         ' VB bounds are upper indexes, so the array has one spare row and column beyond rows and
         ' cols+3.
@@ -71,8 +72,11 @@ Partial Public Class formrectprecastfinite
         ' Rows 1 and 2 hold the headers, so data starts at A3.
         xlsheet.range("A3").resize(rows, cols + 3).value = arrData
         objBook.saveas(filenamerectcol)
-        ' Quitting after the save stops the Excel process from staying open.
+        Finally
+        objExcel.DisplayAlerts = False
+        ' Quitting here, after the save or a failure, stops the Excel process from staying open.
         objExcel.quit()
+        End Try
     End Sub
     ''' <summary>
     ''' Asks for the file itself and writes cell by cell through the Interop types.
@@ -90,15 +94,16 @@ Partial Public Class formrectprecastfinite
         dialog.DefaultExt = ".xls"
 
         ' create instances of the application,worksheet and chart.
-        Dim excelapp As New Microsoft.Office.Interop.Excel.Application
-        Dim excelworksheet As New Microsoft.Office.Interop.Excel.Worksheet
-        Dim excelchart As New Microsoft.Office.Interop.Excel.Chart
-        ' create a new workbook.
-        excelworksheet = excelapp.Workbooks.Add.Worksheets.Add
+        Dim excelapp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim excelworksheet As Microsoft.Office.Interop.Excel.Worksheet
+        Dim excelchart As Microsoft.Office.Interop.Excel.Chart
         ' display the dialog.
 
         If (dialog.ShowDialog() = DialogResult.OK) Then
             Try
+                excelapp = New Microsoft.Office.Interop.Excel.Application
+                ' create a new workbook.
+                excelworksheet = excelapp.Workbooks.Add.Worksheets.Add
                 With excelworksheet
                     .Cells(1, 1).value = "Distance is from the upper corner in the width direction/ depth direction"
                     .Cells(2, 1).value = "Time"
@@ -137,11 +142,18 @@ Partial Public Class formrectprecastfinite
                 excelworksheet.SaveAs(FileName)
 
             Catch ex As IOException
-                ' Only IOException is caught here, so other errors still leave this method.
+                ' IOException and COMException are caught here, so other errors still leave this method.
                 MsgBox("Error 7. You have the file already open.  You must close the file in order to write over it.")
+            Catch ex As COMException
+                MsgBox("Error 7. You have the file already open.  You must close the file in order to write over it.")
+            Finally
+                ' close the workbook.
+                If excelapp IsNot Nothing Then
+                    excelapp.DisplayAlerts = False
+                    excelapp.Workbooks.Close()
+                    excelapp.Quit()
+                End If
             End Try
-            ' close the workbook.
-            excelapp.Workbooks.Close()
         End If
     End Sub
     Private Sub cmdexportexcel_Click(sender As System.Object, e As System.EventArgs) Handles cmdexportexcel.Click
@@ -167,8 +179,8 @@ Partial Public Class formrectprecastfinite
                 Else
                     exportrectcoltext(dialog.FileName)
                 End If
-            Catch
-
+            Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
 
             End Try
