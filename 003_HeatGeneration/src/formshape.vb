@@ -270,7 +270,9 @@ Public Class formshape
 
         ' The Image made by FromStream keeps using its stream, so the streams held in frmGeneral
         ' must stay open while the picture is shown.
+        Dim oldshape As System.Drawing.Image = imgshape.Image
         imgshape.Image = System.Drawing.Image.FromStream(shapefile)
+        If oldshape IsNot Nothing Then oldshape.Dispose()
 
     End Sub
 
