@@ -133,7 +133,7 @@ Partial Public Class formtoc
         ' counter is used as the file number and stays 1, the same file read by the other open
         ' methods.
         counter = 1
-        ' The converted limits and fult value are rounded to 4 decimal places.
+        ' The converted limits are rounded to 4 decimal places.
         round = 4
         If frmGeneral.unittype = 1 Then
 
@@ -163,7 +163,7 @@ Partial Public Class formtoc
 
         frmmechanicalproperties.nudfult.Maximum = 15000 '2175 'These are the maxima per ACI
         ' the maximum must be done in english first and then converted to see what the maximum really equals.
-        frmmechanicalproperties.nudfult.Value = Math.Round(Convert.ToDouble(frmmechanicalproperties.nudfult.Maximum) * psiTokPa, round)
+        frmmechanicalproperties.nudfult.Maximum = Math.Round(Convert.ToDouble(frmmechanicalproperties.nudfult.Maximum) * psiTokPa, round)
 
 
         '  The minima are set here and can perhaps be done arbitarily in english.
