@@ -399,12 +399,17 @@ Partial Public Class formtoc
         rect.Height = 75
         rect.Width = 500
         myfont = New System.Drawing.Font("Arial", 10)
-        e.Graphics.DrawImage(Image.FromStream(frmGeneral.printheader), rect)
+        Using headerimage As Image = Image.FromStream(frmGeneral.printheader)
+            e.Graphics.DrawImage(headerimage, rect)
+        End Using
 
         rect.X = e.MarginBounds.Left
         rect.Y = e.MarginBounds.Top + 100
         ' Turns the landscape chart a quarter-turn so it fills the portrait area. RotateFlip
         ' changes the bitmap object itself, not a copy.
+        If mybitmap Is frmtitle.BackgroundImage Then
+            mybitmap = CType(mybitmap.Clone(), Bitmap)
+        End If
         mybitmap.RotateFlip(RotateFlipType.Rotate270FlipNone)
         ' The chart fills the margin area below the 100-unit header band. Margins at 100 and 1000
         ' give a height of 800.
@@ -413,6 +418,9 @@ Partial Public Class formtoc
         e.Graphics.DrawImage(mybitmap, rect)
 
         e.Graphics.DrawString("Report # " & reportnum & " Page 2", myfont, Brushes.Black, 600, e.MarginBounds.Bottom)
+        mybitmap.Dispose()
+        mystream.Dispose()
+        myfont.Dispose()
     End Sub 'PrintDocument2_PrintPage
 
     'Subroutine for printing values, three columns and changable for count reset and the added space after writing inputs 
