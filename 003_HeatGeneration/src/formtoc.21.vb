@@ -49,6 +49,8 @@ Partial Public Class formtoc
         Dim columnheaderbrush As New SolidBrush(Color.Black)
         Dim cellbrush As Brush = Brushes.Black
         Dim cellpen As Pen = New Pen(Color.Blue, 1)
+        Dim borderpen As Pen = New Pen(printbordercolor)
+        Dim createditemfont As Font = itemfont
 
 
         Dim stringformat As StringFormat = New StringFormat()
@@ -57,9 +59,9 @@ Partial Public Class formtoc
         ytop = y
 
         If pd.DefaultPageSettings.Landscape And printgraphs = False Then
-            e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+            e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
         Else
-            e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+            e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
         End If
 
         ' The footer is drawn at a fixed x of 600, on the bottom margin line.
@@ -97,9 +99,9 @@ Partial Public Class formtoc
         y += cellheight + vspacing + 8
 
         If pd.DefaultPageSettings.Landscape And printgraphs = False Then
-            e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+            e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
         Else
-            e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+            e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
         End If
 
         stringformat.Trimming = StringTrimming.EllipsisCharacter
@@ -197,9 +199,9 @@ Partial Public Class formtoc
                 ' in total.
                 y += maxheight + vspacing
                 If pd.DefaultPageSettings.Landscape = True Then
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 Else
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 End If
 
                 ' A page break is taken once y passes 95% of the page height less the bottom
@@ -212,20 +214,21 @@ Partial Public Class formtoc
                         ' Vertical grid lines are drawn only now, from ytop down to the last row
                         ' on this page, because the table's height on the page is not known until
                         ' the break.
-                        e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+                        e.Graphics.DrawLine(borderpen, x, ytop, x, y)
 
                         cellwidth = Convert.ToInt32(colwidths(tempcolcount) * (pagewidth - frminputcheck.ListView1.Columns.Count * printcolumnpadding) / totalwidth)
                         x += cellwidth + printcolumnpadding
                     Next
 
-                    e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, x, ytop, x, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
 
 
                     e.HasMorePages = True
                     ' The row just drawn is complete, so the next page resumes at the row after
                     ' it.
                     boxstart = rowcounter + 1
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
             Next
@@ -271,26 +274,27 @@ Partial Public Class formtoc
 
                 y += maxheight + vspacing
                 If pd.DefaultPageSettings.Landscape = True Then
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 Else
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
                 End If
 
                 If y > 0.95 * (pheight - pd.DefaultPageSettings.Margins.Bottom) Then
                     x = pd.DefaultPageSettings.Margins.Left
                     For tempcolcount = 0 To frminputcheck.ListView2.Columns.Count - 1
-                        e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+                        e.Graphics.DrawLine(borderpen, x, ytop, x, y)
 
                         cellwidth = Convert.ToInt32(colwidths(tempcolcount) * (pagewidth - frminputcheck.ListView1.Columns.Count * printcolumnpadding) / totalwidth)
                         x += cellwidth + printcolumnpadding
                     Next
 
-                    e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
-                    e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
+                    e.Graphics.DrawLine(borderpen, x, ytop, x, y)
+                    e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth, y)
 
 
                     e.HasMorePages = True
                     boxstart = rowcounter + 1
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
             Next
@@ -306,15 +310,15 @@ Partial Public Class formtoc
         ' This closes the grid for whatever rows were drawn on this page. It runs on every page
         ' that gets this far, including graph pages, where y is still just under the header.
         For tempcolcount = 0 To frminputcheck.ListView1.Columns.Count - 1
-            e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+            e.Graphics.DrawLine(borderpen, x, ytop, x, y)
 
             cellwidth = Convert.ToInt32(colwidths(tempcolcount) * (pagewidth - (frminputcheck.ListView1.Columns.Count - 0) * printcolumnpadding) / totalwidth)
             x += cellwidth + printcolumnpadding
         Next
 
-        e.Graphics.DrawLine(New Pen(printbordercolor), x, ytop, x, y)
+        e.Graphics.DrawLine(borderpen, x, ytop, x, y)
 
-        e.Graphics.DrawLine(New Pen(printbordercolor), pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth - printcolumnpadding, y)
+        e.Graphics.DrawLine(borderpen, pd.DefaultPageSettings.Margins.Left, y, pd.DefaultPageSettings.Margins.Left + pagewidth - printcolumnpadding, y)
 
         If printgraphs = True Then
 
@@ -325,6 +329,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printtempgraph(e)
@@ -336,6 +341,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printmaturitygraph(e)
@@ -350,6 +356,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printcompstrengthgraph(e)
@@ -362,6 +369,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printcrackingriskgraph(e)
@@ -374,6 +382,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printthermocouplegraph(e)
@@ -387,6 +396,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printtopcorrosiongraph(e)
@@ -399,6 +409,7 @@ Partial Public Class formtoc
                 If graphprinted = False Then
                     graphprinted = True
                     e.HasMorePages = True
+                    disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
                     Exit Sub
                 End If
                 printbottomcorrosiongraph(e)
@@ -421,6 +432,7 @@ Partial Public Class formtoc
         tempgraphprinted = False
         maturitygraphprinted = False
         compstrengthgraphprinted = False
+        disposeprintobjects(myfont, columnheaderfont, createditemfont, columnheaderbrush, cellpen, borderpen, stringformat)
 
 
 
@@ -533,6 +545,14 @@ Partial Public Class formtoc
         targetRectangle.Width = e.MarginBounds.Right - e.MarginBounds.Left
 
         e.Graphics.DrawImage(bild, targetRectangle)
+        If bild IsNot frmtitle.BackgroundImage Then bild.Dispose()
+        oMs.Dispose()
+    End Sub
+
+    Private Sub disposeprintobjects(ByVal ParamArray objs() As IDisposable)
+        For Each obj As IDisposable In objs
+            obj.Dispose()
+        Next
     End Sub
 
 #End Region
