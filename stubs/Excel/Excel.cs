@@ -14,6 +14,8 @@ namespace Microsoft.Office.Interop.Excel
     {
         public Workbooks Workbooks { get; } = new Workbooks();
 
+        public bool DisplayAlerts { get; set; } = true;
+
         public void Quit() => Workbooks.Close();
     }
 
