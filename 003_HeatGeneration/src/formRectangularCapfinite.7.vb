@@ -942,9 +942,9 @@ Partial Public Class formRectangularCapfinite
         For dt = 0 To dm / steelstep - 1
             Chtsteel.Series(0).Points.AddXY(dt * steelstep / (dm - 1) * numyears, steelCl(dt * steelstep))
             If steelCl(dt * steelstep) > Clthreshhold Then
-                Chtsteel.Series(0).Points(dt).Color = Color.Orange
+                Chtsteel.Series(0).Points(dt + 1).Color = Color.Orange
             Else
-                Chtsteel.Series(0).Points(dt).Color = Color.Black
+                Chtsteel.Series(0).Points(dt + 1).Color = Color.Black
             End If
         Next dt
     End Sub

@@ -273,9 +273,9 @@ Partial Public Class formrectfootsoilfinite
             ' dt = 50 plots at 25 years. dm must be above 1 or the division is by zero.
             Chtsteel.Series(0).Points.AddXY(dt * steelstep / (dm - 1) * numyears, steelCl(dt * steelstep))
             If steelCl(dt * steelstep) > Clthreshhold Then
-                Chtsteel.Series(0).Points(dt).Color = Color.Orange
+                Chtsteel.Series(0).Points(dt + 1).Color = Color.Orange
             Else
-                Chtsteel.Series(0).Points(dt).Color = Color.Black
+                Chtsteel.Series(0).Points(dt + 1).Color = Color.Black
             End If
         Next dt
 
