@@ -146,8 +146,6 @@ Partial Public Class formprecasttypeIV
         Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet
         Dim xlWorkBooktwo As Microsoft.Office.Interop.Excel.Chart
         xlApp = New Microsoft.Office.Interop.Excel.Application
-        xlWorkSheet1 = New Microsoft.Office.Interop.Excel.Worksheet
-        xlWorkBooktwo = New Microsoft.Office.Interop.Excel.Chart
         xlWorkSheet1 = xlApp.Workbooks.Add(Type.Missing).Worksheets.Add(Type.Missing, Type.Missing, Type.Missing, Type.Missing)
 
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
