@@ -177,6 +177,11 @@ Public Class DeckPrecastPavementTests
         newanalysis("radprecastconcretebeam", 12)
         Dim girder = analyse(HeatGeneration.formtoc.frmprecasttypeIV)
         heatsandgains(girder, "chttemp", "chtmature", "chtcompstrength")
+        ' The text export writes one value under each heading.
+        Dim file = IO.Path.Combine(folder, "typeIV_temperatures.txt")
+        girder.exportrectcoltext(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.All(lines.Skip(2), Sub(l) Assert.Equal(lines(1).Split(" "c).Length, l.Split(" "c).Length))
         ' Maturity is charted at every stored sample, as the temperature is, so the hottest spot
         ' has gathered between 72 h times the coldest and the hottest temperature by the end.
         Dim temperature = series(control(girder, "chttemp"), 0), maturity = series(control(girder, "chtmature"), 0)

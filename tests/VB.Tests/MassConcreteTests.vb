@@ -97,6 +97,10 @@ Public Class MassConcreteTests
 
         Dim steel = field(Of Double())(results, "steelCl")
         Assert.True(steel.Zip(steel.Skip(1), Function(a, b) b >= a - 0.000001).All(Function(t) t))
+        ' After the point at time 0, each steel point is orange above the threshold and black below it.
+        Dim threshold = field(Of Double)(results, "Clthreshhold")
+        Dim points = CType(control(results, "Chtsteel"), DataVisualization.Charting.Chart).Series(0).Points
+        Assert.All(points.Skip(1), Sub(p) Assert.Equal(If(p.YValues(0) > threshold, Color.Orange, Color.Black), p.Color))
         Dim rows = CType(control(results, "Listresults"), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
         Assert.Contains("Time to steel Corrosion", rows)
 
@@ -139,6 +143,8 @@ Public Class MassConcreteTests
         ' Without the stress analysis there is no cracking risk to list.
         Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
+        ' Humidity is a fraction of the station's relative humidity, as in the other members.
+        Assert.InRange(field(Of Double)(footing, "humidity"), 0.05, 1.0)
         If stresses Then
             ' The stresses lie on the concrete rows, from the top face (row 2) to the bottom
             ' (concbottom), and none on the row above the concrete.

@@ -102,6 +102,9 @@ Public Class RectFootingTests
         Assert.True(maturity.Last() > 0)
         Dim strength = series(control(footing, "chtfc"), 0)
         Assert.True(strength.Last() > strength(strength.Length \ 4))
+        ' After the point at time 0, each steel point is orange above the threshold and black below it.
+        Dim threshold = field(Of Double)(footing, "Clthreshhold")
+        Assert.All(CType(control(footing, "chtsteel"), DataVisualization.Charting.Chart).Series(0).Points.Skip(1), Sub(p) Assert.Equal(If(p.YValues(0) > threshold, Drawing.Color.Orange, Drawing.Color.Black), p.Color))
 
         ' Thermocouples picked on the footing picture: the middle, and near the top of the side.
         CType(control(footing, "PointSelectionControl1"), UserControls.PointSelectionControl).reloadanalysis(New Point(274, 200), New Point(153, 140))
