@@ -2283,7 +2283,7 @@ Public Class formpavementfinite
             tabtempanimation.CreateGraphics.FillRectangle(white31, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 1 + minx) And contemp < ((maxx - minx) / 40 * 2 + minx) Then
             tabtempanimation.CreateGraphics.FillRectangle(white34, 100, starttemp, 200, startheight)
-        ElseIf contemp >= 0 And contemp < ((maxx - minx) / 40 * 1 + minx) Then
+        ElseIf contemp < ((maxx - minx) / 40 * 1 + minx) Then
             tabtempanimation.CreateGraphics.FillRectangle(white, 100, starttemp, 200, startheight)
         End If
 
@@ -2374,7 +2374,7 @@ Public Class formpavementfinite
                 tabtempanimation.CreateGraphics.FillRectangle(white31, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 1 + minx) And contemp < ((maxx - minx) / 40 * 2 + minx) Then
                 tabtempanimation.CreateGraphics.FillRectangle(white34, 100, starttemp, 200, startheight)
-            ElseIf contemp >= 0 And contemp < ((maxx - minx) / 40 * 1 + minx) Then
+            ElseIf contemp < ((maxx - minx) / 40 * 1 + minx) Then
                 tabtempanimation.CreateGraphics.FillRectangle(white, 100, starttemp, 200, startheight)
             End If
 

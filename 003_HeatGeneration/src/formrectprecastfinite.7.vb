@@ -165,7 +165,7 @@ Partial Public Class formrectprecastfinite
                     tabtempanimation.CreateGraphics.FillRectangle(brush2, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 1 + tmin And temp < (tmax - tmin) / 40 * 2 + tmin Then
                     tabtempanimation.CreateGraphics.FillRectangle(brush1, deltax_, deltay_, rectwidth, rectheight)
-                ElseIf temp >= 0 And temp < (tmax - tmin) / 40 * 1 + tmin Then
+                ElseIf temp < (tmax - tmin) / 40 * 1 + tmin Then
                     tabtempanimation.CreateGraphics.FillRectangle(brush0, deltax_, deltay_, rectwidth, rectheight)
                 End If
 
