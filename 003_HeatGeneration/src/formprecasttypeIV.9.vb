@@ -79,7 +79,7 @@ Partial Public Class formprecasttypeIV
                 hotmat = -1000
                 coldmat = 1000000.0
             Next time
-            .Titles.Add("Concrete Maturity")
+            If .Titles.Count = 0 Then .Titles.Add("Concrete Maturity")
             .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
             .ChartAreas(0).AxisX.Minimum = 0
             .ChartAreas(0).AxisX.Maximum = totaltime * 24
@@ -205,7 +205,7 @@ Partial Public Class formprecasttypeIV
                 sumstrength = 0
                 areastrength = 0
             Next time
-            .Titles.Add("Concrete Compressive Strength")
+            If .Titles.Count = 0 Then .Titles.Add("Concrete Compressive Strength")
             .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
             .ChartAreas(0).AxisX.Minimum = 0
             .ChartAreas(0).AxisX.Maximum = totaltime * 24
