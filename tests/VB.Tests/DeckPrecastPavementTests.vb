@@ -202,6 +202,10 @@ Public Class DeckPrecastPavementTests
         ' The plastic makes the top smoother for the air flowing over it once the forms are off.
         Dim bare = coldest(False), covered = coldest(True)
         Assert.True(bare.Zip(covered, Function(x, y) Math.Abs(x - y)).Skip(12 * 24).Max() > 1)
+        ' The second run keeps one title on each chart.
+        For Each chart In {"chttemp", "chtmature", "chtcompstrength"}
+            Assert.Single(CType(control(HeatGeneration.formtoc.frmprecasttypeIV, chart), DataVisualization.Charting.Chart).Titles.Where(Function(t) t.Text <> ""))
+        Next
     End Sub
 
     <Fact>
