@@ -1668,7 +1668,7 @@ Public Class formpavementfinite
         Next
 
         With chttemp
-            .Titles.Add("Concrete Temperatures")
+            If .Titles.Count = 0 Then .Titles.Add("Concrete Temperatures")
             .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
             .ChartAreas(0).AxisX.Minimum = 0
             .ChartAreas(0).AxisX.Maximum = totaltime * 24
@@ -1741,7 +1741,7 @@ Public Class formpavementfinite
         Next
 
         With Chartm
-            .Titles.Add("Concrete Maturity")
+            If .Titles.Count = 0 Then .Titles.Add("Concrete Maturity")
             .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
             .ChartAreas(0).AxisX.Minimum = 0
             .ChartAreas(0).AxisX.Maximum = totaltime * 24
@@ -1830,7 +1830,7 @@ Public Class formpavementfinite
         Next
 
         With Chartm
-            .Titles.Add("Concrete Compressive Strength")
+            If .Titles.Count = 0 Then .Titles.Add("Concrete Compressive Strength")
             .ChartAreas(0).AxisX.Title = "Time from Concrete Placement (Hrs)"
             .ChartAreas(0).AxisX.Minimum = 0
             .ChartAreas(0).AxisX.Maximum = totaltime * 24
