@@ -413,9 +413,8 @@ Partial Public Class formtoc
             poundspersquareunitconverter = 0.006894744825494008
         End If
         frmmechanicalproperties.nudfult.Maximum = 15000
-        ' nudfult.Maximum stays 15000 in both systems, so the converted value always lies within
-        ' it.
-        frmmechanicalproperties.nudfult.Value = Round(frmmechanicalproperties.nudfult.Maximum * poundspersquareunitconverter, NumberDecimalPlaces)
+        ' The English maximum is converted, so 15000 psi becomes a metric maximum of 103.4212.
+        frmmechanicalproperties.nudfult.Maximum = Round(frmmechanicalproperties.nudfult.Maximum * poundspersquareunitconverter, NumberDecimalPlaces)
 
         ' The limits are set before the stored values are read, so those values must fall inside
         ' the converted ranges or the reads will throw.

@@ -216,9 +216,9 @@ Partial Public Class formtoc
 
         'conversions
         frmmechanicalproperties.nudfult.Maximum = 15000
-        ' The maximum stays 15000 while the value is scaled: 15000 * 0.006894744825494008 =
-        ' 103.4212 after rounding to 4 decimals. With unit type 1 the value is 15000.
-        frmmechanicalproperties.nudfult.Value = Math.Round(frmmechanicalproperties.nudfult.Maximum * fultunits, decimals)
+        ' The maximum is scaled: 15000 * 0.006894744825494008 = 103.4212 after rounding to 4
+        ' decimals. With unit type 1 it stays 15000.
+        frmmechanicalproperties.nudfult.Maximum = Math.Round(frmmechanicalproperties.nudfult.Maximum * fultunits, decimals)
 
         ' Minimum and Maximum are set before the saved values are read, because
         ' NumericUpDown.Value throws ArgumentOutOfRangeException for a value outside its range.
