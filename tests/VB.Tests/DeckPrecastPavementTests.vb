@@ -271,6 +271,18 @@ Public Class DeckPrecastPavementTests
                      rows.Skip(rows.FindIndex(Function(r) r.StartsWith("Maturity Method"))).Take(3))
     End Sub
 
+    <Fact>
+    Public Sub MaturityFitOfPointsAtOneMaturityGivesNoAOrB()
+        Dim calculator = HeatGeneration.formtoc.frmmaturitycalculator
+        control(calculator, "nudmaturity").Value = 500
+        For Each strength In {2000, 3000}
+            control(calculator, "nudstrength").Value = strength
+            calculator.GetType().GetMethod("cmdadd_Click", members).Invoke(calculator, New Object() {calculator, EventArgs.Empty})
+        Next
+        Assert.Equal("a= ", control(calculator, "lbla").Text)
+        Assert.Equal("Strength " & If(general.unittype = 1, "(psi)", "(MPa)"), control(calculator, "chtmaturity").ChartAreas(0).AxisY.Title)
+    End Sub
+
     ''' <summary>Chloride into a 200 mm deck over 20 years at a constant 20 °C, surface at most maxCs.</summary>
     Private Shared Function chloride(ByVal maxCs As Decimal, ByVal exposure As String) As HeatGeneration.diffusion1D
         control(HeatGeneration.formtoc.frmcorrosioninputs, "cboexposureclass").Text = exposure

@@ -169,6 +169,33 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub RValuesAtTheirLimitsSwitchUnitsBothWays()
+        newanalysis(massconcrete:=True)
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        ' 0.25 hr-ft²-°F/BTU is 0.0441 m²-°C/W, and 2 m²-°C/W is 11.3489 hr-ft²-°F/BTU.
+        construction.nudrvalue.Value = 0.25D
+        answer("OK")
+        general.optmetric.PerformClick()
+        Assert.Equal(0, general.unittype)
+        Assert.Equal(construction.nudrvalue.Minimum, construction.nudrvalue.Value)
+        construction.nudformRvalue.Value = 2
+        answer("OK")
+        general.optenglish.PerformClick()
+        Assert.Equal(construction.nudformRvalue.Maximum, construction.nudformRvalue.Value)
+    End Sub
+
+    <Fact>
+    Public Sub OpenedFootingKeepsTheSurroundingOfItsShape()
+        newanalysis(massconcrete:=True)
+        HeatGeneration.formtoc.frmshape.optshape(2)
+        Dim saved = tempfile("footing.dat")
+        menu("mnusaveas_Click", "save1", saved)
+        menu("mnuopen_Click", "open1", saved)
+        ' A footing with neither soil nor water boxes checked is surrounded by air (7).
+        Assert.Equal(7, HeatGeneration.formtoc.frmshape.surrounded)
+    End Sub
+
+    <Fact>
     Public Sub DeckOfAnotherThicknessOpensPastItsChlorideProfile()
         newanalysis()
         HeatGeneration.formtoc.frmdeckdimensions.nuddeckthickness.Value = 10

@@ -32,6 +32,10 @@ Public Class GeneralEnvironmentTests
         Assert.False(general.checktext("12.5"))
         Assert.True(general.checktext("-3"))
         Assert.False(general.checktextallownegative("-3"))
+        ' A minus sign is valid only in first place, and not before a lone point.
+        Assert.False(general.checktextallownegative("-.5"))
+        Assert.True(general.checktextallownegative("5-3"))
+        Assert.True(general.checktextallownegative("-."))
         Assert.True(general.checktext(""))
         Assert.True(general.checktext("1.2.3"))
         Assert.True(general.checktext("12a"))

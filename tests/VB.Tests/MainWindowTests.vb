@@ -209,6 +209,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub CoarseAggregateSharesPastAHundredLeaveTheFirstAtZero()
+        newmix("600", "240")
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        CType(control(material, "nudsecondcoarsepercent"), NumericUpDown).Value = 60
+        CType(control(material, "nudthirdcoarsepercent"), NumericUpDown).Value = 60
+        Assert.Equal(0D, CType(control(material, "nudfirstcoarsepercent"), NumericUpDown).Value)
+        CType(control(material, "nudthirdcoarsepercent"), NumericUpDown).Value = 0
+        CType(control(material, "nudsecondcoarsepercent"), NumericUpDown).Value = 0
+        Assert.Equal(100D, CType(control(material, "nudfirstcoarsepercent"), NumericUpDown).Value)
+    End Sub
+
+    <Fact>
     Public Sub BlanketTimeBoxSetsTheBlanketCureTime()
         newmix("564", "220")
         Dim construction = HeatGeneration.formtoc.frmconstructioninputs
