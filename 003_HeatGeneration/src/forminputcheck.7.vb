@@ -39,7 +39,7 @@ Partial Public Class forminputcheck
             ListView2.Items.Add("Precast Concrete Thickness", c)  'Add a Precast Bottom Thickness
             ListView2.Items(c - 1).SubItems.Add(frmconstructioninputs.formbottomthick)
             ListView2.Items(c - 1).SubItems.Add(frmGeneral.unitlength)
-            If frmconstructioninputs.precastthickness = frmGeneral.deffrmconstructioninputstxtformthickness Then defaultvalue(1, 2)
+            If frmconstructioninputs.formbottomthick = frmGeneral.deffrmconstructioninputstxtformthickness Then defaultvalue(1, 2)
             ' These two lines test the same band in both unit systems, because 0.13123359580052493
             ' and 6.561679790026246 are 0.04 and 2 divided by 0.3048. The upper bound is tied
             ' to unittype. The lower-bound test on each line is tied to it as well.
