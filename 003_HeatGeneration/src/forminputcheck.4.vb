@@ -506,13 +506,13 @@ Partial Public Class forminputcheck
             End If
             c = c + 1
         End If
-        ' Each checkbox adds the same row text. With both checked, the row appears twice.
+        ' Each checkbox adds its own row, the existing structure one as a marker.
         If frmcorrosioninputs.chkmanualinitialCl.Checked = True Then
             ListView2.Items.Add("Initial Cl Conc. Entered", c)
             c = c + 1
         End If
         If frmcorrosioninputs.chkexistingstructure.Checked = True Then
-            ListView2.Items.Add("Initial Cl Conc. Entered", c)
+            ListView2.Items.Add("Existing Structure Comparison", c)
             c = c + 1
         End If
 
