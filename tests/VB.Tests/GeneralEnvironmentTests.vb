@@ -158,6 +158,10 @@ Public Class GeneralEnvironmentTests
         control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
         control(HeatGeneration.formtoc.frmmechanicalproperties, "nudbetas").Value = 0
         control(general, "nudlifecycletime").Value = general.defnudlifecycletime + 5
+        ' Soil ticked and unticked again leaves the footing submerged only.
+        control(HeatGeneration.formtoc.frmrectangularfooting, "chksoil").Checked = True
+        control(HeatGeneration.formtoc.frmrectangularfooting, "chksoil").Checked = False
+        Assert.Equal(4, HeatGeneration.formtoc.frmshape.surrounded)
 
         ' The main window raises Enter for the input check when it becomes the active child.
         Dim check = HeatGeneration.formtoc.frminputcheck
@@ -167,5 +171,42 @@ Public Class GeneralEnvironmentTests
         Assert.Contains(construction, Function(row) row.Text = "Submerged water temperature")
         Assert.DoesNotContain(inputs, Function(row) row.Text = "fcult" Or row.Text = "βs")
         Assert.NotEqual(Color.MediumSeaGreen, inputs.First(Function(row) row.Text = "Life Cycle Analysis Duration").BackColor)
+        Assert.Single(inputs, Function(row) row.Text = "Coarse Agg. type")
+        Assert.Single(inputs, Function(row) row.Text = "Fine Agg. type")
+    End Sub
+
+    <Fact>
+    Public Sub InputCheckMarksCapSizesAndPrecastBottomsByTheirOwnValues()
+        ' File > New, mass concrete, in metres: a T-shaped cap whose web is 2.997 - 2.5398 m, the
+        ' 0.4572 m limit, on a 0.1 m precast bottom form; then a rectangular cap on a 3 m one.
+        Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+        general.resetdefaults()
+        toc.loadpicturefilesfromresources()
+        toc.InitializeMyToolBar()
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        choose("TX, Houston", New Date(2023, 7, 1), 2, general.unittype)
+        general.changeunitlabelstometric()
+        Try
+            HeatGeneration.formtoc.frmshape.optshape(5)
+            Dim cap = HeatGeneration.formtoc.frmTshapedcap
+            cap.Tshapewidth = 2.997 : cap.Tshapetopwidth = 2.5398 : cap.Tshapeheight = 2 : cap.Tshapeseatheight = 1
+            control(HeatGeneration.formtoc.frmconstructioninputs, "cbocapbottom").Text = "Precast Concrete"
+            control(HeatGeneration.formtoc.frmconstructioninputs, "txtprecastformthickness").Text = "0.1"
+            Dim check = HeatGeneration.formtoc.frminputcheck
+            Dim row = Function(list As String, text As String) CType(control(check, list), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = text)
+            GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+            Assert.NotEqual(Color.Red, row("ListView1", "Member top width").BackColor)
+            Assert.NotEqual(Color.Red, row("ListView2", "Precast Concrete Thickness").BackColor)
+            HeatGeneration.formtoc.frmshape.optshape(4)
+            control(HeatGeneration.formtoc.frmconstructioninputs, "txtprecastformthickness").Text = "3"
+            GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+            Assert.Equal(Color.Red, row("ListView2", "Precast Concrete Thickness").BackColor)
+        Finally
+            general.changeunitlabelstoenglish()
+        End Try
     End Sub
 End Class
