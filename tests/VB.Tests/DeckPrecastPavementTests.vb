@@ -209,6 +209,15 @@ Public Class DeckPrecastPavementTests
     End Sub
 
     <Fact>
+    Public Sub TypeIVFlangesConductPastTheWebColumnsOnceTheFormsAreOff()
+        newanalysis("radprecastconcretebeam", 12)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+        Dim a0 = field(Of Double(,))(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "a0")
+        ' Columns 3 and 9 are outside the section only beside the web, rows 6 to 10.
+        Assert.True(a0(3, 3) > 0 And a0(13, 8) > 0 And a0(8, 3) = 0 And a0(8, 8) = 0)
+    End Sub
+
+    <Fact>
     Public Sub BoxBeamHeatsAndGainsStrength()
         newanalysis("radprecastconcretebeam", 11)
         Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
@@ -242,6 +251,57 @@ Public Class DeckPrecastPavementTests
         Assert.Equal(construction.kform, field(Of Double(,))(beam, "k2d")(2, 3), 9)
         Assert.Equal(construction.cpform, field(Of Double(,))(beam, "Cp")(2, 3), 9)
         Assert.Equal(construction.rowform, field(Of Double(,))(beam, "row")(2, 3), 9)
+    End Sub
+
+    <Fact>
+    Public Sub PlasticOverWoodSideFormsOfAUBeamAddsATenthOfAMillimetre()
+        newanalysis("radprecastconcretebeam", 13)
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cboformtype").Text = "Wood"
+        control(construction, "chkcureonsides").Checked = True
+        control(construction, "chkprecastblackplastic").Checked = True
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        Assert.Equal(construction.formthick + 0.0001, field(Of Double(,))(beam, "dx")(2, 3), 9)
+    End Sub
+
+    <Fact>
+    Public Sub BoxBeamInSteelFormsUnderAWetBlanketHeatsFromThePlacing()
+        newanalysis("radprecastconcretebeam", 11)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "cboformtype").Text = "Steel"
+        control(HeatGeneration.formtoc.frmconstructioninputs, "chkprecastblanket").Checked = True
+        ' 48 samples are the 4 hours before the blanket goes on.
+        Assert.True(series(control(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp"), 0).Take(48).Max() > 90)
+    End Sub
+
+    <Fact>
+    Public Sub CuringCompoundOnTheBoxBeamIsSimulatedToTheEnd()
+        Dim hottest = Function(compound As Boolean)
+                          newanalysis("radprecastconcretebeam", 11)
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "chkcure").Checked = compound
+                          Return series(control(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp"), 0)
+                      End Function
+        ' The compound changes only the surface of the exposed faces once the forms are off.
+        Dim bare = hottest(False), cured = hottest(True)
+        Assert.InRange(cured.Last(), bare.Last() - 5, bare.Last() + 5)
+    End Sub
+
+    <Fact>
+    Public Sub PrecastSolarFallsAlongTheLastHoursSlopeInTheHourOfSunset()
+        For Each member In {11, 12}
+            newanalysis("radprecastconcretebeam", member)
+            Dim beam As Object = analyse(If(member = 11, CType(HeatGeneration.formtoc.frmrectprecastfinite, Form), HeatGeneration.formtoc.frmprecasttypeIV))
+            Dim w = field(Of Double(,))(beam, "newweatherdata"), st As Integer = beam.starttime
+            Dim r = Enumerable.Range(st + 2, 48).First(Function(x) w(x, 0) > 0 And w(x + 1, 0) = 0)
+            ' A quarter hour into the hour that ends on the first zero row, forms on, 30 s steps.
+            For Each flag In {"formbeenremoved", "blanketon", "steelformsused"}
+                beam.GetType().GetField(flag, members).SetValue(beam, False)
+            Next
+            beam.deltatconc = 30
+            beam.time = CInt((r + 1 - st + 0.25) * 120)
+            beam.singlevariables()
+            Assert.Equal(Math.Max(0, w(r, 0) - 0.25 * (w(r - 1, 0) - w(r, 0))), beam.solar, 6)
+        Next
     End Sub
 
     <Fact>
