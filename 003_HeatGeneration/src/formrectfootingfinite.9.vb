@@ -80,7 +80,7 @@ Partial Public Class formrectfootingfinite
                     ElseIf i > 2 And j = N - 1 And k < O - 1 And i <= concbottom Then
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
-                        ' Side faces use sideroughness; the top face and the vertical edge use
+                        ' Side faces and the vertical edge use sideroughness; the top face uses
                         ' toproughness.
                         TcoefO = TcoefO * sideroughness
 
@@ -105,7 +105,7 @@ Partial Public Class formrectfootingfinite
 
                         ' Vertical edge nodes exchange through both the j and the k side faces.
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
-                        TcoefO = TcoefO * toproughness
+                        TcoefO = TcoefO * sideroughness
 
                         TempRadHeff1 = TcoefO * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcalwidth
                         TempRadHeff2 = (TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4)
@@ -220,7 +220,7 @@ Partial Public Class formrectfootingfinite
                     ElseIf j = N And k = O And i > 1 Then
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
-                        TcoefO = TcoefO * toproughness
+                        TcoefO = TcoefO * sideroughness
 
                         TempRadHeff1 = TcoefO * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcalwidth
                         TempRadHeff2 = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
@@ -330,7 +330,7 @@ Partial Public Class formrectfootingfinite
                     ElseIf j = N - 1 And k = O - 1 And i > 1 Then
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
-                        TcoefO = TcoefO * toproughness
+                        TcoefO = TcoefO * sideroughness
 
                         TempRadHeff1 = TcoefO * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcalwidth
                         TempRadHeff2 = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
@@ -442,7 +442,7 @@ Partial Public Class formrectfootingfinite
                     ElseIf j = N - 1 And k = O - 1 And i > 2 Then
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
-                        TcoefO = TcoefO * toproughness
+                        TcoefO = TcoefO * sideroughness
 
                         TempRadHeff1 = TcoefO * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcalwidth
                         TempRadHeff2 = (TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4)
