@@ -140,6 +140,8 @@ Public Class MassConcreteTests
         control(If(choice = 2, CObj(HeatGeneration.formtoc.frmrectangularfooting), HeatGeneration.formtoc.frmpartiallysubmerged), "chksoil").Checked = True
         Dim footing = analyse(HeatGeneration.formtoc.frmrectfootsoilfinite)
         checkresults(footing, "Chttemp", New Point(274, 197), New Point(155, 140))
+        ' The soil starts from the ground profile at each node's depth, not all at the surface value.
+        Assert.NotEqual(footing.T(CInt(footing.M), 1, 0), footing.T(CInt(footing.concbottom) + 1, 1, 0))
         ' Without the stress analysis there is no cracking risk to list.
         Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
@@ -241,6 +243,23 @@ Public Class MassConcreteTests
         Assert.All(Enumerable.Range(1, 500), Sub(i) Assert.Equal(deck.calculatetemperature(i, start, table), circ.calculatetemperature(i, start, table), 9))
         control(circ, "PointSelectionControl1").reloadanalysis(New Point(303, 211), New Point(205, 211))
         Assert.True(field(Of Double())(circ, "coreTemps").Max() > field(Of Double())(circ, "edgeTemps").Max() + 1)
+    End Sub
+
+    ''' <summary>
+    ''' In the hour the sun sets the radiation falls on along the slope of the hour before: 400 then
+    ''' 100 W/m2 reach zero a third of an hour on, so a quarter hour on it is 25.
+    ''' </summary>
+    <Fact>
+    Public Sub CircularColumnSolarFallsAlongTheSlopeInTheSunsetHour()
+        Dim f As New HeatGeneration.formcircularfinite
+        Dim weather = field(Of Double(,))(f, "newweatherdata")
+        weather(16, 0) = 400 : weather(17, 0) = 100 : weather(18, 0) = 0
+        f.GetType().GetField("starttime", members).SetValue(f, 10)
+        f.GetType().GetField("time", members).SetValue(f, 33)
+        f.GetType().GetField("deltat", members).SetValue(f, 900.0)
+        f.GetType().GetField("numtimes", members).SetValue(f, 1000.0)
+        f.singlevariables()
+        Assert.Equal(25.0, field(Of Double)(f, "solar"), 9)
     End Sub
 
     ''' <summary>Chloride into a 200 mm corner at a constant temperature, surface at 5 from day 28.</summary>
