@@ -68,6 +68,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     ag2 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltay(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i = lastrow And j < lastcol) Then
                     If Ts > oldT(i, j) Then
                         rough = 20.4
@@ -77,6 +78,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hbottom * Ts + alphabottomform * (airemmisivity + groundemmissivitybottom) * bolt * (Tsapp + 273) ^ 4
                     ag2 = hbottom * oldT(i, j) + emmbottomform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltax(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i = lastrow And j = lastcol) Then
                     If Ts > oldT(i, j) Then
                         rough = 20.4
@@ -90,6 +92,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     ag2 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltax(i, j) * (side - ag) + deltay(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i > 1 And i < M And j < N) Then
                     q(i, j) = s(i, j) * deltax(i, j) * deltay(i, j)
                 End If
