@@ -188,6 +188,16 @@ Public Class MassConcreteTests
         cap.s(2, 1) = 0
         cap.calcqafterformremoval()
         Assert.Equal(generated, withheat - cap.q(2, 1), 9)
+        ' The blanket (row 1) takes the air film, so the top concrete row under it has none.
+        Assert.Equal(0.0, cap.q(2, 1), 9)
+        ' At sunset solar falls on from the last sunny hour's value, without a jump.
+        Dim sky = field(Of Double(,))(cap, "newweatherdata"), hour = Enumerable.Range(2, 40).First(Function(h) sky(h + cap.starttime - 1, 0) > 0 And sky(h + cap.starttime, 0) = 0)
+        cap.formbeenremoved = False : cap.blanketon = False : cap.numtimes = Double.MaxValue : cap.deltat = 36
+        Dim sunlight = Function(t As Integer)
+                           cap.time = t : cap.singlevariables()
+                           Return cap.solar
+                       End Function
+        Assert.InRange(sunlight(hour * 100 + 1), 0.9 * sunlight(hour * 100 - 1), sunlight(hour * 100 - 1))
     End Sub
 
     ''' <summary>
@@ -219,6 +229,17 @@ Public Class MassConcreteTests
         Dim M = CInt(cap.M)
         Assert.Equal({construction.kbottomform, construction.cpbottomform, construction.rowbottomform}, {cap.k(M, 1), cap.Cp(M, 1), cap.row(M, 1)})
         Assert.NotEqual(construction.kform, cap.k(M, 1))
+        ' A timber side form, still on, conducts heat from the last concrete column.
+        cap.GetType().GetField("steelformsonside", members).SetValue(cap, False)
+        cap.formbeenremoved = False
+        cap.calca0()
+        Assert.True(cap.a0(2, cap.N - 1) > 0)
+        ' Log-linear strength at each step reads that step's maturity, so the first is finite.
+        cap.GetType().GetField("a", members).SetValue(cap, -2000.0)
+        cap.GetType().GetField("b", members).SetValue(cap, 2000.0)
+        cap.compressivestrength()
+        Dim strength = field(Of Double(,,))(cap, "compressstrength"), maturity = field(Of Double(,,))(cap, "maturity")
+        Assert.Equal((Math.Log10(maturity(2, 1, 1)) * 2000 - 2000) * If(general.unittype = 1, 145.038, 1), strength(2, 1, 1), 6)
     End Sub
 
     <Fact>
