@@ -107,7 +107,7 @@ namespace BYOBServiceLibrary
         /// <summary>
         /// Uses non-leap-year month boundaries, e.g. 60 -&gt; "March 1", 365 -&gt; "December 31".
         /// Values up to 31, including zero and negatives, fall into January, e.g. 0 -&gt; "January
-        /// 0". Values above 365 match no branch and give " 0".
+        /// 1". Values above 365 match no branch and give " 0".
         /// </summary>
         public String convertDatesToString(double numToConvert)
         {
@@ -123,7 +123,7 @@ namespace BYOBServiceLibrary
             else if(numToConvert>31 && numToConvert<=59)
             {
                 strToReturn = "February";
-                // A value just past a boundary can round down to 0, e.g. 31.5 -> "February 0".
+                // A value just past a boundary can round down to 0, e.g. 31.5 -> "February 1".
                 day = Convert.ToInt16(numToConvert-31);
             }
             else if (numToConvert > 59 && numToConvert <= 90)
@@ -176,6 +176,7 @@ namespace BYOBServiceLibrary
                 strToReturn = "December";
                 day = Convert.ToInt16(numToConvert - 334);
             }
+            if (day == 0 && strToReturn != "") day = 1;
             strToReturn += " " + day.ToString();
             return strToReturn;
         }
