@@ -111,7 +111,7 @@ Partial Public Class formtoc
     ''' Also fills the Iowa DOT 2018 time-dependent limits on the core-to-surface temperature
     ''' difference: rows of (hours after placement, limit in °C), drawn as steps of 20, 30, 40 and
     ''' 50 °F for the first, second, third day and up to 7 days. IowaSpecs.IowaTempLimits applies
-    ''' each row's limit before its time and skips row 0.
+    ''' each row's limit before its time.
     ''' </summary>
     Private Sub mnuIDOT2018_Click(sender As Object, e As EventArgs) Handles mnuIDOT2018.Click
         frmGeneral.specificationtouse = "Iowa DOT 2018"
