@@ -275,4 +275,20 @@ Public Class MainWindowTests
         Assert.Equal(0.0, largest("1"))
         Assert.True(largest("2") > 1000000.0)
     End Sub
+
+    <Fact>
+    Public Sub StressWindowTakesANodeFixedTwiceAndGivesEqualShearsAtOppositeCorners()
+        Dim stress As New HeatGeneration.Main
+        CType(control(stress, "lstNU"), ListBox).Items.AddRange({"1", "1"})
+        CType(control(stress, "lstNV"), ListBox).Items.AddRange({"1", "41"})
+        GetType(HeatGeneration.Main).GetField("fileloc", flags).SetValue(stress, New IO.FileInfo(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Sample Thermal Loading.txt")))
+        GetType(HeatGeneration.Main).GetMethod("btnOK_Click", flags).Invoke(stress, New Object() {stress, EventArgs.Empty})
+        Assert.Equal("Analysis Complete!", control(stress, "lblInfo").Text)
+        ' The step 2 loading is the same turned half a turn about the centre, so the top left
+        ' (node 1) and bottom right (node 1681) corners take the same shear.
+        Dim xy = IO.File.ReadLines(IO.Path.Combine(Application.StartupPath, "ResultStress.txt")).
+            Where(Function(l) l.StartsWith("dnsol,1,s,xy,") Or l.StartsWith("dnsol,1681,s,xy,")).Select(Function(l) Val(l.Split(","c)(4))).ToArray()
+        Assert.True(Math.Abs(xy(2)) > 100000.0)
+        Assert.True(Math.Abs(xy(2) - xy(3)) < 0.001 * Math.Abs(xy(2)), xy(2) & " " & xy(3))
+    End Sub
 End Class
