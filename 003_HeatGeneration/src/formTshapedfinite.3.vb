@@ -70,7 +70,7 @@ Partial Public Class formTshapedfinite
                 checkinputs = False
             End If
         Else
-            If formtoc.frmTshapedcap.Tshapeheight - formtoc.frmTshapedcap.Tshapeseatheight < 0.4572 Or formtoc.frmTshapedcap.Tshapeseatheight < 0.2286 Or formtoc.frmTshapedcap.Tshapewidth - formtoc.frmTshapedcap.Tshapetopwidth < 0.4572 Or formtoc.frmTshapedcap.Tshapetopwidth < 0.4572 Then
+            If Math.Round(formtoc.frmTshapedcap.Tshapeheight - formtoc.frmTshapedcap.Tshapeseatheight, 4) < 0.4572 Or formtoc.frmTshapedcap.Tshapeseatheight < 0.2286 Or Math.Round(formtoc.frmTshapedcap.Tshapewidth - formtoc.frmTshapedcap.Tshapetopwidth, 4) < 0.4572 Or formtoc.frmTshapedcap.Tshapetopwidth < 0.4572 Then
                 MsgBox("You chose a member dimension not allowed.  Please re-enter the member dimensions.")
                 checkinputs = False
             End If
