@@ -612,7 +612,7 @@ Partial Public Class formRectangularCapfinite
         For k = 1 To totaltime * 24 * 3600 / 300
             For i = 2 To M - 1
                 For j = 1 To N - 1
-                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k - 1)) * b + a) * unit
+                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k)) * b + a) * unit
                 Next
             Next
         Next

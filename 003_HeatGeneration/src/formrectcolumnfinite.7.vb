@@ -393,7 +393,7 @@ Partial Public Class formrectcolumnfinite
         For k = 1 To totaltime * 24 * 3600 / 300
             For i = 1 To M - 1
                 For j = 2 To N
-                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k - 1)) * b + a) * unit
+                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k)) * b + a) * unit
                 Next
             Next
         Next

@@ -355,7 +355,7 @@ Partial Public Class formrectfootingfinite
         For k As Integer = 1 To totaltime * 24 * 3600 / 300
             For i As Integer = 2 To concbottom
                 For j As Integer = 1 To concside
-                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k - 1)) * b + a) * unit
+                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k)) * b + a) * unit
                 Next
             Next
         Next

@@ -360,9 +360,8 @@ Partial Public Class formrectfootsoilfinite
             For i = 2 To concbottom
                 For j = 1 To concside
 
-                    ' This uses the previous step's maturity, so strength lags maturity by one
-                    ' step. Log10 of a zero maturity is negative infinity.
-                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k - 1)) * b + a) * unit
+                    ' This uses the same step's maturity, as the equivalent-age strength does.
+                    compressstrength(i, j, k) = (Math.Log10(maturity(i, j, k)) * b + a) * unit
 
                 Next
             Next
