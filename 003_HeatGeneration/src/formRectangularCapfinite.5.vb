@@ -68,6 +68,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     ag2 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltay(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i = lastrow And j < lastcol) Then
                     If Ts > oldT(i, j) Then
                         rough = 20.4
@@ -77,6 +78,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hbottom * Ts + alphabottomform * (airemmisivity + groundemmissivitybottom) * bolt * (Tsapp + 273) ^ 4
                     ag2 = hbottom * oldT(i, j) + emmbottomform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltax(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i = lastrow And j = lastcol) Then
                     If Ts > oldT(i, j) Then
                         rough = 20.4
@@ -90,6 +92,7 @@ Partial Public Class formRectangularCapfinite
                     bott = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     ag2 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     q(i, j) = deltax(i, j) * (side - ag) + deltay(i, j) * (bott - ag2)
+                    If i < M And j < N Then q(i, j) = q(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
                 ElseIf (i > 1 And i < M And j < N) Then
                     q(i, j) = s(i, j) * deltax(i, j) * deltay(i, j)
                 End If
@@ -111,7 +114,7 @@ Partial Public Class formRectangularCapfinite
     Sub calcqafterformremoval()
         Dim i, j As Integer
         Dim side, ag, side2 As Double
-        Dim ag2 As Single
+        Dim ag2 As Double
         Dim roughbottom, roughtop As Double
         ' Precast caps run the loop to row M and treat M as the bottom face. Other caps stop at M
         ' − 1.
@@ -123,8 +126,8 @@ Partial Public Class formRectangularCapfinite
                     htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     hside = sideroughness * 15.89 * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     hbottom = bottomroughness * roughbottom * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
-                    If (i = 2 And j < N - 1) Then
-                        side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
+                    If (i = 1 And j < N - 1) Then
+                        side = htop * Ts + topblanketabs * bolt * (Tsapp + 273) ^ 4 + topblanketabs * solar
                         ag = htop * oldT(i, j) + topblanketemm * bolt * (oldT(i, j) + 273) ^ 4
                         q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
                     ElseIf (i = 1 And j = N - 1) Then 'top corner node
@@ -226,7 +229,7 @@ Partial Public Class formRectangularCapfinite
                         htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + emmconc * bolt * (oldT(i, j) + 273) ^ 4
-                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
+                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                     ElseIf (i = 2 And j = N - 1) Then 'top corner node
                         If Ts > oldT(i, j) Then
@@ -292,7 +295,7 @@ Partial Public Class formRectangularCapfinite
                         htop = toproughness * roughtop * 0.27820808696020616 * ((((Ts + oldT(i, j)) / 2) + 17.8) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                         side = htop * Ts + alphaconc * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         ag = htop * oldT(i, j) + emmconc * bolt * (oldT(i, j) + 273) ^ 4
-                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j) + s(i, j) * deltax(i, j) * deltay(i, j)
+                        q(i, j) = deltax(i, j) * (side - ag) + s(i, j) * deltax(i, j) * deltay(i, j)
 
                     ElseIf (i = 2 And j = N - 1) Then 'top corner node
                         If Ts > oldT(i, j) Then

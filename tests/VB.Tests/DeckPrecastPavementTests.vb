@@ -177,6 +177,11 @@ Public Class DeckPrecastPavementTests
         newanalysis("radprecastconcretebeam", 12)
         Dim girder = analyse(HeatGeneration.formtoc.frmprecasttypeIV)
         heatsandgains(girder, "chttemp", "chtmature", "chtcompstrength")
+        ' The text export writes one value under each heading.
+        Dim file = IO.Path.Combine(folder, "typeIV_temperatures.txt")
+        girder.exportrectcoltext(file)
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.All(lines.Skip(2), Sub(l) Assert.Equal(lines(1).Split(" "c).Length, l.Split(" "c).Length))
         ' Maturity is charted at every stored sample, as the temperature is, so the hottest spot
         ' has gathered between 72 h times the coldest and the hottest temperature by the end.
         Dim temperature = series(control(girder, "chttemp"), 0), maturity = series(control(girder, "chtmature"), 0)
@@ -197,6 +202,19 @@ Public Class DeckPrecastPavementTests
         ' The plastic makes the top smoother for the air flowing over it once the forms are off.
         Dim bare = coldest(False), covered = coldest(True)
         Assert.True(bare.Zip(covered, Function(x, y) Math.Abs(x - y)).Skip(12 * 24).Max() > 1)
+        ' The second run keeps one title on each chart.
+        For Each chart In {"chttemp", "chtmature", "chtcompstrength"}
+            Assert.Single(CType(control(HeatGeneration.formtoc.frmprecasttypeIV, chart), DataVisualization.Charting.Chart).Titles.Where(Function(t) t.Text <> ""))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TypeIVFlangesConductPastTheWebColumnsOnceTheFormsAreOff()
+        newanalysis("radprecastconcretebeam", 12)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+        Dim a0 = field(Of Double(,))(analyse(HeatGeneration.formtoc.frmprecasttypeIV), "a0")
+        ' Columns 3 and 9 are outside the section only beside the web, rows 6 to 10.
+        Assert.True(a0(3, 3) > 0 And a0(13, 8) > 0 And a0(8, 3) = 0 And a0(8, 8) = 0)
     End Sub
 
     <Fact>
@@ -236,6 +254,57 @@ Public Class DeckPrecastPavementTests
     End Sub
 
     <Fact>
+    Public Sub PlasticOverWoodSideFormsOfAUBeamAddsATenthOfAMillimetre()
+        newanalysis("radprecastconcretebeam", 13)
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        control(construction, "cboformtype").Text = "Wood"
+        control(construction, "chkcureonsides").Checked = True
+        control(construction, "chkprecastblackplastic").Checked = True
+        Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
+        Assert.Equal(construction.formthick + 0.0001, field(Of Double(,))(beam, "dx")(2, 3), 9)
+    End Sub
+
+    <Fact>
+    Public Sub BoxBeamInSteelFormsUnderAWetBlanketHeatsFromThePlacing()
+        newanalysis("radprecastconcretebeam", 11)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "cboformtype").Text = "Steel"
+        control(HeatGeneration.formtoc.frmconstructioninputs, "chkprecastblanket").Checked = True
+        ' 48 samples are the 4 hours before the blanket goes on.
+        Assert.True(series(control(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp"), 0).Take(48).Max() > 90)
+    End Sub
+
+    <Fact>
+    Public Sub CuringCompoundOnTheBoxBeamIsSimulatedToTheEnd()
+        Dim hottest = Function(compound As Boolean)
+                          newanalysis("radprecastconcretebeam", 11)
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "nudremovalage").Value = 24
+                          control(HeatGeneration.formtoc.frmconstructioninputs, "chkcure").Checked = compound
+                          Return series(control(analyse(HeatGeneration.formtoc.frmrectprecastfinite), "Chttemp"), 0)
+                      End Function
+        ' The compound changes only the surface of the exposed faces once the forms are off.
+        Dim bare = hottest(False), cured = hottest(True)
+        Assert.InRange(cured.Last(), bare.Last() - 5, bare.Last() + 5)
+    End Sub
+
+    <Fact>
+    Public Sub PrecastSolarFallsAlongTheLastHoursSlopeInTheHourOfSunset()
+        For Each member In {11, 12}
+            newanalysis("radprecastconcretebeam", member)
+            Dim beam As Object = analyse(If(member = 11, CType(HeatGeneration.formtoc.frmrectprecastfinite, Form), HeatGeneration.formtoc.frmprecasttypeIV))
+            Dim w = field(Of Double(,))(beam, "newweatherdata"), st As Integer = beam.starttime
+            Dim r = Enumerable.Range(st + 2, 48).First(Function(x) w(x, 0) > 0 And w(x + 1, 0) = 0)
+            ' A quarter hour into the hour that ends on the first zero row, forms on, 30 s steps.
+            For Each flag In {"formbeenremoved", "blanketon", "steelformsused"}
+                beam.GetType().GetField(flag, members).SetValue(beam, False)
+            Next
+            beam.deltatconc = 30
+            beam.time = CInt((r + 1 - st + 0.25) * 120)
+            beam.singlevariables()
+            Assert.Equal(Math.Max(0, w(r, 0) - 0.25 * (w(r - 1, 0) - w(r, 0))), beam.solar, 6)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub PavementHeatsAndListsEvaporation()
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
@@ -260,6 +329,18 @@ Public Class DeckPrecastPavementTests
             Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToList()
         Assert.Equal({"Maturity Method|Nurse-Saul", "a|-8000|" & control(mechanical, "lblaunit").Text, "b|3500|" & control(mechanical, "lblbunit").Text},
                      rows.Skip(rows.FindIndex(Function(r) r.StartsWith("Maturity Method"))).Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub MaturityFitOfPointsAtOneMaturityGivesNoAOrB()
+        Dim calculator = HeatGeneration.formtoc.frmmaturitycalculator
+        control(calculator, "nudmaturity").Value = 500
+        For Each strength In {2000, 3000}
+            control(calculator, "nudstrength").Value = strength
+            calculator.GetType().GetMethod("cmdadd_Click", members).Invoke(calculator, New Object() {calculator, EventArgs.Empty})
+        Next
+        Assert.Equal("a= ", control(calculator, "lbla").Text)
+        Assert.Equal("Strength " & If(general.unittype = 1, "(psi)", "(MPa)"), control(calculator, "chtmaturity").ChartAreas(0).AxisY.Title)
     End Sub
 
     ''' <summary>Chloride into a 200 mm deck over 20 years at a constant 20 °C, surface at most maxCs.</summary>

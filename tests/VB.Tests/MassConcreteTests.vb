@@ -97,6 +97,10 @@ Public Class MassConcreteTests
 
         Dim steel = field(Of Double())(results, "steelCl")
         Assert.True(steel.Zip(steel.Skip(1), Function(a, b) b >= a - 0.000001).All(Function(t) t))
+        ' After the point at time 0, each steel point is orange above the threshold and black below it.
+        Dim threshold = field(Of Double)(results, "Clthreshhold")
+        Dim points = CType(control(results, "Chtsteel"), DataVisualization.Charting.Chart).Series(0).Points
+        Assert.All(points.Skip(1), Sub(p) Assert.Equal(If(p.YValues(0) > threshold, Color.Orange, Color.Black), p.Color))
         Dim rows = CType(control(results, "Listresults"), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
         Assert.Contains("Time to steel Corrosion", rows)
 
@@ -136,9 +140,13 @@ Public Class MassConcreteTests
         control(If(choice = 2, CObj(HeatGeneration.formtoc.frmrectangularfooting), HeatGeneration.formtoc.frmpartiallysubmerged), "chksoil").Checked = True
         Dim footing = analyse(HeatGeneration.formtoc.frmrectfootsoilfinite)
         checkresults(footing, "Chttemp", New Point(274, 197), New Point(155, 140))
+        ' The soil starts from the ground profile at each node's depth, not all at the surface value.
+        Assert.NotEqual(footing.T(CInt(footing.M), 1, 0), footing.T(CInt(footing.concbottom) + 1, 1, 0))
         ' Without the stress analysis there is no cracking risk to list.
         Dim rows = CType(control(footing, "Listresults"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Equal(stresses, rows.Any(Function(i) i.Text = "Cracking Probability Index"))
+        ' Humidity is a fraction of the station's relative humidity, as in the other members.
+        Assert.InRange(field(Of Double)(footing, "humidity"), 0.05, 1.0)
         If stresses Then
             ' The stresses lie on the concrete rows, from the top face (row 2) to the bottom
             ' (concbottom), and none on the row above the concrete.
@@ -180,6 +188,16 @@ Public Class MassConcreteTests
         cap.s(2, 1) = 0
         cap.calcqafterformremoval()
         Assert.Equal(generated, withheat - cap.q(2, 1), 9)
+        ' The blanket (row 1) takes the air film, so the top concrete row under it has none.
+        Assert.Equal(0.0, cap.q(2, 1), 9)
+        ' At sunset solar falls on from the last sunny hour's value, without a jump.
+        Dim sky = field(Of Double(,))(cap, "newweatherdata"), hour = Enumerable.Range(2, 40).First(Function(h) sky(h + cap.starttime - 1, 0) > 0 And sky(h + cap.starttime, 0) = 0)
+        cap.formbeenremoved = False : cap.blanketon = False : cap.numtimes = Double.MaxValue : cap.deltat = 36
+        Dim sunlight = Function(t As Integer)
+                           cap.time = t : cap.singlevariables()
+                           Return cap.solar
+                       End Function
+        Assert.InRange(sunlight(hour * 100 + 1), 0.9 * sunlight(hour * 100 - 1), sunlight(hour * 100 - 1))
     End Sub
 
     ''' <summary>
@@ -211,6 +229,17 @@ Public Class MassConcreteTests
         Dim M = CInt(cap.M)
         Assert.Equal({construction.kbottomform, construction.cpbottomform, construction.rowbottomform}, {cap.k(M, 1), cap.Cp(M, 1), cap.row(M, 1)})
         Assert.NotEqual(construction.kform, cap.k(M, 1))
+        ' A timber side form, still on, conducts heat from the last concrete column.
+        cap.GetType().GetField("steelformsonside", members).SetValue(cap, False)
+        cap.formbeenremoved = False
+        cap.calca0()
+        Assert.True(cap.a0(2, cap.N - 1) > 0)
+        ' Log-linear strength at each step reads that step's maturity, so the first is finite.
+        cap.GetType().GetField("a", members).SetValue(cap, -2000.0)
+        cap.GetType().GetField("b", members).SetValue(cap, 2000.0)
+        cap.compressivestrength()
+        Dim strength = field(Of Double(,,))(cap, "compressstrength"), maturity = field(Of Double(,,))(cap, "maturity")
+        Assert.Equal((Math.Log10(maturity(2, 1, 1)) * 2000 - 2000) * If(general.unittype = 1, 145.038, 1), strength(2, 1, 1), 6)
     End Sub
 
     <Fact>
@@ -235,6 +264,23 @@ Public Class MassConcreteTests
         Assert.All(Enumerable.Range(1, 500), Sub(i) Assert.Equal(deck.calculatetemperature(i, start, table), circ.calculatetemperature(i, start, table), 9))
         control(circ, "PointSelectionControl1").reloadanalysis(New Point(303, 211), New Point(205, 211))
         Assert.True(field(Of Double())(circ, "coreTemps").Max() > field(Of Double())(circ, "edgeTemps").Max() + 1)
+    End Sub
+
+    ''' <summary>
+    ''' In the hour the sun sets the radiation falls on along the slope of the hour before: 400 then
+    ''' 100 W/m2 reach zero a third of an hour on, so a quarter hour on it is 25.
+    ''' </summary>
+    <Fact>
+    Public Sub CircularColumnSolarFallsAlongTheSlopeInTheSunsetHour()
+        Dim f As New HeatGeneration.formcircularfinite
+        Dim weather = field(Of Double(,))(f, "newweatherdata")
+        weather(16, 0) = 400 : weather(17, 0) = 100 : weather(18, 0) = 0
+        f.GetType().GetField("starttime", members).SetValue(f, 10)
+        f.GetType().GetField("time", members).SetValue(f, 33)
+        f.GetType().GetField("deltat", members).SetValue(f, 900.0)
+        f.GetType().GetField("numtimes", members).SetValue(f, 1000.0)
+        f.singlevariables()
+        Assert.Equal(25.0, field(Of Double)(f, "solar"), 9)
     End Sub
 
     ''' <summary>Chloride into a 200 mm corner at a constant temperature, surface at 5 from day 28.</summary>
