@@ -473,12 +473,12 @@ Partial Public Class formprecasttypeIV
         If Convert.ToDouble(Decimal.Truncate(tempday)) = tempday Then
             backgroundCalculator2D.ReportProgress(tempday / (totaltime * 24) * 100)
         End If
-        Dim tofu1, tofu2, solar1, solar2, hum1, hum2, wind1, wind2 As Double
+        Dim airtemp1, airtemp2, solar1, solar2, hum1, hum2, wind1, wind2 As Double
         ' Hour index 0 has no previous row, so both ends read row 0 and the values stay flat for
         ' that hour.
         If (Decimal.Truncate(time * deltatconc / 3600) + starttime) = 0 Then
-            tofu1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
-            tofu2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
+            airtemp1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
+            airtemp2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
             solar1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 0)
             solar2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 0)
             hum1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 2)
@@ -486,8 +486,8 @@ Partial Public Class formprecasttypeIV
             wind1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 3)
             wind2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 3)
         Else
-            tofu1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 1)
-            tofu2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
+            airtemp1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 1)
+            airtemp2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 1)
             solar1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 0)
             solar2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 0)
             hum1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 2)
@@ -495,16 +495,16 @@ Partial Public Class formprecasttypeIV
             wind1 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 3)
             wind2 = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime), 3)
         End If
-        Dim tofupercent, solarpercent, humpercent, windpercent As Double
-        Dim tofuslope, solarslope, humslope, windslope, timeperhour As Double
-        tofuslope = tofu2 - tofu1
+        Dim airtemppercent, solarpercent, humpercent, windpercent As Double
+        Dim airtempslope, solarslope, humslope, windslope, timeperhour As Double
+        airtempslope = airtemp2 - airtemp1
         solarslope = solar2 - solar1
         humslope = hum2 - hum1
         windslope = wind2 - wind1
         ' This is the fraction of the current hour. At tempday 5.25 with starttime 0, each value
         ' is row 4 plus 0.25 of the step to row 5.
         timeperhour = tempday - Decimal.Truncate(tempday)
-        Ts = tofu1 + tofuslope * timeperhour
+        Ts = airtemp1 + airtempslope * timeperhour
         solar = solar1 + solarslope * timeperhour
         ' Humidity arrives in percent, and calcairemmissivity needs a 0-1 fraction for vapour
         ' pressure.
@@ -512,7 +512,7 @@ Partial Public Class formprecasttypeIV
 
         wind = wind1 + windslope * timeperhour
         Dim yscale, newybefore, newyatone, xdist, xafter As Double
-        Dim tofubefore, cloudfraction As Double
+        Dim previoussolardifference, cloudfraction As Double
         ' At sunrise, straight interpolation would show light from the start of the hour. Instead,
         ' the next hour's slope is extrapolated back to zero, and solar stays 0 before that point.
         ' For example, solar2 100 and a next row of 300 put the crossing half way through the
@@ -538,9 +538,9 @@ Partial Public Class formprecasttypeIV
             End If
         End If
         If Decimal.Truncate(tempday) + starttime > 2 Then
-            tofubefore = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 2), 0) - newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 0)
+            previoussolardifference = newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 2), 0) - newweatherdata(Convert.ToInt32(Decimal.Truncate(tempday) + starttime - 1), 0)
         End If
-        If tofubefore > solar1 - solar2 And solar1 > solar2 Then
+        If previoussolardifference > solar1 - solar2 And solar1 > solar2 Then
             cloudfraction = 1
         Else
             cloudfraction = 1
