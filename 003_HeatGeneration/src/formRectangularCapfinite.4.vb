@@ -555,7 +555,7 @@ Partial Public Class formRectangularCapfinite
         Dim rhs As Double
         Dim qconvside As Double
         Dim qqsside As Double
-        Dim vbloncv As Double
+        Dim hcoefficient As Double
 
 
         'this makes sure that on the side formwork if unchecked q is not calculated
@@ -582,18 +582,18 @@ Partial Public Class formRectangularCapfinite
                 '***************************************************************************************************************
 
                 'Find Hbottom 
-                hbottom = 3.727 * vbloncv * ((0.9 * (oldT(i, j) + Ts) + 32.0) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.857 * wind) ^ 0.5
+                hbottom = 3.727 * hcoefficient * ((0.9 * (oldT(i, j) + Ts) + 32.0) ^ -0.181) * (Math.Abs(oldT(i, j) - Ts) ^ 0.266) * (1 + 2.857 * wind) ^ 0.5
 
                 If (i = 2 And j < widthloopend) Then
                     'q
                     'Find Htop
                     If (Ts > oldT(i, j)) Then
-                        vbloncv = 10.15
+                        hcoefficient = 10.15
                     Else
-                        vbloncv = 20.4
+                        hcoefficient = 20.4
                     End If
 
-                    htop = toproughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    htop = toproughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     ' Absorbed input: convection from air, absorbed sky longwave, and absorbed
                     ' solar. rhs is the surface's own convection and emission. Temperatures are
@@ -606,16 +606,16 @@ Partial Public Class formRectangularCapfinite
                 ElseIf (i = 2 And j = widthloopend) Then
                     'Find Htop
                     If (Ts > oldT(i, j)) Then
-                        vbloncv = 10.15
+                        hcoefficient = 10.15
                     Else
-                        vbloncv = 20.4
+                        hcoefficient = 20.4
                     End If
 
-                    htop = toproughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    htop = toproughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     'Find hside
-                    vbloncv = 15.89
-                    hside = sideroughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hcoefficient = 15.89
+                    hside = sideroughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     ahsc = htop * Ts + alphaconc * airemmisivity * (bolt) * (Tsapp + 273) ^ 4 + alphaconc * solar
                     rhs = htop * oldT(i, j) + emmconc * (bolt) * (oldT(i, j) + 273) ^ 4
@@ -631,8 +631,8 @@ Partial Public Class formRectangularCapfinite
                 ElseIf (i > 2 And j = widthloopend And i < bottomloopend) Then
                     'sidemetal
                     'h of air side
-                    vbloncv = 15.89
-                    hside = sideroughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hcoefficient = 15.89
+                    hside = sideroughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     qconvside = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * (bolt) * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     qqsside = hside * oldT(i, j) + emmform * (bolt) * (oldT(i, j) + 273) ^ 4
@@ -645,12 +645,12 @@ Partial Public Class formRectangularCapfinite
                     'Find Hbottom 
 
                     If Ts > oldT(i, j) Then
-                        vbloncv = 20.4
+                        hcoefficient = 20.4
                     Else
-                        vbloncv = 10.15
+                        hcoefficient = 10.15
                     End If
 
-                    hbottom = bottomroughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hbottom = bottomroughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
                     ' The bottom face gets no solar term, only convection and sky plus ground
                     ' longwave.
                     qconvside = hbottom * Ts + alphabottomform * (airemmisivity + groundemmissivitybottom) * (bolt) * (Tsapp + 273) ^ 4
@@ -661,17 +661,17 @@ Partial Public Class formRectangularCapfinite
 
                 ElseIf (i = bottomloopend And j = widthloopend) Then
                     If Ts > oldT(i, j) Then
-                        vbloncv = 20.4
+                        hcoefficient = 20.4
                     Else
-                        vbloncv = 10.15
+                        hcoefficient = 10.15
                     End If
 
-                    hbottom = bottomroughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hbottom = bottomroughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     'Find hside
 
-                    vbloncv = 15.89
-                    hside = sideroughness * vbloncv * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
+                    hcoefficient = 15.89
+                    hside = sideroughness * hcoefficient * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ -0.181) * (Math.Abs((oldT(i, j)) - Ts) ^ 0.266) * (1 + 2.8566 * wind) ^ 0.5
 
                     ahsc = hbottom * Ts + alphabottomform * (airemmisivity + groundemmissivitybottom) * (bolt) * (Tsapp + 273) ^ 4
                     rhs = hbottom * oldT(i, j) + emmbottomform * (bolt) * (oldT(i, j) + 273) ^ 4
