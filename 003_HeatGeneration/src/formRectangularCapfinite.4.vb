@@ -117,7 +117,7 @@ Partial Public Class formRectangularCapfinite
         wind = wind1 + winddifferance * timediffrence
 
         Dim previoussolardifference As Double
-        Dim climbing As Double
+        Dim cloudfraction As Double
 
         'if solar this hour is 0 and next hour is above 0 this finds the time where the solar value rises from zero
         If solar1 = 0 And solar2 > 0 Then
@@ -157,9 +157,9 @@ Partial Public Class formRectangularCapfinite
         End If
         'if previoussolardifference is larger than the current difference and solar is descending
         If previoussolardifference > solar1 - solar2 And solar1 > solar2 Then
-            climbing = 1
+            cloudfraction = 1
         Else
-            climbing = 1
+            cloudfraction = 1
         End If
 
         ' Tinf is sampled only every numtimes steps. After removal or blanket placement, chart
