@@ -599,7 +599,7 @@ Partial Public Class formcircularfinite
 #Region "Basic Parameters: Initialize weather and solar-related parameters - 3"
 
         Dim jdate As Integer
-        Dim gastcal As Double
+        Dim declinationratio As Double
         'Change the startdate in julian (jday) date into the day of the calculation.
         jdate = startdate + day
         'Determine the Extraterrestrial radiation based on ssumptions above.  
@@ -615,11 +615,11 @@ Partial Public Class formcircularfinite
         'Find the declination of the sunlight:
         declination = 23.45 * Sin(2 * PI * (284 + jdate) / Etrange4)
         'Fidn the hour angle at time over 24 hours (with zero being the center of day, and 12 the center of night) of the solar based cycle:
-        gastcal = 0.0578 / (Cos(latitude * PI / 180) * Cos(declination * PI / 180) * Sin(Acos(Tan(latitude * PI / 180) * Tan(declination * PI / 180))))
+        declinationratio = 0.0578 / (Cos(latitude * PI / 180) * Cos(declination * PI / 180) * Sin(Acos(Tan(latitude * PI / 180) * Tan(declination * PI / 180))))
         ' Hour angle in minutes from solar noon: positive before noon and negative after. It
         ' allows 4 minutes per degree between the standard meridian and the site longitude. The
         ' AST·0.25 below turns minutes into degrees (15° per hour).
-        AST = 720 - ((hours - day * 24) * 60 + Et + 4 * (LSM - longitude) - gastcal) 'In minutes, the let does not change
+        AST = 720 - ((hours - day * 24) * 60 + Et + 4 * (LSM - longitude) - declinationratio) 'In minutes, the let does not change
         'Find the nature of the solar radiation received by the panel:
         solarbeta = Asin(Cos(latitude * PI / 180) * Cos(declination * PI / 180) * Cos(AST * 0.25 * PI / 180) _
         + Sin(latitude * PI / 180) * Sin(declination * PI / 180)) * 180 / PI

@@ -399,11 +399,11 @@ Partial Public Class formrectfootingfinite
         declination = 23.45 * Math.Sin(2 * Math.PI * (284 + originaldate1) / Etrange4)
 
         '                                    in minutes
-        Dim studu As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
+        Dim declinationratio As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
         ' AST is minutes from solar noon, positive before noon. Longitude adds 4 minutes per
         ' degree between LSM and the site, and AST * 0.25 turns minutes into hour-angle degrees
         ' (15 degrees per hour).
-        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - studu)
+        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - declinationratio)
         solarbeta = Math.Asin(Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Cos(AST * 0.25 * Math.PI / 180) + Math.Sin(latitude * Math.PI / 180) * Math.Sin(declination * Math.PI / 180)) * 180 / Math.PI
         solarphi = Math.Acos((Math.Sin(solarbeta * Math.PI / 180) * Math.Sin(latitude * Math.PI / 180) - Math.Sin(declination * Math.PI / 180)) / (Math.Cos(solarbeta * Math.PI / 180) * Math.Cos(latitude * Math.PI / 180))) * 180 / Math.PI
         ' Before noon the azimuth is made negative, so morning and afternoon fall on opposite
@@ -476,8 +476,8 @@ Partial Public Class formrectfootingfinite
         declination = 23.45 * Math.Sin(2 * Math.PI * (284 + originaldate1) / Etrange4)
 
         '                                    in minutes
-        Dim studu As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
-        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - studu)
+        Dim declinationratio As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
+        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - declinationratio)
         solarbeta = Math.Asin(Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Cos(AST * 0.25 * Math.PI / 180) + Math.Sin(latitude * Math.PI / 180) * Math.Sin(declination * Math.PI / 180)) * 180 / Math.PI
         solarphi = Math.Acos((Math.Sin(solarbeta * Math.PI / 180) * Math.Sin(latitude * Math.PI / 180) - Math.Sin(declination * Math.PI / 180)) / (Math.Cos(solarbeta * Math.PI / 180) * Math.Cos(latitude * Math.PI / 180))) * 180 / Math.PI
         If AST > 0 Then
@@ -541,9 +541,9 @@ Partial Public Class formrectfootingfinite
         End If
         Et = Et
         declination = 23.45 * Math.Sin(2 * Math.PI * (284 + originaldate1) / Etrange4)
-        Dim studu As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
+        Dim declinationratio As Double = 0.0578 / (Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Sin(Math.Acos(Math.Tan(latitude * Math.PI / 180) * Math.Tan(declination * Math.PI / 180))))
         '                                    in minutes
-        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - studu)
+        AST = 720 - ((hours - (day * 24)) * 60 + Et + 4 * ((LSM) - longitude) - declinationratio)
         solarbeta = Math.Asin(Math.Cos(latitude * Math.PI / 180) * Math.Cos(declination * Math.PI / 180) * Math.Cos(AST * 0.25 * Math.PI / 180) + Math.Sin(latitude * Math.PI / 180) * Math.Sin(declination * Math.PI / 180)) * 180 / Math.PI
         solarphi = Math.Acos((Math.Sin(solarbeta * Math.PI / 180) * Math.Sin(latitude * Math.PI / 180) - Math.Sin(declination * Math.PI / 180)) / (Math.Cos(solarbeta * Math.PI / 180) * Math.Cos(latitude * Math.PI / 180))) * 180 / Math.PI
         If AST > 0 Then
