@@ -10,7 +10,7 @@ Partial Public Class formtoc
     Sub openfrmprecastpanelaci211inputsversion2_0_2()
         Dim i As Integer
         Dim j As Integer
-        Dim springup As Double
+        Dim tempdouble As Double
         Dim classification As Integer
         Dim negligible As Boolean
 
@@ -19,7 +19,7 @@ Partial Public Class formtoc
         ' default is always applied.
         frmprecastpanelaci211.cbonumberstddevtests.Text = frmGeneral.deffrmprecastpanelaci211cbonumberstddevtests
         ' This value is not used, but it must still be read to stay aligned with the file.
-        Input(1, springup)
+        Input(1, tempdouble)
         Input(1, frmprecastpanelaci211.nudair.Value)
         Input(1, frmprecastpanelaci211.nudslump.Value)
         Input(1, frmprecastpanelaci211.nudstandarddeviation.Value)
