@@ -114,8 +114,8 @@ Partial Public Class formprecasttypeIV
     ''' also sets totaltime and timeform as a side effect.
     ''' </summary>
     Public Function checkinputs() As Boolean
-        Dim boulean As Boolean
-        boulean = True
+        Dim inputsvalid As Boolean
+        inputsvalid = True
         ' totaltime counts whole days after the first, so days = 1 gives 0.
         totaltime = formtoc.frmenvironment.days - 1
         timeform = Decimal.ToDouble(Decimal.Truncate(formtoc.frmconstructioninputs.removalage))
@@ -123,66 +123,66 @@ Partial Public Class formprecasttypeIV
         ' A value of exactly 0 is treated as not entered, in either unit system.
         If formtoc.frmconstructioninputs.placementtemp = 0 Then
             MsgBox("You chose the fresh placement temperature to be 0. Please Re-enter the fresh concrete temperature.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
 
         End If
 
         If formtoc.frmconstructioninputs.removalage = 0 Then
             MsgBox("You chose the form removal age to be 0.  Please Re-enter the form removal age.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmconstructioninputs.delay = 0 And specialcure = True Then
             MsgBox("You chose the delay time to be 0.  Please Re-enter the delay time.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmconstructioninputs.nudprecastcuretime.Value = 0 Then
             MsgBox("You chose the time until a blanket is placed on the top of the footing to be 0.  Please Re-enter the time.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         ElseIf formtoc.frmconstructioninputs.nudprecastcuretime.Value > timeform Or formtoc.frmconstructioninputs.nudprecastcuretime.Value > (totaltime * 24) Then
             MsgBox("You chose the time until a blanket is placed on the top" & _
             " of the footing to be greater than the total time.  A cure method is required.  Please Re-enter the time.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
 
         End If
 
         If formtoc.frmmixtureproportioninputs.cementcontent = 0 Then
             MsgBox("You chose the cement content to be 0. Please Re-enter the cement content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmmixtureproportioninputs.watercontent = 0 Then
             MsgBox("You chose the water content to be 0. Please Re-enter the water content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmmixtureproportioninputs.coarseaggregatecontent = 0 Then
             MsgBox("You chose the coarse aggregate content to be 0. Please Re-enter the coarse aggregate content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmmixtureproportioninputs.fineaggregatecontent = 0 Then
             MsgBox("You chose the fine aggregate content to be 0. Please Re-enter the fine aggregate content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If formtoc.frmconstructioninputs.extsoiltemp = 0 Then
             MsgBox("You have an invalid exterior soil temperature. Please Re-enter the soil temperature.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         ' Class F CaO must lie in (0, 20] and Class C in [20, 30]. Each range is checked only when
         ' its box is ticked.
         If (formtoc.frmmixtureproportioninputs.classfCaO = 0 Or formtoc.frmmixtureproportioninputs.classfCaO > 20) And formtoc.frmmixtureproportioninputs.cboclassf.Checked = True Then
             MsgBox("You have an invalid fly ash CaO content.  Please Re-enter the fly ash CaO content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         If (formtoc.frmmixtureproportioninputs.classcCaO < 20 Or formtoc.frmmixtureproportioninputs.classcCaO > 30) And formtoc.frmmixtureproportioninputs.cboclassc.Checked = True Then
 
             MsgBox("You have an invalid fly ash CaO content.  Please Re-enter the fly ash CaO content.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
         ' C3S and C2S must be nonzero. The other oxides may be zero but not negative.
@@ -190,7 +190,7 @@ Partial Public Class formprecasttypeIV
             Or formtoc.frmmaterialinputs.SO3 < 0 Or formtoc.frmmaterialinputs.freeCaO < 0 Or formtoc.frmmaterialinputs.MgO < 0 Then
 
             MsgBox("You have an invalid Chemical/Physical Property.  Please Re-enter the Chemical/Physical Properties.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
 
         End If
         ' alpha must lie in (0, 1]. hu must be positive.
@@ -198,10 +198,10 @@ Partial Public Class formprecasttypeIV
             formtoc.frmmaterialinputs.tau = 0 Or formtoc.frmmaterialinputs.alpha <= 0 Or formtoc.frmmaterialinputs.alpha > 1 _
             Or formtoc.frmmaterialinputs.hu <= 0 Then
             MsgBox("You have an invalid hydration parameter.  Please Re-enter the hydration parameters.", MsgBoxStyle.OkOnly)
-            boulean = False
+            inputsvalid = False
         End If
 
-        Return (boulean)
+        Return (inputsvalid)
 
     End Function
     ''' <summary>
