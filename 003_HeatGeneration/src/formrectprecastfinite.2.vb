@@ -382,18 +382,18 @@ Partial Public Class formrectprecastfinite
         Dim a52 As Double = -0.000000014452093
         Dim a72 As Double = 6.5459673
 
-        Dim starttempfrik As Double
+        Dim tempkelvin As Double
 
         Dim pws As Double
-        starttempfrik = Ts + 273.15
+        tempkelvin = Ts + 273.15
 
         ' At exactly 0 degrees the over-ice fit is used; only temperatures above 0 use the
         ' over-water fit.
         If Ts > 0 Then
             'make sure that this doesnt get hit when it is supposed to be frozen
-            pws = Math.E ^ (a12 / starttempfrik + a22 + a32 * starttempfrik + a42 * starttempfrik ^ 2 + a52 * starttempfrik ^ 3 + a72 * Math.Log(starttempfrik))
+            pws = Math.E ^ (a12 / tempkelvin + a22 + a32 * tempkelvin + a42 * tempkelvin ^ 2 + a52 * tempkelvin ^ 3 + a72 * Math.Log(tempkelvin))
         Else
-            pws = Math.E ^ (a11 / starttempfrik + a21 + a31 * starttempfrik + a41 * starttempfrik ^ 2 + a51 * starttempfrik ^ 3 + a61 * starttempfrik ^ 4 + a71 * Math.Log(starttempfrik))
+            pws = Math.E ^ (a11 / tempkelvin + a21 + a31 * tempkelvin + a41 * tempkelvin ^ 2 + a51 * tempkelvin ^ 3 + a61 * tempkelvin ^ 4 + a71 * Math.Log(tempkelvin))
         End If
 
         pws = pws * 10
@@ -402,7 +402,7 @@ Partial Public Class formrectprecastfinite
         watervaporpressure = humidity * pws
 
         'Example 4-4, page 290 Infrared Radiation
-        airemmisivity = cloudcoverfraction + (1.24 * (1 - cloudcoverfraction) * ((watervaporpressure / starttempfrik) ^ (1 / 7)))
+        airemmisivity = cloudcoverfraction + (1.24 * (1 - cloudcoverfraction) * ((watervaporpressure / tempkelvin) ^ (1 / 7)))
         'It would be nice to incorporate cloudemmisivity from Response tables (TVA, 2.28)
 
 
