@@ -109,7 +109,7 @@ Partial Public Class formtoc
     ''' and Cp depend on frmGeneral.unittype.
     ''' </summary>
     Public Sub openmaterialpropertiesinputsversion2_2_0()
-        Dim magicnumberlbktoneumann, magicnumberlbkft2Ftoneumanncm2C As Double
+        Dim conductivityconversion, specificheatconversion As Double
         Input(1, frmmaterialinputs.cbocementtype.Text)
         Input(1, frmmaterialinputs.nudCO2.Value)
         Input(1, frmmaterialinputs.cbomanualcement.Checked)
@@ -160,22 +160,22 @@ Partial Public Class formtoc
         Input(1, frmmaterialinputs.nudsecondfinepercent.Value)
         Input(1, frmmaterialinputs.chkmanualCTE.Checked)
         'change the min. max. values for thermal expansion for versions 2.1 and higher
-        magicnumberlbktoneumann = 0.5781759824
-        magicnumberlbkft2Ftoneumanncm2C = 0.0002388458966
+        conductivityconversion = 0.5781759824
+        specificheatconversion = 0.0002388458966
         ' Bounds are widened before the three values below are read and narrowed only after.
         ' Assigning a NumericUpDown Value outside Minimum..Maximum throws, while moving a bound
         ' past the current Value pulls the Value to that bound instead.
         If frmGeneral.unittype = 1 Then
-            magicnumberlbktoneumann = 0.5781759824
-            magicnumberlbkft2Ftoneumanncm2C = 0.0002388458966
+            conductivityconversion = 0.5781759824
+            specificheatconversion = 0.0002388458966
             frmmaterialinputs.nudCTE.Maximum = 15
             frmmaterialinputs.nudCTE.Minimum = 1
             'change the maximum possible input value to be in line with international values
-            frmmaterialinputs.nudaggregateCp.Minimum = 400 * magicnumberlbkft2Ftoneumanncm2C
-            frmmaterialinputs.nudconcretek.Minimum = 0.001 * magicnumberlbktoneumann
+            frmmaterialinputs.nudaggregateCp.Minimum = 400 * specificheatconversion
+            frmmaterialinputs.nudconcretek.Minimum = 0.001 * conductivityconversion
         Else
-            magicnumberlbktoneumann = 1.729577206
-            magicnumberlbkft2Ftoneumanncm2C = 4186.8
+            conductivityconversion = 1.729577206
+            specificheatconversion = 4186.8
 
             ' The English 15 per °F is 27 per °C, and the minimum 1 is 1.8 below.
             frmmaterialinputs.nudCTE.Maximum = 27
@@ -201,8 +201,8 @@ Partial Public Class formtoc
         Else
 
             'change the maximum possible input value to be in line with international values
-            frmmaterialinputs.nudaggregateCp.Maximum = 1300 * magicnumberlbkft2Ftoneumanncm2C
-            frmmaterialinputs.nudconcretek.Maximum = 5 * magicnumberlbktoneumann
+            frmmaterialinputs.nudaggregateCp.Maximum = 1300 * specificheatconversion
+            frmmaterialinputs.nudconcretek.Maximum = 5 * conductivityconversion
 
         End If
     End Sub
