@@ -758,7 +758,7 @@ Public Class Rectcolstresses
     ''' </summary>
     Public Sub ReadLoadingData()
 
-        Dim Comaseprator As Char() = {CChar(","), CChar(vbTab), CChar(";")}
+        Dim sep As Char() = {CChar(","), CChar(vbTab), CChar(";")}
         Dim substring As String
 
 
@@ -766,7 +766,7 @@ Public Class Rectcolstresses
         substring = rILoad.ReadLine()
         For row As Integer = 0 To TempData.RowDimension - 1
 
-            Dim substring2() As String = substring.Split(Comaseprator)
+            Dim substring2() As String = substring.Split(sep)
             TempData.Array(row)(0) = substring2(row + 2)
         Next row
 
