@@ -48,10 +48,10 @@ Public Class formrectangularfooting
     Private Sub cmdback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdback.Click
         ' Choice is read into a local before frmshape is shown, and that shape's radio button is
         ' re-checked afterwards.
-        Dim backer As Integer = frmshape.Choice
+        Dim shapechoice As Integer = frmshape.Choice
         frmshape.Show()
         Me.Hide()
-        Select Case backer
+        Select Case shapechoice
             Case 1
                 frmshape.rectangularcolumn.Checked = True
             Case 2
