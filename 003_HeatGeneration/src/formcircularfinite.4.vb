@@ -813,15 +813,8 @@ Partial Public Class formcircularfinite
 
     Private Sub redimarraysconc1d(depthsteel As Double, concretedepth As Double, numyears As Double)
 
-        Dim convtoio As Double
-
         Dim arraysize As Integer
 
-        If formtoc.frmGeneral.unittype = 1 Then
-            convtoio = 0.0254
-        Else
-            convtoio = 1
-        End If
         'this will set the depth intervals to 2mm for  all calculations
         nodespacing1D = 0.002
 
@@ -908,13 +901,7 @@ skip:
         'set concentration at time 0 = to zero. Boundary condition at the surface is set 
         'at each time step
 
-        Dim depthindex As Integer, convtoio As Double
-
-        If formtoc.frmGeneral.unittype = 1 Then
-            convtoio = 0.0254
-        Else
-            convtoio = 1
-        End If
+        Dim depthindex As Integer
 
         For depthindex = 1 To numnodes1D
 

@@ -180,7 +180,6 @@ Partial Public Class formcircularfinite
     Public Sub showsteelanimation(ByVal coverdepth As Integer, ByVal timetocorrosioninitiation As Double, ByVal bottomsteel As Integer, ByVal concretedepth As Integer)
         Dim g As Graphics
         g = Me.CreateGraphics()
-        Dim startthing As Integer
         Dim startsteel1 As Integer
         Dim firstsectionend As Integer
         Dim secondsectionend As Integer
@@ -190,7 +189,6 @@ Partial Public Class formcircularfinite
         Dim blackpen As New Pen(Color.Black)
         Dim whitepen As New Pen(Color.White)
         startsteel1 = 100 + coverdepth
-        startthing = startsteel1 - 1
         Dim mysteelbar1X As Integer
         Dim mysteelbar1Y As Integer
         mysteelbar1X = 20 + (dlocation1d(nodebelowsteel) * 150 / radius)
