@@ -139,19 +139,25 @@ Public Class GeneralEnvironmentTests
         Assert.Equal(stationmax, environment.newminandmaxes(1, 1, 0))
     End Sub
 
-    <Fact>
-    Public Sub InputCheckRowsFollowTheirOwnInputs()
-        ' File > New, mass concrete, OK: a submerged rectangular footing, strength by equivalent
-        ' age with no βs, and a life cycle other than its default.
+    Private Shared ReadOnly nonpublic As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ' File > New on the main window, mass concrete, OK, from the built-in defaults.
+    Private Shared Sub newmassconcrete()
         Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         general.resetdefaults()
         toc.loadpicturefilesfromresources()
         toc.InitializeMyToolBar()
-        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", nonpublic).Invoke(toc, New Object() {toc, EventArgs.Empty})
         HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
         HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub InputCheckRowsFollowTheirOwnInputs()
+        ' File > New, mass concrete, OK: a submerged rectangular footing, strength by equivalent
+        ' age with no βs, and a life cycle other than its default.
+        newmassconcrete()
         HeatGeneration.formtoc.frmshape.optshape(2)
         choose("TX, Houston", New Date(2023, 7, 1), 2, general.unittype)
         control(HeatGeneration.formtoc.frmrectangularfooting, "chksubmerged").Checked = True
@@ -165,7 +171,7 @@ Public Class GeneralEnvironmentTests
 
         ' The main window raises Enter for the input check when it becomes the active child.
         Dim check = HeatGeneration.formtoc.frminputcheck
-        GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+        GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(check, New Object() {EventArgs.Empty})
         Dim inputs = CType(control(check, "ListView1"), ListView).Items.Cast(Of ListViewItem)()
         Dim construction = CType(control(check, "ListView2"), ListView).Items.Cast(Of ListViewItem)()
         Assert.Contains(construction, Function(row) row.Text = "Submerged water temperature")
@@ -179,15 +185,7 @@ Public Class GeneralEnvironmentTests
     Public Sub InputCheckMarksCapSizesAndPrecastBottomsByTheirOwnValues()
         ' File > New, mass concrete, in metres: a T-shaped cap whose web is 2.997 - 2.5398 m, the
         ' 0.4572 m limit, on a 0.1 m precast bottom form; then a rectangular cap on a 3 m one.
-        Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
-        general.resetdefaults()
-        toc.loadpicturefilesfromresources()
-        toc.InitializeMyToolBar()
-        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", flags).Invoke(toc, New Object() {toc, EventArgs.Empty})
-        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
-        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        newmassconcrete()
         choose("TX, Houston", New Date(2023, 7, 1), 2, general.unittype)
         general.changeunitlabelstometric()
         Try
@@ -198,12 +196,12 @@ Public Class GeneralEnvironmentTests
             control(HeatGeneration.formtoc.frmconstructioninputs, "txtprecastformthickness").Text = "0.1"
             Dim check = HeatGeneration.formtoc.frminputcheck
             Dim row = Function(list As String, text As String) CType(control(check, list), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = text)
-            GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+            GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(check, New Object() {EventArgs.Empty})
             Assert.NotEqual(Color.Red, row("ListView1", "Member top width").BackColor)
             Assert.NotEqual(Color.Red, row("ListView2", "Precast Concrete Thickness").BackColor)
             HeatGeneration.formtoc.frmshape.optshape(4)
             control(HeatGeneration.formtoc.frmconstructioninputs, "txtprecastformthickness").Text = "3"
-            GetType(Control).GetMethod("OnEnter", flags).Invoke(check, New Object() {EventArgs.Empty})
+            GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(check, New Object() {EventArgs.Empty})
             Assert.Equal(Color.Red, row("ListView2", "Precast Concrete Thickness").BackColor)
         Finally
             general.changeunitlabelstoenglish()
