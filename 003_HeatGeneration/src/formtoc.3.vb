@@ -38,10 +38,10 @@ Partial Public Class formtoc
                 ' Input reads only the first comma-delimited field, so the marker must be the very
                 ' first field in the file.
                 Input(5, dummy)
-                FileClose(5)
             Catch ex As Exception
                 MsgBox("You have the file already open.  You must close the file in order to use it.")
             Finally
+                FileClose(5)
                 ' The Finally block runs whether or not the read succeeded, so dummy here still
                 ' holds whatever was last read into it. Only files whose first field equals this
                 ' marker text are treated as weather files.
