@@ -197,12 +197,14 @@ Partial Public Class formDefaultValues
             'Catch file already open error
             Try
                 FileOpen(5, diWeatherFile.FullName & "\" & fiWeatherfile.Name, OpenMode.Input)
-            Catch objException As System.Exception
-                MsgBox("You have the file already open.  You must close the weather file in order to use it.")
-            Finally
                 ' Input reads only the first field, up to the first comma or line end. That field
                 ' must equal the marker exactly, including case, or the file is skipped.
                 Input(5, infoidentifier)
+            Catch objException As System.Exception
+                MsgBox("You have the file already open.  You must close the weather file in order to use it.")
+                ' A file that cannot be opened or read is skipped, not judged by the last file's marker.
+                infoidentifier = " "
+            Finally
                 If infoidentifier = "This is a concrete durability center weather file" Then
                     'Only create array if file is our weatherfile, otherwise the array is empty and an error is thrown
                     tarray = Split(fiWeatherfile.Name, ".")
