@@ -298,6 +298,39 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub EmptyOrLockedWeatherFileIsSkippedAndTheOtherStationsStillLoad()
+        ' Every "already open" message is answered OK.
+        Dim ok As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler ok.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList().ForEach(Sub(f) press(f, "OK"))
+        Dim startup = general.appstartuppath, state = general.cbostate.Text, location = general.cboprojectlocation.Text
+        general.appstartuppath = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "stations")).FullName
+        Dim weather = IO.Directory.CreateDirectory(general.appstartuppath & "\Weather Files").FullName
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Weather Files", "TX, Austin.dat"), IO.Path.Combine(weather, "TX, Austin.dat"))
+        Dim empty = IO.Path.Combine(weather, "TX, Empty.dat")
+        IO.File.WriteAllText(empty, "")
+        Dim austin = Function(box As ComboBox) box.Items.Cast(Of Object)().Count(Function(x) x = "TX, Austin")
+        Dim before = austin(general.cboprojectlocation)
+
+        ' The empty file's failed read leaves no file open, so Austin is listed at each of two starts.
+        toc.weatherfilenames()
+        toc.weatherfilenames()
+        Assert.Equal(before + 2, austin(general.cboprojectlocation))
+        ' Change Defaults loads past the empty file, and past it when another program holds it locked.
+        Dim defaults As New HeatGeneration.formDefaultValues
+        defaults.Show()
+        Assert.Equal(1, austin(defaults.cboprojectlocation))
+        Using locked As New IO.FileStream(empty, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Dim again As New HeatGeneration.formDefaultValues
+            again.Show()
+            Assert.Equal(1, austin(again.cboprojectlocation))
+        End Using
+        ok.Dispose()
+        general.appstartuppath = startup
+        general.cbostate.Text = state
+        general.cboprojectlocation.Text = location
+    End Sub
+
+    <Fact>
     Public Sub TrueOrFalseTakesOnlyTheExactTextTrue()
         Dim defaults As New HeatGeneration.formDefaultValues
         Assert.True(defaults.trueorfalse("True"))
