@@ -360,8 +360,8 @@ Partial Public Class formDefaultValues
         nudsilicacontent.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputssilicafumecontent * flngformatconversion, 1)
         nuduffacontent.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsultrafinecontent * flngformatconversion, 1)
 
-        nudcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscCaO * flngformatconversion, 1)
-        nudfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfCaO * flngformatconversion, 1)
+        nudcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscCaO, 1)
+        nudfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfCaO, 1)
 
         cbocash.Text = trueorfalse2(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscchecked)
         cbofash.Text = trueorfalse2(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfchecked)
@@ -407,8 +407,8 @@ Partial Public Class formDefaultValues
         nudpanelsilicacontent.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionssilicafumecontent * flngformatconversion, 1)
         nudpaneluffacontent.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsultrafinecontent * flngformatconversion, 1)
 
-        nudpanelcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO * flngformatconversion, 1)
-        nudpanelfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO * flngformatconversion, 1)
+        nudpanelcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO, 1)
+        nudpanelfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO, 1)
 
         cbopanelcash.Text = trueorfalse2(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscchecked)
         cbopanelfash.Text = trueorfalse2(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfchecked)

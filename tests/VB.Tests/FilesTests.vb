@@ -294,6 +294,17 @@ Public Class FilesTests
         Assert.Equal("5", again.nudpanelair.Text)
         again.cmdok.PerformClick()
         Assert.Equal({2.0, 75.0}, {general.deffrmcorrosioninputssteelcover, general.defnudlifecycletime})
+        ' Saved as metric, the defaults show the fly-ash CaO percentages as stored, not scaled as a weight.
+        general.resetdefaults()
+        Dim metric As New HeatGeneration.formDefaultValues
+        metric.Show()
+        metric.cbounitsystem.Text = "Metric"
+        metric.cmdok.PerformClick()
+        Dim shown As New HeatGeneration.formDefaultValues
+        shown.Show()
+        Assert.Equal({29D, 19D, 29D, 19D}, {shown.nudcashCaO.Value, shown.nudfashCaO.Value, shown.nudpanelcashCaO.Value, shown.nudpanelfashCaO.Value})
+        shown.Close()
+        general.resetdefaults()
         general.appstartuppath = startup
     End Sub
 
