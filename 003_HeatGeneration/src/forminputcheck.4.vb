@@ -78,61 +78,61 @@ Partial Public Class forminputcheck
             End If
             c = c + 1
         Else
-            ' Each row's flag also depends on the test shown with it, not only on the phase's own
-            ' value.
+            ' Each row is flagged by its own phase. Zero gypsum and zero periclase are accepted, as
+            ' the Type II and Type I cement defaults hold them.
             ListView1.Items.Add("Alite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.alite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.alite > 100# Then
+            If frmmaterialinputs.alite <= 0 Or frmmaterialinputs.alite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("belite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.belite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.belite > 100# Then
+            If frmmaterialinputs.belite <= 0 Or frmmaterialinputs.belite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Aluminate content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.aluminate)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.aluminate > 100# Then
+            If frmmaterialinputs.aluminate <= 0 Or frmmaterialinputs.aluminate > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Ferrite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.ferrite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.ferrite > 100# Then
+            If frmmaterialinputs.ferrite <= 0 Or frmmaterialinputs.ferrite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("gypsum content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.gypsum)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.gypsum > 100# Then
+            If frmmaterialinputs.gypsum < 0 Or frmmaterialinputs.gypsum > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Bassanite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.bassanite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.bassanite > 100# Then
+            If frmmaterialinputs.bassanite <= 0 Or frmmaterialinputs.bassanite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Anhydrite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.anhydrite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.anhydrite > 100# Then
+            If frmmaterialinputs.anhydrite <= 0 Or frmmaterialinputs.anhydrite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Periclase content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.periclase)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.periclase > 100# Then
+            If frmmaterialinputs.periclase < 0 Or frmmaterialinputs.periclase > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
@@ -140,14 +140,14 @@ Partial Public Class forminputcheck
             ListView1.Items.Add("Arcanite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.arcanite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.arcanite > 100# Then
+            If frmmaterialinputs.arcanite <= 0 Or frmmaterialinputs.arcanite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1
             ListView1.Items.Add("Calcite content", c)
             ListView1.Items(c - 1).SubItems.Add(frmmaterialinputs.calcite)
             ListView1.Items(c - 1).SubItems.Add("%")
-            If frmmaterialinputs.C3S <= 0 Or frmmaterialinputs.calcite > 100# Then
+            If frmmaterialinputs.calcite <= 0 Or frmmaterialinputs.calcite > 100# Then
                 questionablevalue(1, 1)
             End If
             c = c + 1

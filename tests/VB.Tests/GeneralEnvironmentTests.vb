@@ -179,6 +179,22 @@ Public Class GeneralEnvironmentTests
         Assert.NotEqual(Color.MediumSeaGreen, inputs.First(Function(row) row.Text = "Life Cycle Analysis Duration").BackColor)
         Assert.Single(inputs, Function(row) row.Text = "Coarse Agg. type")
         Assert.Single(inputs, Function(row) row.Text = "Fine Agg. type")
+
+        ' Tools > Rietveld and phases entered by hand: each phase row is flagged by its own
+        ' content, whatever C3S.
+        Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
+        GetType(HeatGeneration.formtoc).GetMethod("mnuRietveld_Click", nonpublic).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        control(HeatGeneration.formtoc.frmmaterialinputs, "cbomanualcement").Checked = True
+        Try
+            HeatGeneration.formtoc.frmmaterialinputs.C3S = 0
+            HeatGeneration.formtoc.frmmaterialinputs.bassanite = 0
+            GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(check, New Object() {EventArgs.Empty})
+            Assert.NotEqual(Color.Red, inputs.First(Function(row) row.Text = "Alite content").BackColor)
+            Assert.Equal(Color.Red, inputs.First(Function(row) row.Text = "Bassanite content").BackColor)
+        Finally
+            control(HeatGeneration.formtoc.frmmaterialinputs, "cbomanualcement").Checked = False
+            GetType(HeatGeneration.formtoc).GetMethod("mnuBogue_Click", nonpublic).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        End Try
     End Sub
 
     <Fact>
