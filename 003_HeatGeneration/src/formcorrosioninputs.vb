@@ -160,11 +160,13 @@ Partial Public Class formcorrosioninputs
         End If
         ' A NumericUpDown throws when Value is set above Maximum, so the computed threshold is
         ' clamped to Maximum (30).
-        If getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudtopClthresshold.Maximum, Double) Then
-            formtoc.frmcorrosioninputs.nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked)
-        Else
-            formtoc.frmcorrosioninputs.nudtopClthresshold.Value = formtoc.frmcorrosioninputs.nudtopClthresshold.Maximum
+        If chkmanualClthresshold.Checked = False Then
+            If getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudtopClthresshold.Maximum, Double) Then
+                formtoc.frmcorrosioninputs.nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked)
+            Else
+                formtoc.frmcorrosioninputs.nudtopClthresshold.Value = formtoc.frmcorrosioninputs.nudtopClthresshold.Maximum
 
+            End If
         End If
     End Sub
     Public Function getsteelClthresshold(ByVal steeltype As String, ByVal CNIused As Integer, ByVal amines As Boolean) As Double
@@ -264,11 +266,13 @@ Partial Public Class formcorrosioninputs
         End If
 
 
-        If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
-            formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
-        Else
-            formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum
+        If chkmanualClthresshold.Checked = False Then
+            If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            Else
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum
 
+            End If
         End If
 
     End Sub

@@ -123,8 +123,9 @@ Public Class formdeckdimensions
             formtoc.frmcorrosioninputs.lblprecastageunits.Visible = False
             formtoc.frmcorrosioninputs.nudprecastage.Visible = False
 
-            ' With no bottom steel type selected, the threshold is left as it is.
-            If formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text <> "" Then
+            ' With no bottom steel type selected, or with manual thresholds, the threshold is left
+            ' as it is.
+            If formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text <> "" And formtoc.frmcorrosioninputs.chkmanualClthresshold.Checked = False Then
                 If formtoc.frmcorrosioninputs.radaminesandesters.Checked = True Then
                     ' Amines and esters pass True with dose 0, while CNI passes its dose instead.
                     ' If neither option is checked, the threshold is not recomputed.

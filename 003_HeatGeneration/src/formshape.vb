@@ -168,7 +168,7 @@ Public Class formshape
             formtoc.frmdeckdimensions.imgshape.Image = System.Drawing.Image.FromStream(deckdim)
             formtoc.frmdeckdimensions.chkprecastpanel.Checked = False
             'get Cl- threshold for galvanized pan deck
-            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" Then
+            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" And formtoc.frmcorrosioninputs.chkmanualClthresshold.Checked = False Then
                 ' The threshold follows the inhibitor option. Amines and esters pass True with
                 ' dose 0. CNI passes the dose through CInt, which rounds halves to even, so 2.5
                 ' becomes 2 and 3.5 becomes 4. If neither option is checked, the threshold is left
@@ -205,7 +205,7 @@ Public Class formshape
             formtoc.frmdeckdimensions.chkprecastpanel.Checked = False
 
             'get Cl- threshold for wood forms deck
-            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" Then
+            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" And formtoc.frmcorrosioninputs.chkmanualClthresshold.Checked = False Then
                 If formtoc.frmcorrosioninputs.radaminesandesters.Checked = True Then
                     'get Cl- threshold for ammines and esters
                     formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = formtoc.frmcorrosioninputs.getsteelClthresshold(formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text, 0, True)
@@ -229,7 +229,7 @@ Public Class formshape
             formtoc.frmdeckdimensions.nudnummatssteel.Value = formtoc.frmGeneral.deffrmdeckdimensionsnudmatssteel
             formtoc.frmdeckdimensions.nudnummatssteel.Visible = True
             formtoc.frmdeckdimensions.lblnummatsofsteel.Visible = True
-            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" Then
+            If Not formtoc.frmcorrosioninputs.cbotypebottommatsteel.Text = "" And formtoc.frmcorrosioninputs.chkmanualClthresshold.Checked = False Then
                 If formtoc.frmdeckdimensions.chkprecastpanel.Checked = False Then
                     If formtoc.frmcorrosioninputs.radaminesandesters.Checked = True Then
                         'get Cl- threshold for ammines and esters

@@ -198,6 +198,28 @@ Public Class GeneralEnvironmentTests
     End Sub
 
     <Fact>
+    Public Sub ManualChlorideThresholdsStayWhenTheSteelOrTheDeckChanges()
+        ' File > New, mass concrete; thresholds typed by hand, then other steel, amines and esters,
+        ' a pan deck and a precast panel ticked and unticked.
+        newmassconcrete()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkmanualClthresshold").Checked = True
+        control(corrosion, "nudtopClthresshold").Value = 0.5D
+        control(corrosion, "nudbottomClthresshold").Value = 0.6D
+        control(corrosion, "cbotypetopmatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "radaminesandesters").Checked = True
+        HeatGeneration.formtoc.frmshape.optshape(8)
+        control(HeatGeneration.formtoc.frmdeckdimensions, "chkprecastpanel").Checked = True
+        control(HeatGeneration.formtoc.frmdeckdimensions, "chkprecastpanel").Checked = False
+        Assert.Equal(0.5D, control(corrosion, "nudtopClthresshold").Value)
+        Assert.Equal(0.6D, control(corrosion, "nudbottomClthresshold").Value)
+        ' Unticked, the thresholds follow the steel again.
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        Assert.Equal(CDec(corrosion.getsteelClthresshold("316 Stainless Steel", 0, True)), control(corrosion, "nudtopClthresshold").Value)
+    End Sub
+
+    <Fact>
     Public Sub InputCheckMarksCapSizesAndPrecastBottomsByTheirOwnValues()
         ' File > New, mass concrete, in metres: a T-shaped cap whose web is 2.997 - 2.5398 m, the
         ' 0.4572 m limit, on a 0.1 m precast bottom form; then a rectangular cap on a 3 m one.
