@@ -17,14 +17,14 @@ Partial Public Class formmaterialinputs
             getsealadmixturedosages()
             getsealscmvalues()
             ' Na2O + 0.658 * K2O is passed as the equivalkali argument.
-            sealalpha = assignalpha(C2S, SO3, sealhrwr, sealcement, sealwrret, sealaccl, sealperfa, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, sealwtocm, Na2O + 0.658 * K2O, sealair, sealpchrwr, sealWc)
+            sealalpha = assignalpha(C2S, SO3, sealhrwr, sealcement, sealwrret, sealaccl, sealperfa, sealfacao, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, sealwtocm, Na2O + 0.658 * K2O, sealair, sealpchrwr, sealWc)
             ' NumericUpDown.Value throws ArgumentOutOfRangeException outside the control's
             ' Minimum..Maximum, so each control's range must cover every result its equation can
             ' return.
             nudsealalphau.Value = sealalpha
-            sealbeta = assignbeta(sealhrwr, sealcement, sealwrret, sealperfa, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, blaine, SO3, C2S, sealpchrwr, sealair, sealperls, sealWc)
+            sealbeta = assignbeta(sealhrwr, sealcement, sealwrret, seallrwr, sealmrwr, sealperfa, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, blaine, SO3, C2S, sealpchrwr, sealair, sealperls, sealWc)
             nudsealbeta.Value = sealbeta
-            sealtau = assigntau(sealhrwr, sealcement, sealwrret, C3A, blaine, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, sealperfa, sealfacao, Na2O + 0.658 * K2O, sealmrwr, sealair, sealperls, sealWc)
+            sealtau = assigntau(sealhrwr, sealcement, sealwrret, sealaccl, C3A, blaine, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, sealperfa, sealfacao, Na2O + 0.658 * K2O, sealmrwr, sealair, sealperls, sealWc)
             nudsealtau.Value = sealtau
             sealactenergy = assignactivationenergy(C3A, sealpersf, sealwrret, sealaccl, sealhrwr, sealpchrwr, sealperslag, sealperslagalkali, sealperslagcalciumoxide, sealperslagalumina, sealperfa, sealfacao, sealcement, sealWc)
             nudsealactenergy.Value = sealactenergy
@@ -50,11 +50,11 @@ Partial Public Class formmaterialinputs
             wtocm = formtoc.frmmixtureproportioninputs.watertocementitious 'Calculating water-tocementitious ratio
             getadmixturedosages()
             getscmvalues()
-            alpha = assignalpha(C2S, SO3, hrwr, cement, wrret, accl, perfa, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, wtocm, Na2O + 0.658 * K2O, air, pchrwr, Wc)
+            alpha = assignalpha(C2S, SO3, hrwr, cement, wrret, accl, perfa, facao, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, wtocm, Na2O + 0.658 * K2O, air, pchrwr, Wc)
             nudalpha.Value = alpha
-            beta = assignbeta(hrwr, cement, wrret, perfa, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, blaine, SO3, C2S, pchrwr, air, perls, Wc)
+            beta = assignbeta(hrwr, cement, wrret, lrwr, mrwr, perfa, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, blaine, SO3, C2S, pchrwr, air, perls, Wc)
             nudbeta.Value = beta
-            tau = assigntau(hrwr, cement, wrret, C3A, blaine, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, perfa, facao, Na2O + 0.658 * K2O, mrwr, air, perls, Wc)
+            tau = assigntau(hrwr, cement, wrret, accl, C3A, blaine, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, perfa, facao, Na2O + 0.658 * K2O, mrwr, air, perls, Wc)
             nudtau.Value = tau
             actenergy = assignactivationenergy(C3A, persf, wrret, accl, hrwr, pchrwr, perslag, perslagalkali, perslagcalciumoxide, perslagalumina, perfa, facao, cement, Wc)
             nudactivationenergy.Value = actenergy
@@ -599,7 +599,7 @@ Partial Public Class formmaterialinputs
     ''' Returns beta. With usebogueequations set, cement terms use C3A; otherwise they use aluminate
     ''' with different coefficients.
     ''' </summary>
-    Public Function assignbeta(ByVal hrwr As Double, ByVal cemt As Double, ByVal wrret As Double, ByVal perfa As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal CemBlaine As Double, ByVal so3 As Double, ByVal c2s As Double, ByVal pchrwr As Double, ByVal air As Double, ByVal perLS As Double, ByVal weightcem As Double) As Double
+    Public Function assignbeta(ByVal hrwr As Double, ByVal cemt As Double, ByVal wrret As Double, ByVal lrwr As Double, ByVal mrwr As Double, ByVal perfa As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal CemBlaine As Double, ByVal so3 As Double, ByVal c2s As Double, ByVal pchrwr As Double, ByVal air As Double, ByVal perLS As Double, ByVal weightcem As Double) As Double
         Dim constant, c3acoef, perslagcoef, wrretcoef, lrwrcoef, mrwrcoef, pchrwrcoef, hrwrcoef, slagcoef, slagaluminacoef, slagalkalicoef, slagcaocoef, slagterm, result As Double
         If usebogueequations Then
             constant = -0.464
@@ -657,7 +657,7 @@ Partial Public Class formmaterialinputs
     ''' Returns alpha. With usebogueequations set, cement terms use C4AF; otherwise they use ferrite
     ''' and arcanite with different coefficients.
     ''' </summary>
-    Public Function assignalpha(ByVal c2s As Double, ByVal so3 As Double, ByVal hrwr As Double, ByVal Cemt As Double, ByVal wrret As Double, ByVal accl As Double, ByVal perfa As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal wtocm As Double, ByVal equivalkali As Double, ByVal air As Double, ByVal pchrwr As Double, ByVal weightcem As Double) As Double
+    Public Function assignalpha(ByVal c2s As Double, ByVal so3 As Double, ByVal hrwr As Double, ByVal Cemt As Double, ByVal wrret As Double, ByVal accl As Double, ByVal perfa As Double, ByVal faCao As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal wtocm As Double, ByVal equivalkali As Double, ByVal air As Double, ByVal pchrwr As Double, ByVal weightcem As Double) As Double
         Dim wcmcoef1, wcmcoef2, constant, c4afcoef, alkalicoef, facaocoef, wrretcoef, pchrwrcoef, slagcoef, slagaluminacoef, slagalkalicoef, slagcaocoef, slagterm, result As Double
         If usebogueequations Then
             wcmcoef1 = 1.031
@@ -712,7 +712,7 @@ Partial Public Class formmaterialinputs
     ''' Returns tau. With usebogueequations set, the cement term uses C3S; otherwise it uses alite.
     ''' Na2O alone, not the equivalent alkali argument, enters the exponent.
     ''' </summary>
-    Public Function assigntau(ByVal hrwr As Double, ByVal cemt As Double, ByVal wrret As Double, ByVal c3a As Double, ByVal cemblaine As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal perfa As Double, ByVal faCao As Double, ByVal equivalkali As Double, ByVal mrwr As Double, ByVal air As Double, ByVal perls As Double, ByVal weightcem As Double) As Double
+    Public Function assigntau(ByVal hrwr As Double, ByVal cemt As Double, ByVal wrret As Double, ByVal accl As Double, ByVal c3a As Double, ByVal cemblaine As Double, ByVal perslag As Double, ByVal slagalkali As Double, ByVal slagcalciumoxide As Double, ByVal slagalumina As Double, ByVal perfa As Double, ByVal faCao As Double, ByVal equivalkali As Double, ByVal mrwr As Double, ByVal air As Double, ByVal perls As Double, ByVal weightcem As Double) As Double
         Dim result, constant, c3scoef, na2ocoef, facaocoef, acclcoef, wrretcoef, slagcoef, slagaluminacoef, slagalkalicoef, slagcaocoef, slagterm As Double
         If usebogueequations Then
             constant = 2.915

@@ -220,6 +220,26 @@ Public Class GeneralEnvironmentTests
     End Sub
 
     <Fact>
+    Public Sub PanelHydrationParametersComeFromThePanelMix()
+        ' File > New, mass concrete; the panel mix alone gets class F ash at 25 % CaO, a low range
+        ' water reducer and an accelerator. The same mix as the main mix gives the same parameters.
+        newmassconcrete()
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Dim panel As Double() = Nothing
+        For Each mix In {HeatGeneration.formtoc.frmprecastpanelmixproportions, HeatGeneration.formtoc.frmmixtureproportioninputs}
+            control(mix, "cboclassf").Checked = True
+            control(mix, "txtclassf").Text = "150"
+            control(mix, "txtclassfCaO").Text = "25"
+            control(mix, "chklowrange").Checked = True
+            control(mix, "chkaccelerator").Checked = True
+            material.assignsealalphabetatau()
+            If panel Is Nothing Then panel = {material.sealalpha, material.sealbeta, material.sealtau}
+        Next
+        material.assignalphabetatau()
+        Assert.Equal(panel, {material.alpha, material.beta, material.tau})
+    End Sub
+
+    <Fact>
     Public Sub InputCheckMarksCapSizesAndPrecastBottomsByTheirOwnValues()
         ' File > New, mass concrete, in metres: a T-shaped cap whose web is 2.997 - 2.5398 m, the
         ' 0.4572 m limit, on a 0.1 m precast bottom form; then a rectangular cap on a 3 m one.
