@@ -118,7 +118,7 @@ Public Class formmixtureproportioninputs
                     formtoc.frmpavementdimensions.Show()
             End Select
         End If
-        formtoc.frmmixtureproportioninputs.Hide()
+        Me.Hide()
     End Sub
     ''' <summary>
     ''' While frmGeneral.programclose is set, closing is cancelled and the form is only hidden. This

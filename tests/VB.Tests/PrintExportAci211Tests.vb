@@ -150,6 +150,19 @@ Public Class PrintExportAci211Tests
     End Sub
 
     <Fact>
+    Public Sub SecondMixCancelGoesBackToTheMainMixture()
+        ' The precast panel (or seal slab) mix, opened from the main mixture screen, has Cancel for Back.
+        HeatGeneration.My.MyProject.Forms.formtoc.initializeuserinputs()
+        Dim main = HeatGeneration.formtoc.frmmixtureproportioninputs
+        Dim panel = HeatGeneration.formtoc.frmprecastpanelmixproportions
+        main.Hide()
+        panel.Show()
+        Ctl(Of Button)(panel, "cmdback").PerformClick()
+        Assert.True(main.Visible)
+        Assert.False(panel.Visible)
+    End Sub
+
+    <Fact>
     Public Sub PdfExportWritesTheReportPages()
         ' Page settings, as for printing, need an installed printer.
         If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then Return
