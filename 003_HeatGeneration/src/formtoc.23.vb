@@ -236,8 +236,8 @@ Partial Public Class formtoc
         xmlsettings.NewLineOnAttributes = True
 
         'creates sitemanager export file
-        Using sitemanagerwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(sitemanagerfile, xmlsettings)
-            Try
+        Try
+            Using sitemanagerwriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(sitemanagerfile, xmlsettings)
                 sitemanagerwriter.WriteStartElement("ConcreteWorks")
                 sitemanagerwriter.WriteComment("This is a ConcreteWorks File Version 1.1.0")
                 sitemanagerwriter.WriteComment("Copyright, 2006 Example Materials Lab, by Jane Doe")
@@ -259,10 +259,10 @@ Partial Public Class formtoc
                 ' This closes the root element opened above. Each section routine must end every
                 ' element it starts, so that this end element matches the root.
                 sitemanagerwriter.WriteEndElement()
-            Catch ex As System.IO.IOException
-                MsgBox("You have the file already open.  You must close the file in order to write over it.") ' the file is open
-            End Try
-        End Using
+            End Using
+        Catch ex As System.IO.IOException
+            MsgBox("You have the file already open.  You must close the file in order to write over it.") ' the file is open
+        End Try
     End Sub
 
     ''' <summary>

@@ -146,6 +146,22 @@ Public Class PrintExportAci211Tests
                      root.Elements().Select(Function(x) x.Name.LocalName).ToArray())
         Assert.Equal(96, root.Element("ACI211_Inputs").Element("aggregate_sieve_values").Elements().Count())
         Assert.Equal(CStr(Ctl(Of NumericUpDown)(HeatGeneration.formtoc.frmaci211, "nudslump").Value), root.Element("ACI211_Inputs").Element("frmaci211.nudslump.Value").Value)
+
+        ' Over a file another program holds open, the export says so in a message box instead of failing.
+        Dim shown As Boolean = False
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                        answer.Stop()
+                                        shown = True
+                                        box.Close()
+                                    Next
+                                End Sub
+        Using locked As New IO.FileStream(xmlfile, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            answer.Start()
+            toc.exportforsitemanager(xmlfile)
+        End Using
+        Assert.True(shown)
         IO.File.Delete(xmlfile)
     End Sub
 
