@@ -267,9 +267,10 @@ Partial Public Class formrectfootingfinite
                     emm = 15.89
                 End If
 
-                ' Row 2 before topcorner and the row below bottomcorner past topcorner are both
-                ' treated as exposed top faces with concrete properties.
-                If (i = 2 And j < topcorner) Or (i = bottomcorner + 1 And j > topcorner) Then 'anything between the first forms in corner up to the topcorner is a form or bottom of the steel form under seal slab
+                ' Row 2 before topcorner and the row below bottomcorner past topcorner, short of the
+                ' slab's corner at N - 1, are both treated as exposed top faces with concrete
+                ' properties.
+                If (i = 2 And j < topcorner) Or (i = bottomcorner + 1 And j > topcorner And j < N - 1) Then 'anything between the first forms in corner up to the topcorner is a form or bottom of the steel form under seal slab
                     hricterm = emm * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ (-0.181)) * ((Math.Abs(oldT(i, j) - Ts)) ^ (0.266)) * ((1 + 2.8566 * wind) ^ (0.5))
                     hricterm = hricterm * toproughness
                     qs1 = hricterm * Ts + alphaconc * (airemmisivity + 0) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
@@ -361,10 +362,9 @@ Partial Public Class formrectfootingfinite
                     emm = 15.89
                 End If
 
-                ' This first branch takes row 2 before topcorner, so the corner branch below only
-                ' sees j = topcorner - 1 because j < topcorner - 1 is not excluded here. Keep this
-                ' ordering.
-                If (i = 2 And j < topcorner) Or (i = bottomcorner + 1 And j >= topcorner) Then 'anything between the first forms in corner up to the topcorner is a form or bottom of the steel form under seal slab
+                ' This first branch stops short of the corners at row 2, j = topcorner - 1 and at
+                ' bottomcorner + 1, N - 1, which are left to their own branches below.
+                If (i = 2 And j < topcorner - 1) Or (i = bottomcorner + 1 And j >= topcorner And j < N - 1) Then 'anything between the first forms in corner up to the topcorner is a form or bottom of the steel form under seal slab
                     hricterm = emm * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ (-0.181)) * ((Math.Abs(oldT(i, j) - Ts)) ^ (0.266)) * ((1 + 2.8566 * wind) ^ (0.5))
                     hricterm = hricterm * toproughness
                     qs1 = hricterm * Ts + alphaconc * (airemmisivity + 0) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar  'note that solar insolation has to be solar absorptivity * solar absorption actually so alphasolar*I from before

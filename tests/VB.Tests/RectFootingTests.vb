@@ -181,6 +181,21 @@ Public Class RectFootingTests
         Assert.Equal(footing.freshtemp, T(bottomcorner \ 2 + 1, 1, placed - 12), 9)
         Assert.True(T(bottomcorner \ 2 + 1, 1, T.GetUpperBound(2)) > T(2, 1, T.GetUpperBound(2)), "the footing core is not hotter than its top")
         Assert.True(peak > placed)
+        ' Before its blanket, in steel and in timber forms, a corner of the footing's top or of the
+        ' slab's top takes the sun on its side face too.
+        Dim shading = footing.GetType().GetField("solarshadedornot", members)
+        Dim sidesun = Function(calcq As Action, i As Integer, j As Integer)
+                          shading.SetValue(footing, 0.0) : calcq()
+                          Dim shaded = footing.q(i, j)
+                          shading.SetValue(footing, 1.0) : calcq()
+                          Return footing.q(i, j) - shaded
+                      End Function
+        Dim steel As Action = AddressOf footing.calcqsteelforms2dsealslabafterfootingbeforeblanket, timber As Action = AddressOf footing.calcq2dsealslabafterfootingbeforeblanket
+        ' The forms' absorptivity, as while they are on.
+        footing.alphaform = HeatGeneration.formtoc.frmconstructioninputs.formabs : footing.solar = 500
+        Assert.True(sidesun(steel, 2, CInt(footing.topcorner) - 1) > 0, "the footing's corner takes no sun on its side")
+        Assert.True(sidesun(steel, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
+        Assert.True(sidesun(timber, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
     End Sub
 
     ''' <summary>A small 2-D grid of this form's own layout, everything at 20 °C.</summary>
