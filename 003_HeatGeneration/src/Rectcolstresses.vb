@@ -103,10 +103,11 @@ Public Class Rectcolstresses
                 FIXED_Vs(i) = (n) * NUMCOLS + i + totalnoNodes
             Next
         End If
-        ' With neither edge fixed, one U entry and two V entries in row tempM-2 are pinned, at
+        ' With the bottom not fixed, one U entry and two V entries in row tempM-2 are pinned, at
         ' columns tempN-2 and 0. That is enough to stop rigid sliding and turning of the plane.
+        ' fixsides fixes nothing of its own, here as with fixbottom above.
         ' Example: tempM = tempN = 6 on a 9 by 9 grid pins U entry 40 and V entries 117 and 121.
-        If fixbottom = False And fixsides = False Then
+        If fixbottom = False Then
             ReDim FIXED_Us(0 To 0)
             ReDim FIXED_Vs(0 To 1)
             FIXED_Us(0) = (((tempM - 2) * NUMCOLS) + tempN - 1) - 1
