@@ -125,13 +125,16 @@ Public Class diffusion1D
         concretemax = Tconc.GetUpperBound(1)                          'finding the maximum index of the showgraph
 
         ' Row 0 of Tconc holds day numbers and row 1 holds temperatures. Only columns up to
-        ' concretemax - 1 are read, and days must rise.
+        ' concretemax - 1 are read, and days must rise. The start index is the last entry on or
+        ' before the day; a day before the first entry starts from the last entry, a year earlier.
         If Tconcrete >= Tconc(0, concretemax - 1) Then      'finding the startdate for interpolation. checking wherever the actual time is higher than the input temperature of concrete
             Concretestartdate = concretemax - 1             'assinging start index for interpolation
-
+        ElseIf Tconcrete < Tconc(0, 0) Then
+            Concretestartdate = concretemax - 1
+            Tconcrete = Tconcrete + 365
         Else
             While found = False                             'searching for the start index
-                If Tconcrete < Tconc(0, Concretestartdate) Then
+                If Tconcrete < Tconc(0, Concretestartdate + 1) Then
                     found = True
                 Else
                     Concretestartdate = Concretestartdate + 1

@@ -106,12 +106,17 @@ Public Class diffusion2D
         Tconcrete = yeartime + startdate - Convert.ToDouble(Decimal.Multiply(Decimal.Truncate((yeartime + startdate) / 365), 365))
         concretemax = Tconc.GetUpperBound(1)
 
-        ' Row 0 of Tconc holds day numbers and row 1 temperatures.
+        ' Row 0 of Tconc holds day numbers and row 1 temperatures. The start index is the last
+        ' entry on or before the day; a day before the first entry starts from the last entry, a
+        ' year earlier.
         If Tconcrete >= Tconc(0, concretemax - 1) Then
             Concretestartdate = concretemax - 1
+        ElseIf Tconcrete < Tconc(0, 0) Then
+            Concretestartdate = concretemax - 1
+            Tconcrete = Tconcrete + 365
         Else
             While found = False
-                If Tconcrete < Tconc(0, Concretestartdate) Then
+                If Tconcrete < Tconc(0, Concretestartdate + 1) Then
                     found = True
                 Else
                     Concretestartdate = Concretestartdate + 1

@@ -930,14 +930,18 @@ skip:
         ' and 100 days give 35.
         doubleindex = days + startdate - decimal.Truncate((days + startdate) / 365) * 365
         ' Row 0 of Tconc holds days of the year and row 1 holds temperatures. The days are assumed
-        ' ascending.
+        ' ascending. The search stops at the last entry on or before the day; a day before the
+        ' first entry starts from the last entry, a year earlier.
         counter = Tconc.GetUpperBound(1)
         If doubleindex >= Tconc(0, counter - 1) Then
             indexbefore = counter - 1
+        ElseIf doubleindex < Tconc(0, 0) Then
+            indexbefore = counter - 1
+            doubleindex = doubleindex + 365
         Else
 
             Do Until checkvar = True
-                If doubleindex < Tconc(0, indexbefore) Then
+                If doubleindex < Tconc(0, indexbefore + 1) Then
                     checkvar = True
                 Else
                     indexbefore = indexbefore + 1
