@@ -225,7 +225,7 @@ Partial Public Class formRectangularCapfinite
                 If SaveFileDialog.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 Else
-                    Call exportrectcoltext(SaveFileDialog.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show(ex.Message, "Export")

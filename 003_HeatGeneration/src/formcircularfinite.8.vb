@@ -380,7 +380,7 @@ Partial Public Class formcircularfinite
                 If SaveFile.FilterIndex = 1 Then
                     PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, SaveFile.FileName)
                 Else
-                    exportrectcoltext(SaveFile.FileName)
+                    PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFile.FileName)
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)

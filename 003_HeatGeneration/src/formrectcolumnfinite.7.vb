@@ -904,7 +904,7 @@ Partial Public Class formrectcolumnfinite
                 If SaveFileDialog.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 Else
-                    Call exportrectcoltext(SaveFileDialog.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
             Catch
             End Try

@@ -420,7 +420,7 @@ Partial Public Class formrectfootingfinite
                 If dlgsave.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, dlgsave.FileName)
                 Else
-                    Call exportrectcoltext(dlgsave.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, dlgsave.FileName)
                 End If
             Catch
             End Try

@@ -93,7 +93,7 @@ Partial Public Class formrectfootsoilfinite
                 If dlgSave.FilterIndex = 1 Then
                     PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, dlgSave.FileName)
                 Else
-                    exportrectcoltext(dlgSave.FileName)
+                    PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, dlgSave.FileName)
                 End If
             Catch ex As Exception
                 MessageBox.Show("The export could not be saved: " & ex.Message, "Export", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -1174,6 +1174,20 @@ Public Class PointSelectionControl
 
 
     End Sub
+    ''' <summary>
+    ''' Writes the same header lines, column titles and time, core, edge and difference rows as
+    ''' exportthermocoupleexcel to filenamerectcol as tab-separated text, without Excel.
+    ''' </summary>
+    Public Sub exportthermocoupletext(coretemps() As Double, edgetemps() As Double, filenamerectcol As String)
+        Dim lines As New List(Of String)
+        lines.Add("Core Location: " & Math.Round(uxCoreX.Value, 2) & " m " & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & " m " & lblcoreY.Text)
+        lines.Add("Edge Location: " & Math.Round(uxEdgeX.Value, 2) & " m " & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & " m " & lbledgeY.Text)
+        lines.Add("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)")
+        For index = 1 To coretemps.GetLength(0) - 2
+            lines.Add(Math.Round(index * 300 / 3600, 2) & vbTab & Math.Round(coretemps(index), 2) & vbTab & Math.Round(edgetemps(index), 2) & vbTab & Math.Round(coretemps(index) - edgetemps(index), 2))
+        Next
+        IO.File.WriteAllLines(filenamerectcol, lines)
+    End Sub
 
     Private Sub radclickposition_CheckedChanged(sender As Object, e As EventArgs) Handles radclickposition.CheckedChanged
         Dim clickpos = radclickposition.Checked
