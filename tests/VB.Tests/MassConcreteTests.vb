@@ -113,7 +113,14 @@ Public Class MassConcreteTests
         Assert.Equal(maxima.Max(), peak, 0)
 
         control(results, "PointSelectionControl1").reloadanalysis(core, edge)
-        Assert.True(field(Of Double())(results, "coreTemps").Max() > field(Of Double())(results, "edgeTemps").Max() + 1)
+        Dim coretemps = field(Of Double())(results, "coreTemps")
+        Assert.True(coretemps.Max() > field(Of Double())(results, "edgeTemps").Max() + 1)
+        ' The thermocouple text export holds the core and edge curves, a row per step under three header lines.
+        Dim couples = IO.Path.Combine(folder, "masscon_thermocouple.txt")
+        control(results, "PointSelectionControl1").exportthermocoupletext(coretemps, field(Of Double())(results, "edgeTemps"), couples)
+        Dim tc = IO.File.ReadAllLines(couples)
+        Assert.Equal(coretemps.Length + 1, tc.Length)
+        Assert.Equal(Math.Round(coretemps(1), 2), Val(tc(3).Split(ControlChars.Tab)(1)))
     End Sub
 
     <Fact>
@@ -130,6 +137,11 @@ Public Class MassConcreteTests
         Dim file = IO.Path.Combine(folder, "masscon_stress.txt")
         col.exportrectcolstressexcel(file)
         Assert.Contains(IO.File.ReadAllLines(file).Skip(2), Function(l) l.Split(ControlChars.Tab).Skip(1).Any(Function(v) Val(v) <> 0))
+        ' Fixed sides without a fixed bottom still pin the plane as a free one: 3 of 162 unknowns.
+        Dim plane As New HeatGeneration.Rectcolstresses
+        plane.AssignVariables(0.8, 0.8, 0.1, 0.1, 0.00001, Nothing)
+        plane.SetBoundaryConditions(6, 6, False, True, 1)
+        Assert.Equal(159, field(Of Integer)(plane, "ReducedMATDIM"))
     End Sub
 
     <Theory>
@@ -262,6 +274,11 @@ Public Class MassConcreteTests
         Dim deck As New HeatGeneration.diffusion1D
         deck.calc1Ddiffusion(1, 100, 50, 0.3, 70 * 0.0000000000001, 28, 0, table, 20, start, New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True})
         Assert.All(Enumerable.Range(1, 500), Sub(i) Assert.Equal(deck.calculatetemperature(i, start, table), circ.calculatetemperature(i, start, table), 9))
+        ' Day 196.6 (step 20 from July 1st) lies between the July and August entries, and day 0.23
+        ' (step 251) between December's and the next January's.
+        Dim between = Function(a As Integer, b As Integer, k As Double) table(1, a) + (table(1, b) - table(1, a)) * k
+        Assert.Equal(between(6, 7, 14.6 / 31), deck.calculatetemperature(20, start, table), 9)
+        Assert.Equal(between(11, 0, 30.23 / 31), deck.calculatetemperature(251, start, table), 9)
         control(circ, "PointSelectionControl1").reloadanalysis(New Point(303, 211), New Point(205, 211))
         Assert.True(field(Of Double())(circ, "coreTemps").Max() > field(Of Double())(circ, "edgeTemps").Max() + 1)
     End Sub
@@ -311,6 +328,8 @@ Public Class MassConcreteTests
         Assert.True(d.Conc(last, 10, 10) > d.Conc(last \ 2, 10, 10))
         d.calcmaxchloride(d.Conc)
         Assert.Equal(5.0, d.maxcl)
+        ' Day 194.6 (step 20 from day 180) lies 0.46 of the way from the entry at day 190 to the one at 200.
+        Assert.Equal(24.6, d.calculatetemperature(20, 180, {{1, 190, 200, 366}, {10, 20, 30, 10}}), 9)
     End Sub
 
     <Fact>
