@@ -116,7 +116,8 @@ Partial Public Class formTshapedfinite
                 Else
                     Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -150,7 +151,8 @@ Partial Public Class formTshapedfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

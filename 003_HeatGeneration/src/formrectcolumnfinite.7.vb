@@ -906,7 +906,8 @@ Partial Public Class formrectcolumnfinite
                 Else
                     Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -937,7 +938,8 @@ Partial Public Class formrectcolumnfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

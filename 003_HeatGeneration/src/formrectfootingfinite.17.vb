@@ -403,7 +403,8 @@ Partial Public Class formrectfootingfinite
                 Else
                     Call exportrectcoltext(dlgsave.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -422,7 +423,8 @@ Partial Public Class formrectfootingfinite
                 Else
                     Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, dlgsave.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
