@@ -1463,6 +1463,8 @@ Public Class formpavementfinite
     End Sub
     Sub calcfiniteafterblanketremoval()
         constructionstage = 3
+        ' The blanket is off, so calca0 cuts node 1 from the concrete surface.
+        blanketon = False
         issurfacerough = True
         topsurfacealpha = alphaconc
         topsurfaceemm = emmconc

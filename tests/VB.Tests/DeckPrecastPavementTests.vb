@@ -317,6 +317,12 @@ Public Class DeckPrecastPavementTests
             Dim maturity = series(control(pavement, "chtmaturity"), extreme)
             Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(pavement, "chtcompressivestrength"), extreme).Last(), 3)
         Next
+        ' A blanket laid at 4 h and taken off at 24 h no longer links the concrete surface to its node.
+        newanalysis("radpavement", 15)
+        control(HeatGeneration.formtoc.frmconstructioninputs, "cbopavementcure").Text = "Blanket"
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudtimedelay").Value = 4
+        control(HeatGeneration.formtoc.frmconstructioninputs, "nudcureremoval").Value = 24
+        Assert.Equal(0.0, field(Of Double())(analyse(pavement), "a0")(1))
     End Sub
 
     <Fact>
