@@ -30,7 +30,7 @@ Partial Public Class formprecasttypeIV
             .Series(2).ChartType = DataVisualization.Charting.SeriesChartType.Spline
             .Series(0).Name = "Max Maturity in x-section"
             .Series(1).Name = "Min Maturity in x-section"
-            .Series(2).Name = "Max Maturity in x-section"
+            .Series(2).Name = "Max Maturity Difference in x-section"
             .Series(0).Legend = "Max Temp in x-section"
             .Series(1).Legend = "Min Temp in x-section"
             .Series(2).Legend = "Max Temp Difference in x-section"

@@ -186,6 +186,8 @@ Public Class DeckPrecastPavementTests
         ' has gathered between 72 h times the coldest and the hottest temperature by the end.
         Dim temperature = series(control(girder, "chttemp"), 0), maturity = series(control(girder, "chtmature"), 0)
         Assert.Equal(temperature.Length, maturity.Length)
+        ' Each maturity series has its own name, as a chart requires.
+        Assert.Equal(3, CType(control(girder, "chtmature"), DataVisualization.Charting.Chart).Series.Select(Function(s) s.Name).Distinct().Count())
         Assert.InRange(maturity.Last(), 72 * series(control(girder, "chttemp"), 1).Min(), 72 * temperature.Max())
         ' The strength is in psi: a + b log10(M) of the maturity one sample earlier.
         Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(girder, "chtcompstrength"), 0).Last(), 3)
