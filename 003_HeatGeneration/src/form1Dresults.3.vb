@@ -12,7 +12,7 @@ Partial Public Class form1Dresults
     ''' </summary>
     Public Sub showanimations(ByVal currenttime As Integer, ByVal coverdepth As Integer, ByVal timetocorrosioninitiation As Double)
 
-        Dim G As Graphics = Me.CreateGraphics()
+        Dim G As Graphics = tabanimation.CreateGraphics()
         Dim i As Integer
         Dim topx, topy As Integer
         Dim conc As Double
@@ -61,57 +61,57 @@ Partial Public Class form1Dresults
         ' NaN concentration matches no branch and paints nothing. If highestConc is 0, every
         ' non-negative value takes the first branch.
         If conc >= highestConc Then
-            tabanimation.CreateGraphics().FillRectangle(rec6, 100, topy, 200, y)
+            G.FillRectangle(rec6, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 24 And conc < highestConc Then
-            tabanimation.CreateGraphics().FillRectangle(rec5, 100, topy, 200, y)
+            G.FillRectangle(rec5, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 23 And conc < highestConc / 25 * 24 Then
-            tabanimation.CreateGraphics().FillRectangle(rec4, 100, topy, 200, y)
+            G.FillRectangle(rec4, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 22 And conc < highestConc / 25 * 23 Then
-            tabanimation.CreateGraphics().FillRectangle(rec3, 100, topy, 200, y)
+            G.FillRectangle(rec3, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 21 And conc < highestConc / 25 * 22 Then
-            tabanimation.CreateGraphics().FillRectangle(rec2, 100, topy, 200, y)
+            G.FillRectangle(rec2, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 20 And conc < highestConc / 25 * 21 Then
-            tabanimation.CreateGraphics().FillRectangle(rec1, 100, topy, 200, y)
+            G.FillRectangle(rec1, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 19 And conc < highestConc / 25 * 20 Then
-            tabanimation.CreateGraphics().FillRectangle(rec0, 100, topy, 200, y)
+            G.FillRectangle(rec0, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 18 And conc < highestConc / 25 * 19 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus1, 100, topy, 200, y)
+            G.FillRectangle(recminus1, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 17 And conc < highestConc / 25 * 18 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus2, 100, topy, 200, y)
+            G.FillRectangle(recminus2, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 16 And conc < highestConc / 25 * 17 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus3, 100, topy, 200, y)
+            G.FillRectangle(recminus3, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 15 And conc < highestConc / 25 * 16 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus4, 100, topy, 200, y)
+            G.FillRectangle(recminus4, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 14 And conc < highestConc / 25 * 15 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus5, 100, topy, 200, y)
+            G.FillRectangle(recminus5, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 13 And conc < highestConc / 25 * 14 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus6, 100, topy, 200, y)
+            G.FillRectangle(recminus6, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 12 And conc < highestConc / 25 * 13 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus7, 100, topy, 200, y)
+            G.FillRectangle(recminus7, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 11 And conc < highestConc / 25 * 12 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus8, 100, topy, 200, y)
+            G.FillRectangle(recminus8, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 10 And conc < highestConc / 25 * 11 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus9, 100, topy, 200, y)
+            G.FillRectangle(recminus9, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 9 And conc < highestConc / 25 * 10 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus10, 100, topy, 200, y)
+            G.FillRectangle(recminus10, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 8 And conc < highestConc / 25 * 9 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus11, 100, topy, 200, y)
+            G.FillRectangle(recminus11, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 7 And conc < highestConc / 25 * 8 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus12, 100, topy, 200, y)
+            G.FillRectangle(recminus12, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 6 And conc < highestConc / 25 * 7 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus13, 100, topy, 200, y)
+            G.FillRectangle(recminus13, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 5 And conc < highestConc / 25 * 6 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus14, 100, topy, 200, y)
+            G.FillRectangle(recminus14, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 4 And conc < highestConc / 25 * 5 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus15, 100, topy, 200, y)
+            G.FillRectangle(recminus15, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 3 And conc < highestConc / 25 * 4 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus16, 100, topy, 200, y)
+            G.FillRectangle(recminus16, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 2 And conc < highestConc / 25 * 3 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus17, 100, topy, 200, y)
+            G.FillRectangle(recminus17, 100, topy, 200, y)
         ElseIf conc >= highestConc / 25 * 1 And conc < highestConc / 25 * 2 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus18, 100, topy, 200, y)
+            G.FillRectangle(recminus18, 100, topy, 200, y)
         ElseIf conc >= 0 And conc < highestConc / 25 * 1 Then
-            tabanimation.CreateGraphics().FillRectangle(recminus19, 100, topy, 200, y)
+            G.FillRectangle(recminus19, 100, topy, 200, y)
         End If
 
         For i = 1 To numnodes1D - 1
@@ -127,58 +127,63 @@ Partial Public Class form1Dresults
                 topy = 100
             End If
             If conc >= highestConc Then
-                tabanimation.CreateGraphics().FillRectangle(rec6, 100, topy, 200, y)
+                G.FillRectangle(rec6, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 24 And conc < highestConc Then
-                tabanimation.CreateGraphics().FillRectangle(rec5, 100, topy, 200, y)
+                G.FillRectangle(rec5, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 23 And conc < highestConc / 25 * 24 Then
-                tabanimation.CreateGraphics().FillRectangle(rec4, 100, topy, 200, y)
+                G.FillRectangle(rec4, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 22 And conc < highestConc / 25 * 23 Then
-                tabanimation.CreateGraphics().FillRectangle(rec3, 100, topy, 200, y)
+                G.FillRectangle(rec3, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 21 And conc < highestConc / 25 * 22 Then
-                tabanimation.CreateGraphics().FillRectangle(rec2, 100, topy, 200, y)
+                G.FillRectangle(rec2, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 20 And conc < highestConc / 25 * 21 Then
-                tabanimation.CreateGraphics().FillRectangle(rec1, 100, topy, 200, y)
+                G.FillRectangle(rec1, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 19 And conc < highestConc / 25 * 20 Then
-                tabanimation.CreateGraphics().FillRectangle(rec0, 100, topy, 200, y)
+                G.FillRectangle(rec0, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 18 And conc < highestConc / 25 * 19 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus1, 100, topy, 200, y)
+                G.FillRectangle(recminus1, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 17 And conc < highestConc / 25 * 18 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus2, 100, topy, 200, y)
+                G.FillRectangle(recminus2, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 16 And conc < highestConc / 25 * 17 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus3, 100, topy, 200, y)
+                G.FillRectangle(recminus3, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 15 And conc < highestConc / 25 * 16 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus4, 100, topy, 200, y)
+                G.FillRectangle(recminus4, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 14 And conc < highestConc / 25 * 15 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus5, 100, topy, 200, y)
+                G.FillRectangle(recminus5, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 13 And conc < highestConc / 25 * 14 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus6, 100, topy, 200, y)
+                G.FillRectangle(recminus6, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 12 And conc < highestConc / 25 * 13 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus7, 100, topy, 200, y)
+                G.FillRectangle(recminus7, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 11 And conc < highestConc / 25 * 12 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus8, 100, topy, 200, y)
+                G.FillRectangle(recminus8, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 10 And conc < highestConc / 25 * 11 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus9, 100, topy, 200, y)
+                G.FillRectangle(recminus9, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 9 And conc < highestConc / 25 * 10 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus10, 100, topy, 200, y)
+                G.FillRectangle(recminus10, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 8 And conc < highestConc / 25 * 9 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus11, 100, topy, 200, y)
+                G.FillRectangle(recminus11, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 7 And conc < highestConc / 25 * 8 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus12, 100, topy, 200, y)
+                G.FillRectangle(recminus12, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 6 And conc < highestConc / 25 * 7 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus13, 100, topy, 200, y)
+                G.FillRectangle(recminus13, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 5 And conc < highestConc / 25 * 6 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus14, 100, topy, 200, y)
+                G.FillRectangle(recminus14, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 4 And conc < highestConc / 25 * 5 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus15, 100, topy, 200, y)
+                G.FillRectangle(recminus15, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 3 And conc < highestConc / 25 * 4 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus16, 100, topy, 200, y)
+                G.FillRectangle(recminus16, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 2 And conc < highestConc / 25 * 3 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus17, 100, topy, 200, y)
+                G.FillRectangle(recminus17, 100, topy, 200, y)
             ElseIf conc >= highestConc / 25 * 1 And conc < highestConc / 25 * 2 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus18, 100, topy, 200, y)
+                G.FillRectangle(recminus18, 100, topy, 200, y)
             ElseIf conc >= 0 And conc < highestConc / 25 * 1 Then
-                tabanimation.CreateGraphics().FillRectangle(recminus19, 100, topy, 200, y)
+                G.FillRectangle(recminus19, 100, topy, 200, y)
             End If
+        Next
+        ' The frame's Graphics and brushes are released, as one is made each frame.
+        G.Dispose()
+        For Each brush As SolidBrush In {rec6, rec5, rec4, rec3, rec2, rec1, rec0, recminus1, recminus2, recminus3, recminus4, recminus5, recminus6, recminus7, recminus8, recminus9, recminus10, recminus11, recminus12, recminus13, recminus14, recminus15, recminus16, recminus17, recminus18, recminus19}
+            brush.Dispose()
         Next
     End Sub
     ''' <summary>
@@ -188,7 +193,7 @@ Partial Public Class form1Dresults
     ''' pixel offsets below y = 100.
     ''' </summary>
     Public Sub showsteelanimation(ByVal coverdepth As Integer, ByVal timetocorrosioninitiation As Double, ByVal bottomsteel As Integer, ByVal concretedepth As Integer)
-        Dim G As Graphics = Me.CreateGraphics()
+        Dim G As Graphics = tabanimation.CreateGraphics()
         Dim i As Integer
         Dim topx, topy As Integer
         Dim topy3, topy4, topy2 As Integer
@@ -206,22 +211,22 @@ Partial Public Class form1Dresults
         ' timertime 4, that is 50 / 50 = 1 year. The concentration frame uses timertime without +
         ' 1, so the steel is drawn one frame ahead of the chloride bands.
         If (((timertime + 1) * animationsteps) / numtimestepsperyear1D) < timetocorrosioninitiation Then
-            tabanimation.CreateGraphics().FillEllipse(rec7, 109, topy2, 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(rec7, 149, topy2, 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(rec7, 189, topy2, 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(rec7, 229, topy2, 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(rec7, 269, topy2, 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(rec6, 110, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec6, 150, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec6, 190, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec6, 230, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec6, 270, topy, 20, 20)
+            G.FillEllipse(rec7, 109, topy2, 22, 22)
+            G.FillEllipse(rec7, 149, topy2, 22, 22)
+            G.FillEllipse(rec7, 189, topy2, 22, 22)
+            G.FillEllipse(rec7, 229, topy2, 22, 22)
+            G.FillEllipse(rec7, 269, topy2, 22, 22)
+            G.FillEllipse(rec6, 110, topy, 20, 20)
+            G.FillEllipse(rec6, 150, topy, 20, 20)
+            G.FillEllipse(rec6, 190, topy, 20, 20)
+            G.FillEllipse(rec6, 230, topy, 20, 20)
+            G.FillEllipse(rec6, 270, topy, 20, 20)
         ElseIf (((timertime + 1) * animationsteps) / numtimestepsperyear1D) < timetocorrosioninitiation + 6 Then
-            tabanimation.CreateGraphics().FillEllipse(rec5, 110, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 150, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 190, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 230, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 270, topy, 20, 20)
+            G.FillEllipse(rec5, 110, topy, 20, 20)
+            G.FillEllipse(rec5, 150, topy, 20, 20)
+            G.FillEllipse(rec5, 190, topy, 20, 20)
+            G.FillEllipse(rec5, 230, topy, 20, 20)
+            G.FillEllipse(rec5, 270, topy, 20, 20)
         Else
             ' With a second mat, the cracks run downward from topy + bottomsteel to the deck
             ' bottom, with kinks at 1/6 and 1/3 of the depth left below that level. For example,
@@ -238,29 +243,34 @@ Partial Public Class form1Dresults
                 topy4 = 100 + coverdepth * 2 / 3
                 topy2 = 100
             End If
-            tabanimation.CreateGraphics().FillEllipse(rec5, 110, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 150, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 190, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 230, topy, 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(rec5, 270, topy, 20, 20)
+            G.FillEllipse(rec5, 110, topy, 20, 20)
+            G.FillEllipse(rec5, 150, topy, 20, 20)
+            G.FillEllipse(rec5, 190, topy, 20, 20)
+            G.FillEllipse(rec5, 230, topy, 20, 20)
+            G.FillEllipse(rec5, 270, topy, 20, 20)
             ' In the no-second-mat case, bottomsteel is 0, so each crack starts at the top bar
             ' itself.
-            tabanimation.CreateGraphics().DrawLine(thicpen, 120, topy + bottomsteel, 130, topy3)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 130, topy3, 115, topy4)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 115, topy4, 120, topy2)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 160, topy + bottomsteel, 150, topy4)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 150, topy4, 155, topy3)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 155, topy3, 165, topy2)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 200, topy + bottomsteel, 195, topy4)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 195, topy4, 210, topy3)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 210, topy3, 200, topy2)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 240, topy + bottomsteel, 250, topy4)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 250, topy4, 245, topy3)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 245, topy3, 255, topy2)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 280, topy + bottomsteel, 270, topy4)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 270, topy4, 283, topy3)
-            tabanimation.CreateGraphics().DrawLine(thicpen, 283, topy3, 272, topy2)
+            G.DrawLine(thicpen, 120, topy + bottomsteel, 130, topy3)
+            G.DrawLine(thicpen, 130, topy3, 115, topy4)
+            G.DrawLine(thicpen, 115, topy4, 120, topy2)
+            G.DrawLine(thicpen, 160, topy + bottomsteel, 150, topy4)
+            G.DrawLine(thicpen, 150, topy4, 155, topy3)
+            G.DrawLine(thicpen, 155, topy3, 165, topy2)
+            G.DrawLine(thicpen, 200, topy + bottomsteel, 195, topy4)
+            G.DrawLine(thicpen, 195, topy4, 210, topy3)
+            G.DrawLine(thicpen, 210, topy3, 200, topy2)
+            G.DrawLine(thicpen, 240, topy + bottomsteel, 250, topy4)
+            G.DrawLine(thicpen, 250, topy4, 245, topy3)
+            G.DrawLine(thicpen, 245, topy3, 255, topy2)
+            G.DrawLine(thicpen, 280, topy + bottomsteel, 270, topy4)
+            G.DrawLine(thicpen, 270, topy4, 283, topy3)
+            G.DrawLine(thicpen, 283, topy3, 272, topy2)
         End If
+        G.Dispose()
+        rec5.Dispose()
+        rec6.Dispose()
+        rec7.Dispose()
+        thicpen.Dispose()
     End Sub
     Private Sub cmdstopanimation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstopanimation.Click
         conctimer.Enabled = False
