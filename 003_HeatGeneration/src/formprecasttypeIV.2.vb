@@ -401,9 +401,12 @@ Partial Public Class formprecasttypeIV
     End Sub
 
     Private Sub formrectfootingfinite_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' Load runs once per instance, so hiding and reshowing adds no duplicate handlers.
+        ' Load runs once per instance, so hiding and reshowing adds no duplicate handlers. The
+        ' handlers draw on this form, so the timers raise Elapsed on its thread.
         AddHandler delaytimernew.Elapsed, AddressOf ondelaytimernew
         AddHandler conctemptimer.Elapsed, AddressOf onconctemptimer
+        delaytimernew.SynchronizingObject = Me
+        conctemptimer.SynchronizingObject = Me
     End Sub
 
     Private Sub cmdback_Click(sender As System.Object, e As System.EventArgs) Handles cmdback.Click

@@ -199,11 +199,6 @@ Partial Public Class formprecasttypeIV
         ' mid-run.
         If conctemptimer.Enabled = True Then Exit Sub
 
-        ' Timers.Timer handlers can run off the UI thread, and the handlers below set control
-        ' properties such as lbltemptime.Text. This switches off the cross-thread check that would
-        ' otherwise throw for those calls.
-        Control.CheckForIllegalCrossThreadCalls = False
-
         delaytheanimationbuttonnew()
     End Sub
 
