@@ -156,6 +156,9 @@ Partial Public Class formrectprecastfinite
         AddHandler delaytimer.Elapsed, AddressOf ondelaytimer
         AddHandler delaytimernew.Elapsed, AddressOf ondelaytimernew
         AddHandler conctemptimer.Elapsed, AddressOf onconctemptimer
+        ' The temperature animation draws on this form, so its timers raise Elapsed on its thread.
+        delaytimernew.SynchronizingObject = Me
+        conctemptimer.SynchronizingObject = Me
     End Sub
     ''' <summary>
     ''' this function hides this form

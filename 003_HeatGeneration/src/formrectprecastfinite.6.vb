@@ -143,7 +143,6 @@ Partial Public Class formrectprecastfinite
 
     Private Sub cmdanimatetemp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdanimatetemp.Click
         If conctemptimer.Enabled = False Then
-            CheckForIllegalCrossThreadCalls = False
             delaytheanimationbuttonnew()
         End If
     End Sub
