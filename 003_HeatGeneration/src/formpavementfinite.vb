@@ -1992,7 +1992,8 @@ Public Class formpavementfinite
             End With
         End If
         showtempscale()
-        chtanimatetemp.Titles(1).Text = "Temp. vs. depth"
+        ' The chart is made without titles, so the title is added on the first run.
+        If chtanimatetemp.Titles.Count = 0 Then chtanimatetemp.Titles.Add("Temp. vs. depth")
         conctemptimer.Interval = 100
         conctemptimer.Enabled = True
     End Sub
