@@ -259,9 +259,12 @@ Public Class formpavementfinite
         formtoc.frminputcheck.Show()
     End Sub
     Private Sub formpavementfinite_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' System.Timers.Timer raises Elapsed on thread-pool threads, not the UI thread.
+        ' System.Timers.Timer raises Elapsed on thread-pool threads unless SynchronizingObject is
+        ' set. The handlers draw on this form, so they are raised on its thread.
         AddHandler conctemptimer.Elapsed, New System.Timers.ElapsedEventHandler(AddressOf onconctemptimer)
         AddHandler delaytimer.Elapsed, New System.Timers.ElapsedEventHandler(AddressOf ondelaytimer)
+        conctemptimer.SynchronizingObject = Me
+        delaytimer.SynchronizingObject = Me
     End Sub
     Sub getweatherdata()
         Dim i, j As Integer
@@ -1945,9 +1948,6 @@ Public Class formpavementfinite
 
         If Not conctemptimer.Enabled = True Then
             chtanimatetemp.Visible = True
-            ' The timer handlers draw on controls from thread-pool threads. This switch turns off
-            ' the cross-thread check that would otherwise throw.
-            CheckForIllegalCrossThreadCalls = False
             delaytheanimationbutton()
         End If
 
