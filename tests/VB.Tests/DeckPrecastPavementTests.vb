@@ -95,6 +95,27 @@ Public Class DeckPrecastPavementTests
         Assert.True(strength.Last() > strength(strength.Length \ 4))
     End Sub
 
+    ''' <summary>Runs the temperature animation for a second; its ticks come on the thread that owns the form.</summary>
+    Private Shared Sub animatesonitsthread(ByVal results As Object)
+        Dim timer = field(Of Timers.Timer)(results, "conctemptimer"), threads As New List(Of Integer)
+        Dim record As Timers.ElapsedEventHandler = Sub()
+                                                       SyncLock threads
+                                                           threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                                                       End SyncLock
+                                                   End Sub
+        AddHandler timer.Elapsed, record
+        results.GetType().GetMethod("cmdanimatetemp_Click", members).Invoke(results, New Object() {results, EventArgs.Empty})
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop Until watch.Elapsed.TotalSeconds > 1.5
+        results.GetType().GetMethod("cmdstopanimatetemp_Click", members).Invoke(results, New Object() {results, EventArgs.Empty})
+        RemoveHandler timer.Elapsed, record
+        Assert.NotEmpty(threads)
+        Assert.All(threads, Sub(t) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, t))
+    End Sub
+
     Private Shared Function allcontrols(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(allcontrols(c)))
     End Function
@@ -177,6 +198,7 @@ Public Class DeckPrecastPavementTests
         newanalysis("radprecastconcretebeam", 12)
         Dim girder = analyse(HeatGeneration.formtoc.frmprecasttypeIV)
         heatsandgains(girder, "chttemp", "chtmature", "chtcompstrength")
+        animatesonitsthread(girder)
         ' The text export writes one value under each heading.
         Dim file = IO.Path.Combine(folder, "typeIV_temperatures.txt")
         girder.exportrectcoltext(file)
@@ -224,6 +246,7 @@ Public Class DeckPrecastPavementTests
         newanalysis("radprecastconcretebeam", 11)
         Dim beam = analyse(HeatGeneration.formtoc.frmrectprecastfinite)
         heatsandgains(beam, "Chttemp", "chtmature", "chtfc")
+        animatesonitsthread(beam)
         ' Nurse-Saul maturity over the 72 hours lies between 72 hours at the coldest and at the
         ' hottest concrete temperature charted.
         Dim hottest = series(control(beam, "Chttemp"), 0).Max(), coldest = series(control(beam, "Chttemp"), 1).Min()
@@ -311,6 +334,7 @@ Public Class DeckPrecastPavementTests
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
+        animatesonitsthread(pavement)
         Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
         ' The strongest and the weakest strengths are in psi: a + b log10(M) of the strongest and
