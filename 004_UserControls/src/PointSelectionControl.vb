@@ -501,7 +501,6 @@ Public Class PointSelectionControl
                 End If
 
 
-                displayHeight = _columnHeightLarge / rectheight * (ypoint - pictopedge)
                 lblcoreY.Text = "down"
                 drawncore = True
                 core = New Point(xpoint, ypoint)
@@ -533,7 +532,11 @@ Public Class PointSelectionControl
                     displayHeight = _columnHeightLarge
                 End If
                 lbledgeX.Text = "from middle"
-                displayHeight = _columnHeightLarge / rectheight * (ypoint - pictopedge)
+                If ypoint <= 231 Then
+                    displayHeight = (_columnHeightLarge - _columnHeightSmall) / (231 - pictopedge) * (ypoint - pictopedge)
+                Else
+                    displayHeight = _columnHeightSmall / (picbottomedge - 231) * (ypoint - 231) + (_columnHeightLarge - _columnHeightSmall)
+                End If
                 lbledgeY.Text = "down"
                 drawnedge = True
                 edge = New Point(xpoint, ypoint)

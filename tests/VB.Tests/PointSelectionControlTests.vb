@@ -53,6 +53,24 @@ Public Class PointSelectionControlTests
     End Sub
 
     <Fact>
+    Public Sub ClickOnTheTShapedCapMeasuresDepthAsTypedPointsAreDrawn()
+        Dim control As New PointSelectionControl With {.Coeff_columnWidthLarge = 2.44, .Coeff_columnHeightLarge = 2.0,
+            .Coeff_columnWidthSmall = 0.74, .Coeff_columnHeightSmall = 1.0}
+        control.selectComboBox("T Shaped Cap")
+        AddHandler control.UpdatePoint, Sub(x, y, core, metric) raised.Add({x, y, core})
+        control.valueentered(0, 1.0, "from center", "down", False)
+        Assert.Equal(New Point(275, 231), control.core)     ' a typed depth of 1.0 is drawn at y = 231
+        control.selectcore = True
+        control.imageClicked(275, 231)          ' the flange top: 2.0 - 1.0 down
+        control.selectedge = True
+        control.imageClicked(397, 246)          ' 15 of the 75 flange pixels further down
+        Assert.Equal(3, raised.Count)
+        Assert.Equal(1.0, raised(1)(1), 6)
+        Assert.Equal(1.22, raised(2)(0), 6)
+        Assert.Equal(1.2, raised(2)(1), 6)
+    End Sub
+
+    <Fact>
     Public Sub ThermocoupleExportWritesTheTemperatures()
         Dim control = BentCap("Metric")
         Dim file = IO.Path.GetTempFileName()
