@@ -197,12 +197,14 @@ Partial Public Class formDefaultValues
             'Catch file already open error
             Try
                 FileOpen(5, diWeatherFile.FullName & "\" & fiWeatherfile.Name, OpenMode.Input)
-            Catch objException As System.Exception
-                MsgBox("You have the file already open.  You must close the weather file in order to use it.")
-            Finally
                 ' Input reads only the first field, up to the first comma or line end. That field
                 ' must equal the marker exactly, including case, or the file is skipped.
                 Input(5, infoidentifier)
+            Catch objException As System.Exception
+                MsgBox("You have the file already open.  You must close the weather file in order to use it.")
+                ' A file that cannot be opened or read is skipped, not judged by the last file's marker.
+                infoidentifier = " "
+            Finally
                 If infoidentifier = "This is a concrete durability center weather file" Then
                     'Only create array if file is our weatherfile, otherwise the array is empty and an error is thrown
                     tarray = Split(fiWeatherfile.Name, ".")
@@ -358,8 +360,8 @@ Partial Public Class formDefaultValues
         nudsilicacontent.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputssilicafumecontent * flngformatconversion, 1)
         nuduffacontent.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsultrafinecontent * flngformatconversion, 1)
 
-        nudcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscCaO * flngformatconversion, 1)
-        nudfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfCaO * flngformatconversion, 1)
+        nudcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscCaO, 1)
+        nudfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfCaO, 1)
 
         cbocash.Text = trueorfalse2(formtoc.frmGeneral.deffrmmixtureproportioninputsclasscchecked)
         cbofash.Text = trueorfalse2(formtoc.frmGeneral.deffrmmixtureproportioninputsclassfchecked)
@@ -405,8 +407,8 @@ Partial Public Class formDefaultValues
         nudpanelsilicacontent.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionssilicafumecontent * flngformatconversion, 1)
         nudpaneluffacontent.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsultrafinecontent * flngformatconversion, 1)
 
-        nudpanelcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO * flngformatconversion, 1)
-        nudpanelfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO * flngformatconversion, 1)
+        nudpanelcashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscCaO, 1)
+        nudpanelfashCaO.Text = Math.Round(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfCaO, 1)
 
         cbopanelcash.Text = trueorfalse2(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclasscchecked)
         cbopanelfash.Text = trueorfalse2(formtoc.frmGeneral.deffrmprecastpanelmixproportionsclassfchecked)

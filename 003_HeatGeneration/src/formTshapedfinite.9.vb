@@ -114,9 +114,10 @@ Partial Public Class formTshapedfinite
                 If SaveFileDialog.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 Else
-                    Call exportrectcoltext(SaveFileDialog.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -150,7 +151,8 @@ Partial Public Class formTshapedfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

@@ -259,9 +259,12 @@ Public Class formpavementfinite
         formtoc.frminputcheck.Show()
     End Sub
     Private Sub formpavementfinite_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' System.Timers.Timer raises Elapsed on thread-pool threads, not the UI thread.
+        ' System.Timers.Timer raises Elapsed on thread-pool threads unless SynchronizingObject is
+        ' set. The handlers draw on this form, so they are raised on its thread.
         AddHandler conctemptimer.Elapsed, New System.Timers.ElapsedEventHandler(AddressOf onconctemptimer)
         AddHandler delaytimer.Elapsed, New System.Timers.ElapsedEventHandler(AddressOf ondelaytimer)
+        conctemptimer.SynchronizingObject = Me
+        delaytimer.SynchronizingObject = Me
     End Sub
     Sub getweatherdata()
         Dim i, j As Integer
@@ -1463,6 +1466,8 @@ Public Class formpavementfinite
     End Sub
     Sub calcfiniteafterblanketremoval()
         constructionstage = 3
+        ' The blanket is off, so calca0 cuts node 1 from the concrete surface.
+        blanketon = False
         issurfacerough = True
         topsurfacealpha = alphaconc
         topsurfaceemm = emmconc
@@ -1943,9 +1948,6 @@ Public Class formpavementfinite
 
         If Not conctemptimer.Enabled = True Then
             chtanimatetemp.Visible = True
-            ' The timer handlers draw on controls from thread-pool threads. This switch turns off
-            ' the cross-thread check that would otherwise throw.
-            CheckForIllegalCrossThreadCalls = False
             delaytheanimationbutton()
         End If
 
@@ -1990,7 +1992,8 @@ Public Class formpavementfinite
             End With
         End If
         showtempscale()
-        chtanimatetemp.Titles(1).Text = "Temp. vs. depth"
+        ' The chart is made without titles, so the title is added on the first run.
+        If chtanimatetemp.Titles.Count = 0 Then chtanimatetemp.Titles.Add("Temp. vs. depth")
         conctemptimer.Interval = 100
         conctemptimer.Enabled = True
     End Sub

@@ -904,9 +904,10 @@ Partial Public Class formrectcolumnfinite
                 If SaveFileDialog.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 Else
-                    Call exportrectcoltext(SaveFileDialog.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -937,7 +938,8 @@ Partial Public Class formrectcolumnfinite
                 Else
                     Call exportrectcoltext(SaveFileDialog.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

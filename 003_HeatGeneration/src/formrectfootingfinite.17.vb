@@ -403,7 +403,8 @@ Partial Public Class formrectfootingfinite
                 Else
                     Call exportrectcoltext(dlgsave.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -420,9 +421,10 @@ Partial Public Class formrectfootingfinite
                 If dlgsave.FilterIndex = 1 Then
                     Call PointSelectionControl1.exportthermocoupleexcel(coreTemps, edgeTemps, dlgsave.FileName)
                 Else
-                    Call exportrectcoltext(dlgsave.FileName)
+                    Call PointSelectionControl1.exportthermocoupletext(coreTemps, edgeTemps, dlgsave.FileName)
                 End If
-            Catch
+            Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

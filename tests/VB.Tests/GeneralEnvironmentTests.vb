@@ -179,6 +179,64 @@ Public Class GeneralEnvironmentTests
         Assert.NotEqual(Color.MediumSeaGreen, inputs.First(Function(row) row.Text = "Life Cycle Analysis Duration").BackColor)
         Assert.Single(inputs, Function(row) row.Text = "Coarse Agg. type")
         Assert.Single(inputs, Function(row) row.Text = "Fine Agg. type")
+
+        ' Tools > Rietveld and phases entered by hand: each phase row is flagged by its own
+        ' content, whatever C3S.
+        Dim toc As HeatGeneration.formtoc = HeatGeneration.My.MyProject.Forms.formtoc
+        GetType(HeatGeneration.formtoc).GetMethod("mnuRietveld_Click", nonpublic).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        control(HeatGeneration.formtoc.frmmaterialinputs, "cbomanualcement").Checked = True
+        Try
+            HeatGeneration.formtoc.frmmaterialinputs.C3S = 0
+            HeatGeneration.formtoc.frmmaterialinputs.bassanite = 0
+            GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(check, New Object() {EventArgs.Empty})
+            Assert.NotEqual(Color.Red, inputs.First(Function(row) row.Text = "Alite content").BackColor)
+            Assert.Equal(Color.Red, inputs.First(Function(row) row.Text = "Bassanite content").BackColor)
+        Finally
+            control(HeatGeneration.formtoc.frmmaterialinputs, "cbomanualcement").Checked = False
+            GetType(HeatGeneration.formtoc).GetMethod("mnuBogue_Click", nonpublic).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ManualChlorideThresholdsStayWhenTheSteelOrTheDeckChanges()
+        ' File > New, mass concrete; thresholds typed by hand, then other steel, amines and esters,
+        ' a pan deck and a precast panel ticked and unticked.
+        newmassconcrete()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkmanualClthresshold").Checked = True
+        control(corrosion, "nudtopClthresshold").Value = 0.5D
+        control(corrosion, "nudbottomClthresshold").Value = 0.6D
+        control(corrosion, "cbotypetopmatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "radaminesandesters").Checked = True
+        HeatGeneration.formtoc.frmshape.optshape(8)
+        control(HeatGeneration.formtoc.frmdeckdimensions, "chkprecastpanel").Checked = True
+        control(HeatGeneration.formtoc.frmdeckdimensions, "chkprecastpanel").Checked = False
+        Assert.Equal(0.5D, control(corrosion, "nudtopClthresshold").Value)
+        Assert.Equal(0.6D, control(corrosion, "nudbottomClthresshold").Value)
+        ' Unticked, the thresholds follow the steel again.
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        Assert.Equal(CDec(corrosion.getsteelClthresshold("316 Stainless Steel", 0, True)), control(corrosion, "nudtopClthresshold").Value)
+    End Sub
+
+    <Fact>
+    Public Sub PanelHydrationParametersComeFromThePanelMix()
+        ' File > New, mass concrete; the panel mix alone gets class F ash at 25 % CaO, a low range
+        ' water reducer and an accelerator. The same mix as the main mix gives the same parameters.
+        newmassconcrete()
+        Dim material = HeatGeneration.formtoc.frmmaterialinputs
+        Dim panel As Double() = Nothing
+        For Each mix In {HeatGeneration.formtoc.frmprecastpanelmixproportions, HeatGeneration.formtoc.frmmixtureproportioninputs}
+            control(mix, "cboclassf").Checked = True
+            control(mix, "txtclassf").Text = "150"
+            control(mix, "txtclassfCaO").Text = "25"
+            control(mix, "chklowrange").Checked = True
+            control(mix, "chkaccelerator").Checked = True
+            material.assignsealalphabetatau()
+            If panel Is Nothing Then panel = {material.sealalpha, material.sealbeta, material.sealtau}
+        Next
+        material.assignalphabetatau()
+        Assert.Equal(panel, {material.alpha, material.beta, material.tau})
     End Sub
 
     <Fact>
