@@ -342,7 +342,7 @@ Partial Public Class formrectfootingfinite
                     exterioradtotconvection = exteriorair * Ts + alphaconc * (airemmisivity + 0) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                     exteriorradiationtotemp1 = exteriorair * oldT3d(i, J, K) + emmconc * bolt * (oldT3d(i, J, K) + 273) ^ 4
                     q3d(i, J, K) = deltax3d(i, J, K) * deltaz3d(i, J, K) * (exterioradtotconvection - exteriorradiationtotemp1) + s3d(i, J, K) * deltax3d(i, J, K) * deltay3d(i, J, K) * deltaz3d(i, J, K)
-                ElseIf i = 2 And J = N And K = O Then ' footing front exterior corner for the sill plate and other framing toward the interior.
+                ElseIf i = 2 And (J = N Or K = O) Then ' footing front exterior corner for the sill plate and other framing toward the interior, and the top edges.
                     exteriorair = characlength * 0.27820808696020616 * ((Ts + oldT3d(i, J, K)) / 2 + 17.8) ^ -0.181 * Abs(oldT3d(i, J, K) - Ts) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
                     exteriorair = exteriorair * toproughness
                     exterioradtotconvection = exteriorair * Ts + alphaform * (airemmisivity + 0) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
@@ -354,6 +354,9 @@ Partial Public Class formrectfootingfinite
                     inteionradiationtotemp1 = exteriorair * oldT3d(i, J, K) + emmform * bolt * (oldT3d(i, J, K) + 273) ^ 4
                     exteriorradiationtotemp2 = exteriorair * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcallength
                     intheatradiationtotemp2 = exteriorair * oldT3d(i, J, K) + emmform * bolt * (oldT3d(i, J, K) + 273) ^ 4
+                    ' A top edge node has only the side face it lies on.
+                    If J < N Then inteionradiationtotemp1 = intheattotconvection
+                    If K < O Then intheatradiationtotemp2 = exteriorradiationtotemp2
                     q3d(i, J, K) = deltax3d(i, J, K) * deltaz3d(i, J, K) * (exterioradtotconvection - exteriorradiationtotemp1) + deltay3d(i, J, K) * deltaz3d(i, J, K) * (intheattotconvection - inteionradiationtotemp1) + deltax3d(i, J, K) * deltay3d(i, J, K) * (exteriorradiationtotemp2 - intheatradiationtotemp2)
                 ElseIf i > 2 And J = N And K < O And i <= concbottom Then 'This is surface A
                     exteriorair = characlength * 0.27820808696020616 * ((Ts + oldT3d(i, J, K)) / 2 + 17.8) ^ -0.181 * Abs(oldT3d(i, J, K) - Ts) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5

@@ -31,10 +31,10 @@ Partial Public Class formrectfootingfinite
                     End If
 
 
-                    ' The ElseIf chain stops at the first match: top face, top corner, j side, k
-                    ' side, vertical edge, interior. A node that matches no branch, such as i = 1
-                    ' or an interior node below concbottom, leaves q3d unchanged from its earlier
-                    ' value.
+                    ' The ElseIf chain stops at the first match: top face, top corner and top
+                    ' edges, j side, k side, vertical edge, interior. A node that matches no
+                    ' branch, such as i = 1 or an interior node below concbottom, leaves q3d
+                    ' unchanged from its earlier value.
                     If i = 2 And j < N - 1 And k < O - 1 Then
 
                         ' Scales the base coefficient by film temperature, temperature difference
@@ -57,7 +57,7 @@ Partial Public Class formrectfootingfinite
                         ' by the full node volume.
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + s3d(i, j, k) * deltax3d(i, j, k) * deltay3d(i, j, k) * deltaz3d(i, j, k)
 
-                    ElseIf i = 2 And j = N - 1 And k = O - 1 Then 'top node corner
+                    ElseIf i = 2 And (j = N - 1 Or k = O - 1) Then 'top node corner and top edges
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
                         TcoefO = TcoefO * toproughness
@@ -65,7 +65,8 @@ Partial Public Class formrectfootingfinite
                         ' The corner exchanges through three faces. These are the top (deltax ×
                         ' deltaz), the j side (deltay × deltaz, sun scaled by formsolarcalwidth)
                         ' and the k side (deltax × deltay, sun scaled by formsolarcallength), each
-                        ' with its own gain and loss pair.
+                        ' with its own gain and loss pair. A top edge node has the top and one
+                        ' side.
                         Tempheff1 = TcoefO * Ts + alphaform * (airemmisivity + 0) * bolt * (Tsapp + 273) ^ 4 + alphaconc * solar
                         Tempheff2 = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
 
@@ -75,6 +76,9 @@ Partial Public Class formrectfootingfinite
                         Tempheff3 = TcoefO * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * formsolarcallength
                         emmef = (TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4)
 
+                        ' A top edge node has only the side face it lies on.
+                        If j < N - 1 Then TempRadHeff2 = TempRadHeff1
+                        If k < O - 1 Then emmef = Tempheff3
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + deltay3d(i, j, k) * deltaz3d(i, j, k) * (TempRadHeff1 - TempRadHeff2) + deltax3d(i, j, k) * deltay3d(i, j, k) * (Tempheff3 - emmef) + s3d(i, j, k) * deltax3d(i, j, k) * deltay3d(i, j, k) * deltaz3d(i, j, k)
 
                     ElseIf i > 2 And j = N - 1 And k < O - 1 And i <= concbottom Then
@@ -176,7 +180,7 @@ Partial Public Class formrectfootingfinite
 
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2)
 
-                    ElseIf i = 1 And j = N And k = O Then 'top node corner
+                    ElseIf i = 1 And (j = N Or k = O) Then 'top node corner and top edges
 
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
@@ -194,6 +198,9 @@ Partial Public Class formrectfootingfinite
                         emmef = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
 
 
+                        ' A top edge node has only the side face it lies on.
+                        If j < N Then TempRadHeff2 = TempRadHeff1
+                        If k < O Then emmef = Tempheff3
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + deltay3d(i, j, k) * deltaz3d(i, j, k) * (TempRadHeff1 - TempRadHeff2) + deltax3d(i, j, k) * deltay3d(i, j, k) * (Tempheff3 - emmef)
 
                     ElseIf i > 1 And j = N And k < O And i <= concbottom Then
@@ -286,7 +293,7 @@ Partial Public Class formrectfootingfinite
 
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2)
 
-                    ElseIf i = 1 And j = N - 1 And k = O - 1 Then 'top node corner
+                    ElseIf i = 1 And (j = N - 1 Or k = O - 1) Then 'top node corner and top edges
 
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
@@ -304,6 +311,9 @@ Partial Public Class formrectfootingfinite
                         emmef = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
 
 
+                        ' A top edge node has only the side face it lies on.
+                        If j < N - 1 Then TempRadHeff2 = TempRadHeff1
+                        If k < O - 1 Then emmef = Tempheff3
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + deltay3d(i, j, k) * deltaz3d(i, j, k) * (TempRadHeff1 - TempRadHeff2) + deltax3d(i, j, k) * deltay3d(i, j, k) * (Tempheff3 - emmef) + s3d(i, j, k) * deltax3d(i, j, k) * deltay3d(i, j, k) * deltaz3d(i, j, k)
 
                     ElseIf i > 1 And j = N - 1 And k < O - 1 And i <= concbottom Then
@@ -398,7 +408,7 @@ Partial Public Class formrectfootingfinite
 
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + s3d(i, j, k) * deltax3d(i, j, k) * deltay3d(i, j, k) * deltaz3d(i, j, k)
 
-                    ElseIf i = 2 And j = N - 1 And k = O - 1 Then 'top node corner
+                    ElseIf i = 2 And (j = N - 1 Or k = O - 1) Then 'top node corner and top edges
 
 
                         TcoefO = TcoefO * 0.27820808696020616 * ((Ts + oldT3d(i, j, k)) / 2.0 + 17.8) ^ ( - 0.181) * Math.Abs(oldT3d(i, j, k) - Ts) ^ (0.266) * (1.0 + 2.8566 * wind) ^ (0.5)
@@ -416,6 +426,9 @@ Partial Public Class formrectfootingfinite
                         emmef = TcoefO * oldT3d(i, j, k) + emmform * bolt * (oldT3d(i, j, k) + 273) ^ 4
 
 
+                        ' A top edge node has only the side face it lies on.
+                        If j < N - 1 Then TempRadHeff2 = TempRadHeff1
+                        If k < O - 1 Then emmef = Tempheff3
                         q3d(i, j, k) = deltax3d(i, j, k) * deltaz3d(i, j, k) * (Tempheff1 - Tempheff2) + deltay3d(i, j, k) * deltaz3d(i, j, k) * (TempRadHeff1 - TempRadHeff2) + deltax3d(i, j, k) * deltay3d(i, j, k) * (Tempheff3 - emmef) + s3d(i, j, k) * deltax3d(i, j, k) * deltay3d(i, j, k) * deltaz3d(i, j, k)
 
                     ElseIf i > 2 And j = N - 1 And k < O - 1 And i <= concbottom Then

@@ -292,6 +292,17 @@ Public Class RectFootingTests
             f.calcqaftercureblanketsteelforms3d()
             Assert.Equal(timber, field(Of Double(,,))(f, "q3d")(1, 1, 1), 9)
         Next
+        ' In every 3-D stage the top nodes along the side face and along the end face lose heat
+        ' to colder air, as the top corner between them does.
+        f.Ts = 10 : f.Tsapp = 10
+        Dim q3d = field(Of Double(,,))(f, "q3d")
+        Dim stages As Action() = {AddressOf f.calcqbeforeblanket3d, AddressOf f.calcqbeforeblanketsteelforms3d, AddressOf f.calcqaftercureblanket3d, AddressOf f.calcqaftercureblanketsteelforms3d, AddressOf f.calcqafterformremoval3d}
+        Dim tops = {2, 2, 1, 1, 2}, steelforms = {0, 1, 0, 1, 1}
+        For s = 0 To 4
+            Array.Clear(q3d, 0, q3d.Length)
+            stages(s)()
+            Assert.True(q3d(tops(s), 5 - steelforms(s), 1) < 0 And q3d(tops(s), 1, 4 - steelforms(s)) < 0, "stage " & s & ": a top edge node exchanges nothing")
+        Next
     End Sub
 
     <Fact>
