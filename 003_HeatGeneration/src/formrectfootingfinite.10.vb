@@ -270,6 +270,7 @@ Partial Public Class formrectfootingfinite
             timetoblanketontop = time - 1
             timechartblanketontop = (time - 1) / numtimes
             cureblanketontop = True
+            toproughness = sides
 
             For temp = 1 To CLng(Fix(CDec((beforeremoval * 3600.0) / deltatconc))) Step 1
                 Call calckandCp2d()
@@ -520,7 +521,7 @@ Partial Public Class formrectfootingfinite
             timetoblanketontop = time - 1
             timechartblanketontop = (time - 1) / numtimes
             cureblanketontop = True
-            ' Only the steel-form path changes the top roughness here. The timber path keeps 1.52.
+            ' The plastic under the blanket sets the top roughness, as in the timber path.
             toproughness = sides
 
             For temp = 1 To CLng(Fix(CDec((beforeremoval * 3600.0) / deltatconc))) Step 1
@@ -556,6 +557,7 @@ Partial Public Class formrectfootingfinite
             timetoblanketontop = time - 1
             timechartblanketontop = (time - 1) / numtimes
             cureblanketontop = True
+            toproughness = sides
             For temp = 1 To CLng(Fix(CDec((beforeremoval * 3600.0) / deltatconc))) Step 1
                 Call calckandCp3d()
                 Call calca03d()
@@ -895,6 +897,7 @@ Partial Public Class formrectfootingfinite
 
             Next
             sealslabcureblanketon = True
+            toproughness = sides
             ' In the timber path this is set once here and set again after the footing stage. The
             ' later value is the one that remains.
             timetoblanketontop = time - 1
@@ -918,6 +921,7 @@ Partial Public Class formrectfootingfinite
             sealslabcureblanketon = False
             ' The footing is placed on the slab here, as in the steel path.
             footingonsealslab = True
+            toproughness = 1.52
             Call calckandCp2dsealslab()
             Call calcap2dsealslab()
 
@@ -938,6 +942,7 @@ Partial Public Class formrectfootingfinite
             timetoblanketontop = time - 1
             timechartblanketontop = (time - 1) / numtimes
             cureblanketontop = True
+            toproughness = sides
 
             For temp = 1 To CLng(Fix(CDec((beforeremoval * 3600.0) / deltatconc))) Step 1
                 Call calckandCp2dsealslab()

@@ -40,9 +40,9 @@ Public Class RectFootingTests
     ''' <summary>
     ''' A new footing 2.4 x 1.5 x 3 m (8 x 5 x 10 ft) in timber forms, with a 3.6 x 0.6 m seal slab
     ''' cast 24 h before it, placed at 21 °C for three days at Houston, strength by equivalent age,
-    ''' analysed from the input check.
+    ''' black plastic under the top blanket if asked, analysed from the input check.
     ''' </summary>
-    Private Shared Sub analyse(ByVal model As String)
+    Private Shared Sub analyse(ByVal model As String, Optional ByVal plastic As Boolean = False)
         general.appstartuppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
         Assert.NotNull(toc)
         general.resetdefaults()
@@ -69,6 +69,7 @@ Public Class RectFootingTests
         Dim construction = HeatGeneration.formtoc.frmconstructioninputs
         construction.nudsealslabage.Value = 24
         construction.cboformtype.Text = "Wood"
+        control(construction, "chkfootblackplastic").Checked = plastic
         control(construction, "txtplacementtemp").Text = If(general.unittype = 1, "70", "21")
         control(HeatGeneration.formtoc.frmmechanicalproperties, "radequivalentage").Checked = True
 
@@ -139,6 +140,10 @@ Public Class RectFootingTests
         Dim T = footing.T, middle = CInt(footing.concbottom) \ 2 + 1
         Assert.True(T(middle, 1, peak) > T(middle, CInt(footing.concside), peak) + 1, "the side is not cooler than the core")
         Assert.True(T(middle, 1, peak) > T(2, 1, peak) + 1, "the top is not cooler than the core")
+        ' Black plastic under the top blanket smooths the top, in timber forms as in steel.
+        Dim rough = T(2, 1, 144)
+        analyse("2d", True)
+        Assert.True(Math.Abs(footing.T(2, 1, 144) - rough) > 0.01, "the plastic leaves the top as it was")
     End Sub
 
     <Fact>
@@ -196,6 +201,10 @@ Public Class RectFootingTests
         Assert.True(sidesun(steel, 2, CInt(footing.topcorner) - 1) > 0, "the footing's corner takes no sun on its side")
         Assert.True(sidesun(steel, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
         Assert.True(sidesun(timber, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
+        ' Black plastic under the slab's blanket smooths its top, in timber forms as in steel.
+        Dim rough = T(bottomcorner + 1, 1, placed - 12)
+        analyse("seal", True)
+        Assert.True(Math.Abs(footing.T(bottomcorner + 1, 1, placed - 12) - rough) > 0.01, "the plastic leaves the slab as it was")
     End Sub
 
     ''' <summary>A small 2-D grid of this form's own layout, everything at 20 °C.</summary>
