@@ -41,10 +41,10 @@ Public Class PointSelectionControl
     Public undo As Stack(Of PictureBox)
 
     ''' <summary>
-    ''' Member dimensions are held in the currently displayed units, since engmet rescales them.
-    ''' They must be set before a member type is chosen, because ComboBox1_SelectedIndexChanged
-    ''' derives the spinner maxima from them. At 0 every clicked distance comes out 0 and typed
-    ''' points divide by zero.
+    ''' Member dimensions are held in metres whichever units are displayed; only the spinners
+    ''' show feet. They must be set before a member type is chosen, because
+    ''' ComboBox1_SelectedIndexChanged derives the spinner maxima from them. At 0 every clicked
+    ''' distance comes out 0 and typed points divide by zero.
     ''' </summary>
     Private _columnWidthLarge As Double = 0.0                             'diameter for circular column (meters)
     Public _columnHeightLarge As Double                           'height of column (meters)
@@ -999,8 +999,9 @@ Public Class PointSelectionControl
 
 
     ''' <summary>
-    ''' Swaps the unit system and rescales spinner values, maxima and the stored member dimensions
-    ''' together. The list always holds only the other unit, so choosing it acts as the toggle.
+    ''' Swaps the unit system and rescales spinner values and maxima together; the member
+    ''' dimensions stay in metres. The list always holds only the other unit, so choosing it
+    ''' acts as the toggle.
     ''' </summary>
     Private Sub engmet_SelectedIndexChanged(sender As Object, e As EventArgs) Handles engmet.SelectedIndexChanged
         If engmet.Text = "Metric" Then                                                     'switch to metric scale
@@ -1024,13 +1025,6 @@ Public Class PointSelectionControl
             uxCoreY.Maximum = uxCoreY.Maximum / 3.28083989501
             uxEdgeX.Maximum = uxEdgeX.Maximum / 3.28083989501
             uxEdgeY.Maximum = uxEdgeY.Maximum / 3.28083989501
-
-            ' The Coeff properties read back in the new units after a switch; for example, a 2.0
-            ' ft width becomes about 0.61 m.
-            _columnWidthLarge = _columnWidthLarge / 3.28083989501                                'convert to meters for analysis
-            _columnHeightLarge = _columnHeightLarge / 3.28083989501
-            _columnWidthSmall = _columnWidthSmall / 3.28083989501
-            _columnHeightSmall = _columnHeightSmall / 3.28083989501
 
 
         End If
@@ -1057,16 +1051,11 @@ Public Class PointSelectionControl
             uxEdgeX.Value = uxEdgeX.Value * 3.28083989501
             uxEdgeY.Value = uxEdgeY.Value * 3.28083989501
 
-            _columnWidthLarge = _columnWidthLarge * 3.28083989501                                'convert to feet
-            _columnHeightLarge = _columnHeightLarge * 3.28083989501
-            _columnWidthSmall = _columnWidthSmall * 3.28083989501
-            _columnHeightSmall = _columnHeightSmall * 3.28083989501
-
         End If
     End Sub
     ''' <summary>
-    ''' Takes the value as given, in the displayed units. The spinner maxima only follow after a
-    ''' member type is selected or reloadanalysis runs.
+    ''' Takes the value in metres, whichever units are displayed. The spinner maxima only follow
+    ''' after a member type is selected or reloadanalysis runs.
     ''' </summary>
     Public Property Coeff_columnWidthLarge As Double
         Get

@@ -53,6 +53,23 @@ Public Class PointSelectionControlTests
     End Sub
 
     <Fact>
+    Public Sub EnglishChosenAfterTheSizesScalesPointsOnce()
+        Dim circle As New PointSelectionControl With {.Coeff_columnWidthLarge = 1.03}
+        circle.selectComboBox("Circular Column")
+        circle.selectunits("English")
+        AddHandler circle.UpdatePointCircle, Sub(r, core, metric) raised.Add({r, core})
+        circle.selectedge = True
+        circle.imageClicked(303 - 50, 211)      ' 50 px from the centre: 0.5 m
+        Assert.Equal(0.5, raised(0)(0), 6)
+        Assert.Equal(0.5 * 3.28083989501, CDbl(circle.uxEdgeX.Value), 6)
+        Dim cap As New PointSelectionControl With {.Coeff_columnWidthLarge = 2.62, .Coeff_columnHeightLarge = 1.88}
+        cap.selectunits("English")
+        cap.selectComboBox("Rectangular Bent Cap")
+        cap.valueentered(3.28083989501, 1.64041994751, "right", "down", True)
+        Assert.Equal(New Point(254, 136), cap.edge)     ' 1 m right of x = 154, 0.5 m down from y = 86
+    End Sub
+
+    <Fact>
     Public Sub ClickOnTheTShapedCapMeasuresDepthAsTypedPointsAreDrawn()
         Dim control As New PointSelectionControl With {.Coeff_columnWidthLarge = 2.44, .Coeff_columnHeightLarge = 2.0,
             .Coeff_columnWidthSmall = 0.74, .Coeff_columnHeightSmall = 1.0}
