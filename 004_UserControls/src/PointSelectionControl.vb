@@ -385,8 +385,7 @@ Public Class PointSelectionControl
 
     End Sub
     ''' <summary>
-    ''' Uses the same frame as the rectangular footing. Here the spinners are set without unit
-    ''' scaling, and the event carries the values read back from them.
+    ''' Uses the same frame as the rectangular footing.
     ''' </summary>
     Private Sub PointDrawPSRF(ByVal xpoint As Single, ByVal ypoint As Single)
         Dim picleftedge As Integer = 151
@@ -397,6 +396,12 @@ Public Class PointSelectionControl
         Dim rectheight As Integer = picbottomedge - pictopedge
         Dim picmid As Integer = rectwidth / 2 + picleftedge
         Dim picmidy As Integer = rectheight / 2 + pictopedge
+        Dim unitconvert As Double
+        If metric = True Then
+            unitconvert = 1
+        Else
+            unitconvert = 3.28083989501
+        End If
 
 
         If xpoint >= picleftedge And xpoint <= picrightedge And ypoint >= pictopedge And ypoint <= picbottomedge Then    'point must be within width and length if pic
@@ -412,10 +417,10 @@ Public Class PointSelectionControl
                 lblcoreY.Text = "down"
                 drawncore = True
                 core = New Point(xpoint, ypoint)
-                uxCoreX.Value = displayWidth
-                uxCoreY.Value = displayHeight
+                uxCoreX.Value = displayWidth * unitconvert
+                uxCoreY.Value = displayHeight * unitconvert
                 selectcore = False
-                RaiseEvent UpdatePoint(Convert.ToDouble(uxCoreX.Value), Convert.ToDouble(uxCoreY.Value), True, metric)                'Send values from import interface
+                RaiseEvent UpdatePoint(displayWidth, displayHeight, True, metric)                'Send values from import interface
             End If
 
             If selectedge = True Then                                            'marks the edge temperature location
@@ -430,10 +435,10 @@ Public Class PointSelectionControl
                 lbledgeY.Text = "down"
                 drawnedge = True
                 edge = New Point(xpoint, ypoint)
-                uxEdgeX.Value = displayWidth
-                uxEdgeY.Value = displayHeight
+                uxEdgeX.Value = displayWidth * unitconvert
+                uxEdgeY.Value = displayHeight * unitconvert
                 selectedge = False
-                RaiseEvent UpdatePoint(Convert.ToDouble(uxEdgeX.Value), Convert.ToDouble(uxEdgeY.Value), False, metric)                'Send values from import interface
+                RaiseEvent UpdatePoint(displayWidth, displayHeight, False, metric)                'Send values from import interface
             End If
 
             imgmember.Refresh()

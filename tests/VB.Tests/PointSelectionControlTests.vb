@@ -70,6 +70,21 @@ Public Class PointSelectionControlTests
     End Sub
 
     <Fact>
+    Public Sub ClickOnThePartlySubmergedFootingShowsFeet()
+        Dim control As New PointSelectionControl
+        control.selectunits("English")
+        control.Coeff_columnWidthLarge = 2.46
+        control.Coeff_columnHeightLarge = 1.22
+        control.selectComboBox("Partially Submerged Rectangular Footing")
+        AddHandler control.UpdatePoint, Sub(x, y, core, metric) raised.Add({x, y, core})
+        control.selectcore = True
+        control.imageClicked(324, 197)          ' 50 px right of the middle, 61 px down
+        Assert.Equal(0.61 * 3.28083989501, CDbl(control.uxCoreY.Value), 6)
+        Assert.Equal(0.5, raised(0)(0), 6)
+        Assert.Equal(0.61, raised(0)(1), 6)
+    End Sub
+
+    <Fact>
     Public Sub ClickOnTheTShapedCapMeasuresDepthAsTypedPointsAreDrawn()
         Dim control As New PointSelectionControl With {.Coeff_columnWidthLarge = 2.44, .Coeff_columnHeightLarge = 2.0,
             .Coeff_columnWidthSmall = 0.74, .Coeff_columnHeightSmall = 1.0}
