@@ -679,8 +679,9 @@ Public Class PointSelectionControl
 
     ''' <summary>
     ''' Inverse of the rectangular click mapping: "right" counts from the left edge, "left" from the
-    ''' right edge, "down" from the top and "up" from the bottom. Example: _columnWidthLarge = 2.62
-    ''' and 0.46 "right" give 46 pixels from x = 154, so x = 200.
+    ''' right edge, "from center" or "from middle" from the middle (x = 285), "down" from the top
+    ''' and "up" from the bottom. Example: _columnWidthLarge = 2.62 and 0.46 "right" give 46
+    ''' pixels from x = 154, so x = 200.
     ''' </summary>
     Private Sub pointenteredDrawRC(ByVal xval As Single, ByVal yval As Single, ByVal widthtext As String, ByVal heighttext As String, ByVal drawedge As Boolean)
 
@@ -722,6 +723,9 @@ Public Class PointSelectionControl
             End If
             If widthtext = "left" Then
                 imagexval = picrightedge - xval / (_columnWidthLarge / rectwidth)
+            End If
+            If widthtext = "from center" Or widthtext = "from middle" Then
+                imagexval = xval / (_columnWidthLarge / rectwidth) + picmid
             End If
             imageyval = yval / (_columnHeightLarge / rectheight) + pictopedge
         End If

@@ -38,6 +38,8 @@ Public Class PointSelectionControlTests
         Assert.Equal(0.5, raised(0)(1), 5)
         Assert.False(raised(0)(2))
         Assert.False(raised(0)(3))
+        control.valueentered(3.28083989501, 1.64041994751, control.lblcoreX.Text, "down", False)
+        Assert.Equal(New Point(385, 136), control.core)     ' 1 m from the middle, as a click measures it
     End Sub
 
     <Fact>
