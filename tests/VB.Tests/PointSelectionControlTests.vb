@@ -114,5 +114,12 @@ Public Class PointSelectionControlTests
         Assert.Equal("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)", lines(2))
         Assert.Equal({"0.08", "30", "20", "10"}, lines(3).Split(vbTab))
         Assert.Equal({"0.17", "31.46", "22", "9.46"}, lines(4).Split(vbTab))
+        Dim english = BentCap("English")
+        english.selectcore = True
+        english.imageClicked(385, 180)          ' 1 m from the middle, 0.94 m down
+        english.exportthermocoupletext({0, 30.0, 0}, {0, 20.0, 0}, file)
+        lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.Equal("Core Location: 3.28 ft from middle, 3.08 ft down", lines(0))
     End Sub
 End Class
