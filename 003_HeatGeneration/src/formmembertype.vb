@@ -419,7 +419,7 @@ Public Class formmembertype
         formtoc.frmconstructioninputs.removalage = formtoc.frmGeneral.deffrmconstructioninputstxtremovalage
         formtoc.frmconstructioninputs.txtprecastformthickness.Text = formtoc.frmGeneral.deffrmconstructioninputstxtformthickness
         formtoc.frmconstructioninputs.chkfootclear.Checked = formtoc.frmGeneral.deffrmconstructioninputschkwhiteplasticwithtopblanket
-        formtoc.frmconstructioninputs.chkblackplastic.Checked = formtoc.frmGeneral.deffrmconstructioninputschkblackplasticwithtopblanket
+        formtoc.frmconstructioninputs.chkfootblackplastic.Checked = formtoc.frmGeneral.deffrmconstructioninputschkblackplasticwithtopblanket
         If formtoc.frmGeneral.unittype = unittypeenum.english Then
             ' Both branches enforce the same physical range. 0.25 × 0.176228 ≈ 0.04406 and 11.3489
             ' × 0.176228 ≈ 2, the same factor between the two units named in rvalueunit. In each

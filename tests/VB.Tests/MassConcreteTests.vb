@@ -167,6 +167,14 @@ Public Class MassConcreteTests
             Assert.False(stressed(1))
             Assert.True(stressed(CInt(footing.concbottom)))
         End If
+        ' New loads the footing's black plastic with blanket default into the footing's own box.
+        general.deffrmconstructioninputschkblackplasticwithtopblanket = True
+        toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        general.deffrmconstructioninputschkblackplasticwithtopblanket = False
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        Assert.Equal({False, True}, {CBool(control(construction, "chkblackplastic").Checked), CBool(control(construction, "chkfootblackplastic").Checked)})
     End Sub
 
     <Fact>
