@@ -218,6 +218,16 @@ Public Class MassConcreteTests
                            Return cap.solar
                        End Function
         Assert.InRange(sunlight(hour * 100 + 1), 0.9 * sunlight(hour * 100 - 1), sunlight(hour * 100 - 1))
+        ' Under the top blanket with steel side forms (no side form cells), a side concrete node keeps its generated heat.
+        cap.GetType().GetField("usewidthform", members).SetValue(cap, False)
+        Dim sideflux = Function()
+                           cap.calcqafterblanket()
+                           Return cap.q(3, cap.N - 1)
+                       End Function
+        Dim sideheat = cap.s(3, cap.N - 1) * cap.deltax(3, cap.N - 1) * cap.deltay(3, cap.N - 1), withsideheat = sideflux()
+        Assert.True(sideheat > 0)
+        cap.s(3, cap.N - 1) = 0
+        Assert.Equal(sideheat, withsideheat - sideflux(), 9)
     End Sub
 
     ''' <summary>
