@@ -8,7 +8,7 @@ Partial Public Class formcircularfinite
     ''' </summary>
     Public Sub showanimations(ByVal currenttime As Integer, ByVal coverdepth As Integer, ByVal timetocorrosioninitiation As Double)
         Dim g As Graphics
-        g = Me.CreateGraphics()
+        g = tabanimation.CreateGraphics()
         Dim j As Integer
         Dim maxconc As Double
         Dim conc As Double
@@ -56,57 +56,57 @@ Partial Public Class formcircularfinite
         ' which is brush q14. A negative conc matches no branch and leaves the earlier paint in
         ' place. If maxconc is 0, every non-negative conc takes the first branch.
         If conc >= maxconc Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq1, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq1, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 24 And conc < maxconc Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq2, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq2, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 23 And conc < maxconc / 25 * 24 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq3, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq3, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 22 And conc < maxconc / 25 * 23 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq4, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq4, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 21 And conc < maxconc / 25 * 22 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq5, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq5, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 20 And conc < maxconc / 25 * 21 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq6, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq6, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 19 And conc < maxconc / 25 * 20 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq7, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq7, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 18 And conc < maxconc / 25 * 19 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq8, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq8, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 17 And conc < maxconc / 25 * 18 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq9, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq9, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 16 And conc < maxconc / 25 * 17 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq10, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq10, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 15 And conc < maxconc / 25 * 16 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq11, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq11, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 14 And conc < maxconc / 25 * 15 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq12, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq12, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 13 And conc < maxconc / 25 * 14 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq13, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq13, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 12 And conc < maxconc / 25 * 13 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq14, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq14, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 11 And conc < maxconc / 25 * 12 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq15, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq15, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 10 And conc < maxconc / 25 * 11 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq16, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq16, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 9 And conc < maxconc / 25 * 10 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq17, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq17, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 8 And conc < maxconc / 25 * 9 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq18, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq18, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 7 And conc < maxconc / 25 * 8 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq19, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq19, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 6 And conc < maxconc / 25 * 7 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq20, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq20, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 5 And conc < maxconc / 25 * 6 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq21, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq21, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 4 And conc < maxconc / 25 * 5 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq22, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq22, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 3 And conc < maxconc / 25 * 4 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq23, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq23, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 2 And conc < maxconc / 25 * 3 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq24, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq24, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= maxconc / 25 * 1 And conc < maxconc / 25 * 2 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq25, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq25, mylocation, mylocation + 25, mydiameter, mydiameter)
         ElseIf conc >= 0 And conc < maxconc / 25 * 1 Then
-            tabanimation.CreateGraphics().FillEllipse(mysolidbrushq26, mylocation, mylocation + 25, mydiameter, mydiameter)
+            g.FillEllipse(mysolidbrushq26, mylocation, mylocation + 25, mydiameter, mydiameter)
         End If
 
         ' Only every fourth node below numnodes1D is painted, so node 1 is drawn only when
@@ -118,58 +118,63 @@ Partial Public Class formcircularfinite
             mylocation = 20 + (dlocation1d(j) * 150 / radius)
             conc = Conc1D(timertime * animationsteps, j)
             If conc >= maxconc Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq1, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq1, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 24 And conc < maxconc Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq2, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq2, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 23 And conc < maxconc / 25 * 24 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq3, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq3, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 22 And conc < maxconc / 25 * 23 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq4, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq4, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 21 And conc < maxconc / 25 * 22 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq5, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq5, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 20 And conc < maxconc / 25 * 21 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq6, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq6, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 19 And conc < maxconc / 25 * 20 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq7, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq7, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 18 And conc < maxconc / 25 * 19 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq8, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq8, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 17 And conc < maxconc / 25 * 18 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq9, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq9, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 16 And conc < maxconc / 25 * 17 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq10, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq10, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 15 And conc < maxconc / 25 * 16 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq11, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq11, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 14 And conc < maxconc / 25 * 15 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq12, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq12, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 13 And conc < maxconc / 25 * 14 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq13, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq13, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 12 And conc < maxconc / 25 * 13 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq14, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq14, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 11 And conc < maxconc / 25 * 12 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq15, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq15, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 10 And conc < maxconc / 25 * 11 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq16, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq16, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 9 And conc < maxconc / 25 * 10 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq17, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq17, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 8 And conc < maxconc / 25 * 9 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq18, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq18, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 7 And conc < maxconc / 25 * 8 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq19, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq19, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 6 And conc < maxconc / 25 * 7 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq20, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq20, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 5 And conc < maxconc / 25 * 6 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq21, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq21, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 4 And conc < maxconc / 25 * 5 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq22, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq22, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 3 And conc < maxconc / 25 * 4 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq23, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq23, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 2 And conc < maxconc / 25 * 3 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq24, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq24, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= maxconc / 25 * 1 And conc < maxconc / 25 * 2 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq25, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq25, mylocation, mylocation + 25, mydiameter, mydiameter)
             ElseIf conc >= 0 And conc < maxconc / 25 * 1 Then
-                tabanimation.CreateGraphics().FillEllipse(mysolidbrushq26, mylocation, mylocation + 25, mydiameter, mydiameter)
+                g.FillEllipse(mysolidbrushq26, mylocation, mylocation + 25, mydiameter, mydiameter)
             End If
+        Next
+        ' The frame's Graphics and brushes are released, as one is made each frame.
+        g.Dispose()
+        For Each brush As SolidBrush In {mysolidbrushq1, mysolidbrushq2, mysolidbrushq3, mysolidbrushq4, mysolidbrushq5, mysolidbrushq6, mysolidbrushq7, mysolidbrushq8, mysolidbrushq9, mysolidbrushq10, mysolidbrushq11, mysolidbrushq12, mysolidbrushq13, mysolidbrushq14, mysolidbrushq15, mysolidbrushq16, mysolidbrushq17, mysolidbrushq18, mysolidbrushq19, mysolidbrushq20, mysolidbrushq21, mysolidbrushq22, mysolidbrushq23, mysolidbrushq24, mysolidbrushq25, mysolidbrushq26}
+            brush.Dispose()
         Next
     End Sub
 
@@ -179,7 +184,7 @@ Partial Public Class formcircularfinite
     ''' </summary>
     Public Sub showsteelanimation(ByVal coverdepth As Integer, ByVal timetocorrosioninitiation As Double, ByVal bottomsteel As Integer, ByVal concretedepth As Integer)
         Dim g As Graphics
-        g = Me.CreateGraphics()
+        g = tabanimation.CreateGraphics()
         Dim startsteel1 As Integer
         Dim firstsectionend As Integer
         Dim secondsectionend As Integer
@@ -219,19 +224,19 @@ Partial Public Class formcircularfinite
             ' Before initiation, each bar is a black 20 px disc drawn over a 22 px white shape
             ' placed 1 px up and to the left. This leaves a one-pixel white ring; the left bar's
             ' white shape is an outline rather than a fill.
-            tabanimation.CreateGraphics().DrawEllipse(whitepen, CInt(mysteelbar1X - 1), CInt(mysteelbar1Y - 1), 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(white, CInt(mysteelbar2X - 1), CInt(mysteelbar2Y - 1), 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(white, CInt(mysteelbar2Z - 1), CInt(mysteelbar3X - 1), 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(white, CInt(mysteelbar3Y - 1), CInt(mysteelbar3Z - 1), 22, 22)
-            tabanimation.CreateGraphics().FillEllipse(black, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(black, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(black, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(black, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
+            g.DrawEllipse(whitepen, CInt(mysteelbar1X - 1), CInt(mysteelbar1Y - 1), 22, 22)
+            g.FillEllipse(white, CInt(mysteelbar2X - 1), CInt(mysteelbar2Y - 1), 22, 22)
+            g.FillEllipse(white, CInt(mysteelbar2Z - 1), CInt(mysteelbar3X - 1), 22, 22)
+            g.FillEllipse(white, CInt(mysteelbar3Y - 1), CInt(mysteelbar3Z - 1), 22, 22)
+            g.FillEllipse(black, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
+            g.FillEllipse(black, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
+            g.FillEllipse(black, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
+            g.FillEllipse(black, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
         ElseIf ((timertime + 1) * animationsteps / numtimestepsperyear1D < timetocorrosioninitiation + 6) Then
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
         Else
             Dim steelcenterY As Integer
             If bottomsteel <> 0 Then
@@ -243,18 +248,24 @@ Partial Public Class formcircularfinite
                 secondsectionend = 100 + ((coverdepth * 2) / 3)
                 steelcenterY = 100
             End If
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
-            tabanimation.CreateGraphics().FillEllipse(red, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar1X), CInt(mysteelbar1Y), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar2X), CInt(mysteelbar2Y), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar2Z), CInt(mysteelbar3X), 20, 20)
+            g.FillEllipse(red, CInt(mysteelbar3Y), CInt(mysteelbar3Z), 20, 20)
             ' Each crack line runs from the outer side of its bar to the section edge at x=20,
             ' x=320, y=45 or y=345, all 150 px from (170,195).
-            tabanimation.CreateGraphics().DrawLine(blackpen, CInt(mysteelbar1X), mysteelbar1Y + 10, 20, mysteelbar1Y + 10)
-            tabanimation.CreateGraphics().DrawLine(blackpen, CInt(mysteelbar2Z + 20), CInt(mysteelbar3X + 10), 320, CInt(mysteelbar3X + 10))
-            tabanimation.CreateGraphics().DrawLine(blackpen, CInt(mysteelbar2X + 10), mysteelbar2Y, CInt(mysteelbar2X + 10), 45)
-            tabanimation.CreateGraphics().DrawLine(blackpen, CInt(mysteelbar3Y + 10), CInt(mysteelbar3Z + 20), CInt(mysteelbar3Y + 10), 345)
+            g.DrawLine(blackpen, CInt(mysteelbar1X), mysteelbar1Y + 10, 20, mysteelbar1Y + 10)
+            g.DrawLine(blackpen, CInt(mysteelbar2Z + 20), CInt(mysteelbar3X + 10), 320, CInt(mysteelbar3X + 10))
+            g.DrawLine(blackpen, CInt(mysteelbar2X + 10), mysteelbar2Y, CInt(mysteelbar2X + 10), 45)
+            g.DrawLine(blackpen, CInt(mysteelbar3Y + 10), CInt(mysteelbar3Z + 20), CInt(mysteelbar3Y + 10), 345)
 
         End If
+        g.Dispose()
+        black.Dispose()
+        white.Dispose()
+        red.Dispose()
+        blackpen.Dispose()
+        whitepen.Dispose()
 
     End Sub
 
