@@ -532,19 +532,19 @@ Partial Public Class formTshapedfinite
                     ' direct solar gain.
                     mthreec = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     mqfour = hside * (oldT(a, b)) + emmform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
                 If a > 2 And b = Hform And a < Wconc Then 'LS(top(middle))
                     hcoefficient = 15.89
                     hside = sideroughness * hcoefficient * 0.27820808696020616 * ((Ts + oldT(a, b)) / 2 + 17.8) ^ (-0.181) * (Math.Abs(oldT(a, b) - Ts)) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
                     mthreec = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     mqfour = hside * (oldT(a, b)) + emmform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltay(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltay(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " Bottom corners "
                 If a = Wconc And b = Hform Then
-                    q(a, b) = 0
+                    q(a, b) = s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " q of LS(bottom) "
@@ -573,7 +573,7 @@ Partial Public Class formTshapedfinite
                     mthreeb = htop * (oldT(a, b)) + emmconc * bolt * (oldT(a, b) + 273) ^ 4
                     mthreec = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     mqfour = hside * (oldT(a, b)) + emmform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " q of LS(side) "
@@ -582,7 +582,7 @@ Partial Public Class formTshapedfinite
                     hside = sideroughness * hcoefficient * 0.27820808696020616 * ((Ts + oldT(a, b)) / 2 + 17.8) ^ (-0.181) * (Math.Abs(oldT(a, b) - Ts)) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
                     mthreec = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     mqfour = hside * (oldT(a, b)) + emmform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltay(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltay(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " side corners "
@@ -601,7 +601,7 @@ Partial Public Class formTshapedfinite
                     mthreeb = hbottom * (oldT(a, b)) + emmbottomform * bolt * (oldT(a, b) + 273) ^ 4
                     mthreec = hside * Ts + alphasideform * (airemmisivity + groundemmissivityside) * bolt * (Tsapp + 273) ^ 4 + alphasideform * solar * formsolarcalwidth
                     mqfour = hside * (oldT(a, b)) + emmform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltax(a, b) * (mthreea - mthreeb) + deltay(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " q of ls(bottom)"
@@ -614,7 +614,7 @@ Partial Public Class formTshapedfinite
                     hbottom = bottomroughness * hcoefficient * 0.27820808696020616 * ((Ts + oldT(a, b)) / 2 + 17.8) ^ (-0.181) * (Math.Abs(oldT(a, b) - Ts)) ^ 0.266 * (1 + 2.8566 * wind) ^ 0.5
                     mthreec = hbottom * Ts + alphabottomform * (airemmisivity + groundemmissivitybottom) * bolt * (Tsapp + 273) ^ 4
                     mqfour = hbottom * (oldT(a, b)) + emmbottomform * bolt * (oldT(a, b) + 273) ^ 4
-                    q(a, b) = deltax(a, b) * (mthreec - mqfour)
+                    q(a, b) = deltax(a, b) * (mthreec - mqfour) + s(a, b) * deltax(a, b) * deltay(a, b)
                 End If
 #End Region
 #Region " (Middle) "

@@ -123,14 +123,14 @@ Partial Public Class formTshapedfinite
 
                         ' Here q1 is the gain and q0 the loss, the reverse of the other blocks, so
                         ' q1 - q0 is still gain minus loss.
-                        q(i, j) = deltay(i, j) * (q1 - q0)
+                        q(i, j) = deltay(i, j) * (q1 - q0) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Term for the bottom corner
                     If i = bottomc And j = topc Then
                         ' The inner corner between the blanket side and the ledge gets no
-                        ' generation and no surface term.
-                        q(i, j) = 0
+                        ' surface term, only its generation.
+                        q(i, j) = s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Term for the lower corner of the blanket
@@ -171,7 +171,7 @@ Partial Public Class formTshapedfinite
 
                         ' At j = maxxc this overwrites the value just written by the ledge-top
                         ' block, because both conditions match.
-                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
                     'Terms for the path from the top blanket corner
                     'to the center of the exposed wood
@@ -186,7 +186,7 @@ Partial Public Class formTshapedfinite
                         q0 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
 
                         ' Same swapped naming as the blanket side: q1 is the gain and q0 the loss.
-                        q(i, j) = deltay(i, j) * (q1 - q0)
+                        q(i, j) = deltay(i, j) * (q1 - q0) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
 
@@ -218,7 +218,7 @@ Partial Public Class formTshapedfinite
                         ' The outer bottom corner combines the bottom face over deltax and the
                         ' side face over deltay. Neither part carries a solar term on the bottom
                         ' face.
-                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
                     'Terms for the bottom of the form
                     If i = maxyc And j < maxxc Then
@@ -234,7 +234,7 @@ Partial Public Class formTshapedfinite
                         ' The bottom face has no solar term. Its gain uses alphabottomform with
                         ' the air plus ground-bottom emissivities, and its loss uses
                         ' emmbottomform.
-                        q(i, j) = deltax(i, j) * (q0 - q1)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Checks to make sure that the numerator of a node is not negative
@@ -316,12 +316,12 @@ Partial Public Class formTshapedfinite
                         q0 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
 
                         ' Reversed names as above: q1 is the gain, q0 the loss.
-                        q(i, j) = deltay(i, j) * (q1 - q0)
+                        q(i, j) = deltay(i, j) * (q1 - q0) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Term for the bottom corner
                     If i = bottomc And j = topc Then
-                        q(i, j) = 0
+                        q(i, j) = s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Term for the lower corner of the blanket
@@ -359,7 +359,7 @@ Partial Public Class formTshapedfinite
                         'Second part for the bottom air node
                         q3 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
 
-                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
                     'Terms for the path from the top blanket corner
                     'to the center of the exposed wood
@@ -373,7 +373,7 @@ Partial Public Class formTshapedfinite
                         'Second part for the bottom air node
                         q0 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
 
-                        q(i, j) = deltay(i, j) * (q1 - q0)
+                        q(i, j) = deltay(i, j) * (q1 - q0) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
 
@@ -400,7 +400,7 @@ Partial Public Class formTshapedfinite
                         'Second part for the bottom air node
                         q3 = hside * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
 
-                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + deltay(i, j) * (q2 - q3) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
                     'Terms for the bottom of the form
                     If i = maxyc And j < maxxc Then
@@ -413,7 +413,7 @@ Partial Public Class formTshapedfinite
                         'Second part for the bottom air node
                         q1 = hbottom * oldT(i, j) + emmbottomform * bolt * (oldT(i, j) + 273) ^ 4
 
-                        q(i, j) = deltax(i, j) * (q0 - q1)
+                        q(i, j) = deltax(i, j) * (q0 - q1) + s(i, j) * deltax(i, j) * deltay(i, j)
                     End If
 
                     'Checks to make sure that the numerator of a node is not negative

@@ -112,9 +112,9 @@ Partial Public Class formTshapedfinite
 
                     ' bottom right corner
                     If J = rowafterbottom And I = rowbeforetop Then
-                        ' This node gets neither exchange nor generation; this overrides the
-                        ' default set above.
-                        q(J, I) = 0
+                        ' This inner corner has no exposed face: it gets only its generation,
+                        ' as the default set above.
+                        q(J, I) = s(J, I) * deltax(J, I) * deltay(J, I)
                     End If
 
                     ' top node
@@ -263,7 +263,7 @@ Partial Public Class formTshapedfinite
 
                     ' bottom right corner
                     If J = rowafterbottom And I = rowbeforetop Then
-                        q(J, I) = 0
+                        q(J, I) = s(J, I) * deltax(J, I) * deltay(J, I)
                     End If
 
                     ' top node

@@ -270,6 +270,23 @@ Public Class MassConcreteTests
         cap.compressivestrength()
         Dim strength = field(Of Double(,,))(cap, "compressstrength"), maturity = field(Of Double(,,))(cap, "maturity")
         Assert.Equal((Math.Log10(maturity(2, 1, 1)) * 2000 - 2000) * If(general.unittype = 1, 145.038, 1), strength(2, 1, 1), 6)
+        ' With steel side forms, the side concrete nodes of the web and of the ledge (row, column) keep
+        ' their generated heat before the blanket and under it.
+        cap.GetType().GetField("usewidthform", members).SetValue(cap, False)
+        cap.GetType().GetField("steelformsonside", members).SetValue(cap, True)
+        cap.calca0()
+        For Each node In {New Point(3, cap.topcorner - 1), New Point(cap.M - 2, cap.N - 1)}
+            Dim generation = cap.s(node.X, node.Y), heat = generation * cap.deltax(node.X, node.Y) * cap.deltay(node.X, node.Y)
+            Assert.True(heat > 0)
+            For Each stage In {New Action(AddressOf cap.calcqbeforeblanket), New Action(AddressOf cap.calcqafterblanket)}
+                Dim flux = Function(g As Double)
+                               cap.s(node.X, node.Y) = g
+                               stage()
+                               Return cap.q(node.X, node.Y)
+                           End Function
+                Assert.Equal(heat, flux(generation) - flux(0), 9)
+            Next
+        Next
     End Sub
 
     <Fact>
