@@ -979,7 +979,8 @@ skip:
         Dim generalcalcs As New generalcalcs()
         Dim timeindex As Integer, days As Double, Dconcrete As Double
 
-        days = i * 365 / numtimestepsperyear1D  'the time step required for the diffusion calculation
+        ' The concrete's age: an existing structure enters the analysis already existingstructureage days old.
+        days = i * 365 / numtimestepsperyear1D + existingstructureage  'the time step required for the diffusion calculation
 
         'diff is the diffusion coefficient for the current time step. If it is not a precast panel then it will just be the
         'diffusion for any concrete

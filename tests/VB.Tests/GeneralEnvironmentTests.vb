@@ -265,4 +265,23 @@ Public Class GeneralEnvironmentTests
             general.changeunitlabelstoenglish()
         End Try
     End Sub
+    <Fact>
+    Public Sub CircularColumnChlorideDiffusionAgesAnExistingStructure()
+        ' A circular column that is an existing 10-year-old structure, one year at 20 °C: the
+        ' diffusion coefficient at the year's end is that of 11-year-old concrete.
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkexistingstructure").Checked = True
+        control(corrosion, "nudexistingstructureage").Value = 10
+        Try
+            Dim circ As New HeatGeneration.formcircularfinite
+            GetType(HeatGeneration.formcircularfinite).GetProperty("backgroundCalculator", nonpublic).SetValue(circ, New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True})
+            Dim Tconc(,) As Double = {{0, 182, 365}, {20, 20, 20}}
+            circ.calc1Ddiffusion(1, 0.3, 0.05, 0.3, 70 * 0.0000000000001, 28, 0.001, Tconc, 20, 180, False, 0, 0, 28, 28, Nothing)
+            Dim D As Double() = GetType(HeatGeneration.formcircularfinite).GetField("D1D", nonpublic).GetValue(circ)
+            Dim expected = New HeatGeneration.generalcalcs().getDiffusion(70 * 0.0000000000001, 0.3, 11 * 365, 20, 20)
+            Assert.Equal(1.0, D(1) / expected, 9)
+        Finally
+            control(corrosion, "chkexistingstructure").Checked = False
+        End Try
+    End Sub
 End Class
