@@ -999,11 +999,11 @@ Partial Public Class formcorrosioninputs
 
 
                 Case "Within 0.8km of Ocean"
-                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.16
+                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.06
                     maxCs = 0.006
 
                 Case "Within 1.5km  of Ocean"
-                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.06
+                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.03
                     maxCs = 0.006
 
             End Select
@@ -1047,8 +1047,8 @@ Partial Public Class formcorrosioninputs
         If marineexposure = True Then
             cboexposureclass.Items.Add("Splash Zone")
             cboexposureclass.Items.Add("Spray Zone")
-            ' The marine distance labels follow the length unit, and each label has its own Case
-            ' with its own constants.
+            ' The marine distance labels follow the length unit. Each label has its own Case, and
+            ' 0.8 km and 1.5 km carry the constants of the 0.5 and 1 mile classes they stand for.
             If formtoc.frmGeneral.unittype = 1 Then
                 cboexposureclass.Items.Add("Within 0.5 miles of Ocean")
                 cboexposureclass.Items.Add("Within 1 mile of Ocean")

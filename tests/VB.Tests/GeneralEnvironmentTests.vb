@@ -284,4 +284,28 @@ Public Class GeneralEnvironmentTests
             control(corrosion, "chkexistingstructure").Checked = False
         End Try
     End Sub
+    <Fact>
+    Public Sub MarineDistanceClassesBuildUpAlikeInMilesAndKilometres()
+        ' File > New, mass concrete at Houston, a marine station: 0.8 km and 1.5 km from the ocean
+        ' are the 0.5 and 1 mile classes.
+        newmassconcrete()
+        control(general, "cboprojectlocation").Text = "TX, Houston"
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        corrosion.getcorrosioninputsfromfile()
+        control(corrosion, "chkmanualchloridesurface").Checked = False
+        Dim units As Integer = general.unittype
+        Dim rate = Function(unit As Integer, exposure As String) As Decimal
+                       general.unittype = unit
+                       corrosion.addmarineinputs()
+                       control(corrosion, "cboexposureclass").Text = exposure
+                       Return control(corrosion, "nudbuildupconstant").Value
+                   End Function
+        Try
+            Assert.Equal(rate(1, "Within 0.5 miles of Ocean"), rate(0, "Within 0.8km of Ocean"))
+            Assert.Equal(rate(1, "Within 1 mile of Ocean"), rate(0, "Within 1.5km  of Ocean"))
+        Finally
+            general.unittype = units
+        End Try
+    End Sub
+
 End Class
