@@ -145,7 +145,13 @@ Partial Public Class formcorrosioninputs
             nudbottomClthresshold.Enabled = True
         Else
             formtoc.frmcorrosioninputs.nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked)
-            formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            ' As in the inhibitor handlers, a bottom mat in a precast panel gets the no-inhibitor
+            ' threshold.
+            If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, 0, False)
+            Else
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            End If
             nudtopClthresshold.Enabled = False
             nudbottomClthresshold.Enabled = False
         End If
@@ -259,16 +265,23 @@ Partial Public Class formcorrosioninputs
     End Function
     Private Sub cbotypebottommatsteel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbotypebottommatsteel.SelectedIndexChanged
         Dim CNIused As Integer
+        Dim amines As Boolean = radaminesandesters.Checked
         If radCNI.Checked Then
             CNIused = nudCNIdose.Value
         Else
             CNIused = 0
         End If
+        ' As in the inhibitor handlers, a bottom mat in a precast panel gets the no-inhibitor
+        ' threshold.
+        If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+            CNIused = 0
+            amines = False
+        End If
 
 
         If chkmanualClthresshold.Checked = False Then
-            If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
-                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, amines) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, amines)
             Else
                 formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum
 
@@ -506,7 +519,13 @@ Partial Public Class formcorrosioninputs
             lblCNIdoseunits.Visible = True
             If chkmanualClthresshold.Checked = False Then
                 nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CType(nudCNIdose.Value, Integer), False)
-                nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CType(nudCNIdose.Value, Integer), False)
+                ' As in radCNI_CheckedChanged, a bottom mat in a precast panel gets the
+                ' no-inhibitor threshold.
+                If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+                    nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, 0, False)
+                Else
+                    nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CType(nudCNIdose.Value, Integer), False)
+                End If
             End If
 
         End If

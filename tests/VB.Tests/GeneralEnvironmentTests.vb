@@ -307,5 +307,26 @@ Public Class GeneralEnvironmentTests
             general.unittype = units
         End Try
     End Sub
+    <Fact>
+    Public Sub PanelDeckBottomMatTakesNoInhibitorThreshold()
+        ' File > New, mass concrete, a deck on precast panels with calcium nitrite; the dose
+        ' changed, the bottom steel changed and back, amines with manual thresholds unticked.
+        newmassconcrete()
+        HeatGeneration.formtoc.frmshape.optshape(7)
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "Black Steel"
+        Dim plain As Decimal = CDec(corrosion.getsteelClthresshold("Black Steel", 0, False))
+        control(corrosion, "radCNI").Checked = True
+        control(corrosion, "nudCNIdose").Value = If(control(corrosion, "nudCNIdose").Value = 4, 5, 4)
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "Black Steel"
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+        control(corrosion, "radaminesandesters").Checked = True
+        control(corrosion, "chkmanualClthresshold").Checked = True
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+    End Sub
 
 End Class
