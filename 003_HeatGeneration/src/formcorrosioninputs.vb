@@ -717,7 +717,8 @@ Partial Public Class formcorrosioninputs
 
         Dim dv As DataView = CType(cminitialCl.List, DataView)
         dv.AllowNew = False
-        dginitialCl.Columns(1).ReadOnly = True
+        ' The depths follow the interval; only the concentrations (column 1) are typed.
+        dginitialCl.Columns(0).ReadOnly = True
 
     End Sub
 

@@ -265,6 +265,7 @@ Public Class GeneralEnvironmentTests
             general.changeunitlabelstoenglish()
         End Try
     End Sub
+
     <Fact>
     Public Sub CircularColumnChlorideDiffusionAgesAnExistingStructure()
         ' A circular column that is an existing 10-year-old structure, one year at 20 °C: the
@@ -284,6 +285,7 @@ Public Class GeneralEnvironmentTests
             control(corrosion, "chkexistingstructure").Checked = False
         End Try
     End Sub
+
     <Fact>
     Public Sub MarineDistanceClassesBuildUpAlikeInMilesAndKilometres()
         ' File > New, mass concrete at Houston, a marine station: 0.8 km and 1.5 km from the ocean
@@ -307,6 +309,7 @@ Public Class GeneralEnvironmentTests
             general.unittype = units
         End Try
     End Sub
+
     <Fact>
     Public Sub PanelDeckBottomMatTakesNoInhibitorThreshold()
         ' File > New, mass concrete, a deck on precast panels with calcium nitrite; the dose
@@ -329,4 +332,21 @@ Public Class GeneralEnvironmentTests
         Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
     End Sub
 
+    <Fact>
+    Public Sub ManualInitialChlorideProfileTakesTypedConcentrations()
+        ' File > New, bridge deck; the corrosion inputs entered for the first time and the initial
+        ' profile ticked to be typed: depths are fixed, concentrations are typed.
+        newmassconcrete()
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", nonpublic).Invoke(HeatGeneration.My.MyProject.Forms.formtoc, New Object() {HeatGeneration.My.MyProject.Forms.formtoc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        corrosion.dataloaded = False
+        GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(corrosion, New Object() {EventArgs.Empty})
+        control(corrosion, "chkmanualinitialCl").Checked = True
+        Dim grid As DataGridView = control(corrosion, "dginitialCl")
+        Assert.False(grid.Columns(1).ReadOnly)
+        Assert.True(grid.Columns(0).ReadOnly)
+        control(corrosion, "chkmanualinitialCl").Checked = False
+    End Sub
 End Class
