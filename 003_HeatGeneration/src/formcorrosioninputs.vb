@@ -25,9 +25,9 @@ Partial Public Class formcorrosioninputs
     Public buildupconstant As Double
     Private Sub formcorrosioninputs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any exception while sizing the profile is swallowed, so the checkbox toggles below
-        ' always run.
+        ' always run. A manual profile (opened from a file or ticked by the defaults) is kept.
         Try
-            If formtoc.frmGeneral.filebeenopened Then
+            If formtoc.frmGeneral.filebeenopened And Not chkmanualinitialCl.Checked Then
 
 
                 ' There is one row per interval plus the top surface. Example: an 8 in deck with a
@@ -49,22 +49,20 @@ Partial Public Class formcorrosioninputs
         Finally
 
         End Try
-        ' Each box is set True and then False so that its CheckedChanged handler runs even when
-        ' the box was already unchecked. This puts the dependent controls into their unchecked
-        ' state.
-        chkmanualinitialCl.Checked = True
-        chkmanualinitialCl.Checked = False
-        chkexistingstructure.Checked = True
-        chkexistingstructure.Checked = False
-        ' Checking the three radios in turn fires each handler. The last one leaves No Barrier
-        ' selected, with the membrane and sealer inputs hidden.
+        ' Each unchecked box is set True and then False so that its CheckedChanged handler runs.
+        ' This puts the dependent controls into their unchecked state. A box already checked (by
+        ' an opened file or the defaults) ran its handler then, and keeps its inputs.
+        If Not chkmanualinitialCl.Checked Then chkmanualinitialCl.Checked = True : chkmanualinitialCl.Checked = False
+        If Not chkexistingstructure.Checked Then chkexistingstructure.Checked = True : chkexistingstructure.Checked = False
+        ' Checking the three radios in turn fires each handler. The barrier selected before (No
+        ' Barrier on a form never set) is then selected again, with only its inputs shown.
+        Dim barrier As RadioButton = If(radmembrane.Checked, radmembrane, If(radsealer.Checked, radsealer, radnobarrier))
         radmembrane.Checked = True
         radsealer.Checked = True
         radnobarrier.Checked = True
-        chkmanualchloridesurface.Checked = True
-        chkmanualchloridesurface.Checked = False
-        chkmanualClthresshold.Checked = True
-        chkmanualClthresshold.Checked = False
+        barrier.Checked = True
+        If Not chkmanualchloridesurface.Checked Then chkmanualchloridesurface.Checked = True : chkmanualchloridesurface.Checked = False
+        If Not chkmanualClthresshold.Checked Then chkmanualClthresshold.Checked = True : chkmanualClthresshold.Checked = False
 
     End Sub
     Private Sub cmdback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdback.Click

@@ -366,4 +366,34 @@ Public Class FilesTests
         Assert.Equal(480.0, materials.hu)
         Assert.True(materials.cbomanualhydration.Checked)
     End Sub
+
+    <Fact>
+    Public Sub OpenedDeckKeepsItsCorrosionInputsWhenTheCorrosionFormIsFirstShown()
+        newanalysis()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        corrosion.chkexistingstructure.Checked = True
+        corrosion.nudexistingstructureage.Value = 20
+        corrosion.radmembrane.Checked = True
+        corrosion.chkmanualClthresshold.Checked = True
+        corrosion.nudtopClthresshold.Value = 2.5D
+        corrosion.chkmanualinitialCl.Checked = True
+        corrosion.initialCl(1, 1) = 0.5
+        corrosion.reloadinitialCldata()
+        Dim saved = tempfile("existingdeck.dat")
+        menu("mnusaveas_Click", "save1", saved)
+        ' A restarted program: the file is opened before the corrosion form was ever shown.
+        HeatGeneration.formtoc.frmcorrosioninputs = New HeatGeneration.formcorrosioninputs
+        general.filebeenopened = False
+        Dim shown = HeatGeneration.formtoc.frmcorrosioninputs
+        Try
+            menu("mnuopen_Click", "open1", saved)
+            shown.Show()
+            Assert.Equal({True, True, True, True}, {shown.chkexistingstructure.Checked, shown.radmembrane.Checked, shown.chkmanualClthresshold.Checked, shown.chkmanualinitialCl.Checked})
+            Assert.Equal({20.0, 2.5, 0.5}, {shown.nudexistingstructureage.Value, shown.nudtopClthresshold.Value, shown.initialCl(1, 1)})
+            Assert.Equal({True, False}, {shown.nudwarrantyperiod.Visible, shown.nudsealerdegradation.Visible})
+        Finally
+            shown.Hide()
+            HeatGeneration.formtoc.frmcorrosioninputs = corrosion
+        End Try
+    End Sub
 End Class
