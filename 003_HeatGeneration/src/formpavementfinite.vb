@@ -2194,7 +2194,7 @@ Public Class formpavementfinite
         maxcolornodeindex = pavementbottomnode
 
         Dim contemp, sligltyhigh, slightlylow As Double
-        G = Me.CreateGraphics()
+        G = tabtempanimation.CreateGraphics()
 
         ' The drawing scale is 500 px per metre of depth. A 12.7 mm node is about 6 px and a 250
         ' mm slab about 125 px, starting at y = 150.
@@ -2207,87 +2207,87 @@ Public Class formpavementfinite
         contemp = T(2, CInt(temptimertime * 3)) * 1.8 + 32
 
         If contemp >= maxx Then
-            tabtempanimation.CreateGraphics.FillRectangle(red33, 100, starttemp, 200, startheight)
+            G.FillRectangle(red33, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 39 + minx) And contemp < maxx Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow30, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow30, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 38 + minx) And contemp < ((maxx - minx) / 40 * 39 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow27, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow27, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 37 + minx) And contemp < ((maxx - minx) / 40 * 38 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow24, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow24, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 36 + minx) And contemp < ((maxx - minx) / 40 * 37 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow21, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow21, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 35 + minx) And contemp < ((maxx - minx) / 40 * 36 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow18, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow18, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 34 + minx) And contemp < ((maxx - minx) / 40 * 35 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow15, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow15, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 33 + minx) And contemp < ((maxx - minx) / 40 * 34 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow12, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow12, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 32 + minx) And contemp < ((maxx - minx) / 40 * 33 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow9, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow9, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 31 + minx) And contemp < ((maxx - minx) / 40 * 32 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow6, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow6, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 30 + minx) And contemp < ((maxx - minx) / 40 * 31 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(yellow3, 100, starttemp, 200, startheight)
+            G.FillRectangle(yellow3, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 29 + minx) And contemp < ((maxx - minx) / 40 * 30 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta6, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta6, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 28 + minx) And contemp < ((maxx - minx) / 40 * 29 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta9, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta9, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 27 + minx) And contemp < ((maxx - minx) / 40 * 28 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta12, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta12, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 26 + minx) And contemp < ((maxx - minx) / 40 * 27 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta15, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta15, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 25 + minx) And contemp < ((maxx - minx) / 40 * 26 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta18, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta18, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 24 + minx) And contemp < ((maxx - minx) / 40 * 25 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta21, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta21, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 23 + minx) And contemp < ((maxx - minx) / 40 * 24 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta24, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta24, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 22 + minx) And contemp < ((maxx - minx) / 40 * 23 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta27, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta27, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 21 + minx) And contemp < ((maxx - minx) / 40 * 22 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta30, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta30, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 20 + minx) And contemp < ((maxx - minx) / 40 * 21 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(magenta33, 100, starttemp, 200, startheight)
+            G.FillRectangle(magenta33, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 19 + minx) And contemp < ((maxx - minx) / 40 * 20 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan30, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan30, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 18 + minx) And contemp < ((maxx - minx) / 40 * 19 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan27, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan27, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 17 + minx) And contemp < ((maxx - minx) / 40 * 18 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan24, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan24, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 16 + minx) And contemp < ((maxx - minx) / 40 * 17 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan21, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan21, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 15 + minx) And contemp < ((maxx - minx) / 40 * 16 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan18, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan18, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 14 + minx) And contemp < ((maxx - minx) / 40 * 15 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan15, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan15, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 13 + minx) And contemp < ((maxx - minx) / 40 * 14 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan12, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan12, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 12 + minx) And contemp < ((maxx - minx) / 40 * 13 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan9, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan9, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 11 + minx) And contemp < ((maxx - minx) / 40 * 12 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan6, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan6, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 10 + minx) And contemp < ((maxx - minx) / 40 * 11 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan7, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan7, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 9 + minx) And contemp < ((maxx - minx) / 40 * 10 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan10, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan10, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 8 + minx) And contemp < ((maxx - minx) / 40 * 9 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(cyan13, 100, starttemp, 200, startheight)
+            G.FillRectangle(cyan13, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 7 + minx) And contemp < ((maxx - minx) / 40 * 8 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white16, 100, starttemp, 200, startheight)
+            G.FillRectangle(white16, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 6 + minx) And contemp < ((maxx - minx) / 40 * 7 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white19, 100, starttemp, 200, startheight)
+            G.FillRectangle(white19, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 5 + minx) And contemp < ((maxx - minx) / 40 * 6 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white22, 100, starttemp, 200, startheight)
+            G.FillRectangle(white22, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 4 + minx) And contemp < ((maxx - minx) / 40 * 5 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white25, 100, starttemp, 200, startheight)
+            G.FillRectangle(white25, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 3 + minx) And contemp < ((maxx - minx) / 40 * 4 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white28, 100, starttemp, 200, startheight)
+            G.FillRectangle(white28, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 2 + minx) And contemp < ((maxx - minx) / 40 * 3 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white31, 100, starttemp, 200, startheight)
+            G.FillRectangle(white31, 100, starttemp, 200, startheight)
         ElseIf contemp >= ((maxx - minx) / 40 * 1 + minx) And contemp < ((maxx - minx) / 40 * 2 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white34, 100, starttemp, 200, startheight)
+            G.FillRectangle(white34, 100, starttemp, 200, startheight)
         ElseIf contemp < ((maxx - minx) / 40 * 1 + minx) Then
-            tabtempanimation.CreateGraphics.FillRectangle(white, 100, starttemp, 200, startheight)
+            G.FillRectangle(white, 100, starttemp, 200, startheight)
         End If
 
         For j = 3 To maxcolornodeindex
@@ -2298,89 +2298,94 @@ Public Class formpavementfinite
             contemp = T(j, CInt(temptimertime * 3)) * 1.8 + 32
             If starttemp < 150 Then starttemp = 150
             If contemp >= maxx Then
-                tabtempanimation.CreateGraphics.FillRectangle(red33, 100, starttemp, 200, startheight)
+                G.FillRectangle(red33, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 39 + minx) And contemp < maxx Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow30, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow30, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 38 + minx) And contemp < ((maxx - minx) / 40 * 39 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow27, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow27, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 37 + minx) And contemp < ((maxx - minx) / 40 * 38 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow24, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow24, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 36 + minx) And contemp < ((maxx - minx) / 40 * 37 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow21, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow21, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 35 + minx) And contemp < ((maxx - minx) / 40 * 36 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow18, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow18, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 34 + minx) And contemp < ((maxx - minx) / 40 * 35 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow15, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow15, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 33 + minx) And contemp < ((maxx - minx) / 40 * 34 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow12, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow12, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 32 + minx) And contemp < ((maxx - minx) / 40 * 33 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow9, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow9, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 31 + minx) And contemp < ((maxx - minx) / 40 * 32 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow6, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow6, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 30 + minx) And contemp < ((maxx - minx) / 40 * 31 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(yellow3, 100, starttemp, 200, startheight)
+                G.FillRectangle(yellow3, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 29 + minx) And contemp < ((maxx - minx) / 40 * 30 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta6, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta6, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 28 + minx) And contemp < ((maxx - minx) / 40 * 29 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta9, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta9, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 27 + minx) And contemp < ((maxx - minx) / 40 * 28 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta12, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta12, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 26 + minx) And contemp < ((maxx - minx) / 40 * 27 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta15, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta15, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 25 + minx) And contemp < ((maxx - minx) / 40 * 26 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta18, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta18, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 24 + minx) And contemp < ((maxx - minx) / 40 * 25 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta21, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta21, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 23 + minx) And contemp < ((maxx - minx) / 40 * 24 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta24, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta24, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 22 + minx) And contemp < ((maxx - minx) / 40 * 23 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta27, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta27, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 21 + minx) And contemp < ((maxx - minx) / 40 * 22 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta30, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta30, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 20 + minx) And contemp < ((maxx - minx) / 40 * 21 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(magenta33, 100, starttemp, 200, startheight)
+                G.FillRectangle(magenta33, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 19 + minx) And contemp < ((maxx - minx) / 40 * 20 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan30, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan30, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 18 + minx) And contemp < ((maxx - minx) / 40 * 19 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan27, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan27, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 17 + minx) And contemp < ((maxx - minx) / 40 * 18 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan24, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan24, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 16 + minx) And contemp < ((maxx - minx) / 40 * 17 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan21, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan21, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 15 + minx) And contemp < ((maxx - minx) / 40 * 16 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan18, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan18, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 14 + minx) And contemp < ((maxx - minx) / 40 * 15 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan15, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan15, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 13 + minx) And contemp < ((maxx - minx) / 40 * 14 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan12, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan12, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 12 + minx) And contemp < ((maxx - minx) / 40 * 13 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan9, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan9, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 11 + minx) And contemp < ((maxx - minx) / 40 * 12 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan6, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan6, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 10 + minx) And contemp < ((maxx - minx) / 40 * 11 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan7, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan7, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 9 + minx) And contemp < ((maxx - minx) / 40 * 10 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan10, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan10, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 8 + minx) And contemp < ((maxx - minx) / 40 * 9 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(cyan13, 100, starttemp, 200, startheight)
+                G.FillRectangle(cyan13, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 7 + minx) And contemp < ((maxx - minx) / 40 * 8 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white16, 100, starttemp, 200, startheight)
+                G.FillRectangle(white16, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 6 + minx) And contemp < ((maxx - minx) / 40 * 7 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white19, 100, starttemp, 200, startheight)
+                G.FillRectangle(white19, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 5 + minx) And contemp < ((maxx - minx) / 40 * 6 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white22, 100, starttemp, 200, startheight)
+                G.FillRectangle(white22, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 4 + minx) And contemp < ((maxx - minx) / 40 * 5 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white25, 100, starttemp, 200, startheight)
+                G.FillRectangle(white25, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 3 + minx) And contemp < ((maxx - minx) / 40 * 4 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white28, 100, starttemp, 200, startheight)
+                G.FillRectangle(white28, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 2 + minx) And contemp < ((maxx - minx) / 40 * 3 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white31, 100, starttemp, 200, startheight)
+                G.FillRectangle(white31, 100, starttemp, 200, startheight)
             ElseIf contemp >= ((maxx - minx) / 40 * 1 + minx) And contemp < ((maxx - minx) / 40 * 2 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white34, 100, starttemp, 200, startheight)
+                G.FillRectangle(white34, 100, starttemp, 200, startheight)
             ElseIf contemp < ((maxx - minx) / 40 * 1 + minx) Then
-                tabtempanimation.CreateGraphics.FillRectangle(white, 100, starttemp, 200, startheight)
+                G.FillRectangle(white, 100, starttemp, 200, startheight)
             End If
 
+        Next
+        ' The frame's Graphics and brushes are released, as one is made each frame.
+        G.Dispose()
+        For Each brush As SolidBrush In {white, white34, white31, white28, white25, white22, white19, white16, cyan13, cyan10, cyan7, cyan6, cyan9, cyan12, cyan15, cyan18, cyan21, cyan24, cyan27, cyan30, magenta33, magenta30, magenta27, magenta24, magenta21, magenta18, magenta15, magenta12, magenta9, magenta6, yellow3, yellow6, yellow9, yellow12, yellow15, yellow18, yellow21, yellow24, yellow27, yellow30, red33}
+            brush.Dispose()
         Next
     End Sub
     Sub showskyanimations()
@@ -2410,9 +2415,16 @@ Public Class formpavementfinite
             lightcolor(i) = New SolidBrush(Color.FromArgb(220 + i * 35 / 12, 220 + i * 35 / 12, (12 - i) * 220 / 12))
         Next
 
-        tabtempanimation.CreateGraphics.FillEllipse(lightcolor(CInt(Math.Truncate(solar / 50))), 75, 25, 50, 50)
+        Dim G As Graphics = tabtempanimation.CreateGraphics()
+        G.FillEllipse(lightcolor(CInt(Math.Truncate(solar / 50))), 75, 25, 50, 50)
 
-        If solar = 0 Then tabtempanimation.CreateGraphics.DrawString("Moon", sizer, tempcolors, 82, 40) Else tabtempanimation.CreateGraphics.DrawString("Sun", sizer, tempcolors, 87, 40)
+        If solar = 0 Then G.DrawString("Moon", sizer, tempcolors, 82, 40) Else G.DrawString("Sun", sizer, tempcolors, 87, 40)
+        G.Dispose()
+        sizer.Dispose()
+        tempcolors.Dispose()
+        For i = 0 To 12
+            lightcolor(i).Dispose()
+        Next
 
     End Sub
     Sub showcomparisontempdata()

@@ -8,7 +8,7 @@ Partial Public Class formrectprecastfinite
     ''' </summary>
     Public Sub showtempanimations()
         Dim g As Graphics
-        g = Me.CreateGraphics()
+        g = tabtempanimation.CreateGraphics()
         Dim i As Integer
         Dim j As Integer
         Dim temp As Double
@@ -86,87 +86,87 @@ Partial Public Class formrectprecastfinite
                 ' Temperatures at or above tmax take the top colour. Below that, band k covers
                 ' tmin + k * (tmax - tmin) / 40 up to the next threshold.
                 If temp >= tmax Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush40, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush40, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 39 + tmin And temp < tmax Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush39, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush39, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 38 + tmin And temp < (tmax - tmin) / 40 * 39 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush38, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush38, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 37 + tmin And temp < (tmax - tmin) / 40 * 38 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush37, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush37, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 36 + tmin And temp < (tmax - tmin) / 40 * 37 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush36, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush36, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 35 + tmin And temp < (tmax - tmin) / 40 * 36 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush35, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush35, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 34 + tmin And temp < (tmax - tmin) / 40 * 35 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush34, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush34, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 33 + tmin And temp < (tmax - tmin) / 40 * 34 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush33, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush33, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 32 + tmin And temp < (tmax - tmin) / 40 * 33 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush32, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush32, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 31 + tmin And temp < (tmax - tmin) / 40 * 32 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush31, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush31, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 30 + tmin And temp < (tmax - tmin) / 40 * 31 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush30, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush30, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 29 + tmin And temp < (tmax - tmin) / 40 * 30 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush29, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush29, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 28 + tmin And temp < (tmax - tmin) / 40 * 29 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush28, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush28, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 27 + tmin And temp < (tmax - tmin) / 40 * 28 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush27, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush27, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 26 + tmin And temp < (tmax - tmin) / 40 * 27 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush26, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush26, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 25 + tmin And temp < (tmax - tmin) / 40 * 26 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush25, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush25, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 24 + tmin And temp < (tmax - tmin) / 40 * 25 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush24, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush24, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 23 + tmin And temp < (tmax - tmin) / 40 * 24 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush23, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush23, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 22 + tmin And temp < (tmax - tmin) / 40 * 23 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush22, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush22, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 21 + tmin And temp < (tmax - tmin) / 40 * 22 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush21, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush21, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 20 + tmin And temp < (tmax - tmin) / 40 * 21 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush20, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush20, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 19 + tmin And temp < (tmax - tmin) / 40 * 20 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush19, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush19, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 18 + tmin And temp < (tmax - tmin) / 40 * 19 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush18, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush18, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 17 + tmin And temp < (tmax - tmin) / 40 * 18 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush17, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush17, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 16 + tmin And temp < (tmax - tmin) / 40 * 17 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush16, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush16, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 15 + tmin And temp < (tmax - tmin) / 40 * 16 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush15, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush15, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 14 + tmin And temp < (tmax - tmin) / 40 * 15 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush14, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush14, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 13 + tmin And temp < (tmax - tmin) / 40 * 14 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush13, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush13, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 12 + tmin And temp < (tmax - tmin) / 40 * 13 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush12, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush12, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 11 + tmin And temp < (tmax - tmin) / 40 * 12 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush11, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush11, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 10 + tmin And temp < (tmax - tmin) / 40 * 11 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush10, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush10, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 9 + tmin And temp < (tmax - tmin) / 40 * 10 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush9, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush9, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 8 + tmin And temp < (tmax - tmin) / 40 * 9 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush8, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush8, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 7 + tmin And temp < (tmax - tmin) / 40 * 8 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush7, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush7, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 6 + tmin And temp < (tmax - tmin) / 40 * 7 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush6, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush6, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 5 + tmin And temp < (tmax - tmin) / 40 * 6 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush5, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush5, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 4 + tmin And temp < (tmax - tmin) / 40 * 5 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush4, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush4, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 3 + tmin And temp < (tmax - tmin) / 40 * 4 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush3, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush3, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 2 + tmin And temp < (tmax - tmin) / 40 * 3 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush2, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush2, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp >= (tmax - tmin) / 40 * 1 + tmin And temp < (tmax - tmin) / 40 * 2 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush1, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush1, deltax_, deltay_, rectwidth, rectheight)
                 ElseIf temp < (tmax - tmin) / 40 * 1 + tmin Then
-                    tabtempanimation.CreateGraphics.FillRectangle(brush0, deltax_, deltay_, rectwidth, rectheight)
+                    g.FillRectangle(brush0, deltax_, deltay_, rectwidth, rectheight)
                 End If
 
                 ' Offsets are Integer, so each addition rounds. Cell edges can drift by up to a
@@ -175,7 +175,11 @@ Partial Public Class formrectprecastfinite
             Next i
             deltay_ = deltay_ + deltay(j, 5) * 200
         Next j
-
+        ' The frame's Graphics and brushes are released, as one is made each frame.
+        g.Dispose()
+        For Each brush As SolidBrush In {brush0, brush1, brush2, brush3, brush4, brush5, brush6, brush7, brush8, brush9, brush10, brush11, brush12, brush13, brush14, brush15, brush16, brush17, brush18, brush19, brush20, brush21, brush22, brush23, brush24, brush25, brush26, brush27, brush28, brush29, brush30, brush31, brush32, brush33, brush34, brush35, brush36, brush37, brush38, brush39, brush40}
+            brush.Dispose()
+        Next
 
     End Sub
 
@@ -221,13 +225,20 @@ Partial Public Class formrectprecastfinite
         Next i
         ' Each brush covers 50 units of solar. For example, a solar value of 420 gives index 8.
         solarlocation = Decimal.Truncate(solar / 50)
-        tabtempanimation.CreateGraphics.FillEllipse(brush(solarlocation), 75, 25, 50, 50)
+        Dim g As Graphics = tabtempanimation.CreateGraphics()
+        g.FillEllipse(brush(solarlocation), 75, 25, 50, 50)
         If solar = 0 Then
-            tabtempanimation.CreateGraphics.DrawString("Moon", fnt, txtbrush, 82, 40)
+            g.DrawString("Moon", fnt, txtbrush, 82, 40)
         Else
-            tabtempanimation.CreateGraphics.DrawString("Sun", fnt, txtbrush, 87, 40)
+            g.DrawString("Sun", fnt, txtbrush, 87, 40)
 
         End If
+        g.Dispose()
+        fnt.Dispose()
+        txtbrush.Dispose()
+        For i = 0 To 12
+            brush(i).Dispose()
+        Next i
 
     End Sub
     ''' <summary>
