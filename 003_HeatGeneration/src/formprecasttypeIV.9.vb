@@ -158,28 +158,24 @@ Partial Public Class formprecasttypeIV
             For time = 1 To totaltime * 24 * 3600 / 300
                 For vert = 2 To concbottom
                     For hori = 2 To N - 2
+                        ' The masks match those in showmaturity. They overlap, so a node is added
+                        ' only at the first mask it passes and weighs once in the average.
                         If vert >= 12 Then
                             If compressstrength(vert, hori, time) < minstrength Then minstrength = compressstrength(vert, hori, time)
                             If compressstrength(vert, hori, time) > maxstrength Then maxstrength = compressstrength(vert, hori, time)
                             sumstrength = compressstrength(vert, hori, time) * deltax(vert, hori) * deltay(vert, hori) + sumstrength
                             areastrength = deltax(vert, hori) * deltay(vert, hori) + areastrength
-                        End If
-                        ' The masks match those in showmaturity. Because they overlap, a node that
-                        ' passes two conditions adds its strength and area twice, so it carries
-                        ' double weight in the average.
-                        If (hori = 3 Or hori = 9) And (vert < 6 Or vert > 10) Then
+                        ElseIf (hori = 3 Or hori = 9) And (vert < 6 Or vert > 10) Then
                             If compressstrength(vert, hori, time) < minstrength Then minstrength = compressstrength(vert, hori, time)
                             If compressstrength(vert, hori, time) > maxstrength Then maxstrength = compressstrength(vert, hori, time)
                             sumstrength = compressstrength(vert, hori, time) * deltax(vert, hori) * deltay(vert, hori) + sumstrength
                             areastrength = deltax(vert, hori) * deltay(vert, hori) + areastrength
-                        End If
-                        If (hori = 4 Or hori = 8) And (vert < 7 Or vert > 9) Then
+                        ElseIf (hori = 4 Or hori = 8) And (vert < 7 Or vert > 9) Then
                             If compressstrength(vert, hori, time) < minstrength Then minstrength = compressstrength(vert, hori, time)
                             If compressstrength(vert, hori, time) > maxstrength Then maxstrength = compressstrength(vert, hori, time)
                             sumstrength = compressstrength(vert, hori, time) * deltax(vert, hori) * deltay(vert, hori) + sumstrength
                             areastrength = deltax(vert, hori) * deltay(vert, hori) + areastrength
-                        End If
-                        If hori = 5 Or hori = 6 Or hori = 7 Then
+                        ElseIf hori = 5 Or hori = 6 Or hori = 7 Then
                             If compressstrength(vert, hori, time) < minstrength Then minstrength = compressstrength(vert, hori, time)
                             If compressstrength(vert, hori, time) > maxstrength Then maxstrength = compressstrength(vert, hori, time)
                             sumstrength = compressstrength(vert, hori, time) * deltax(vert, hori) * deltay(vert, hori) + sumstrength

@@ -213,6 +213,12 @@ Public Class DeckPrecastPavementTests
         Assert.InRange(maturity.Last(), 72 * series(control(girder, "chttemp"), 1).Min(), 72 * temperature.Max())
         ' The strength is in psi: a + b log10(M) of the maturity one sample earlier.
         Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(girder, "chtcompstrength"), 0).Last(), 3)
+        ' The average strength weighs each node of the section once, by its area.
+        Dim strength = girder.compressstrength, last = strength.GetUpperBound(2)
+        Dim nodes = From v In Enumerable.Range(2, CInt(girder.concbottom) - 1) From h In Enumerable.Range(2, CInt(girder.N) - 3)
+                    Where v >= 12 Or ((h = 3 Or h = 9) And (v < 6 Or v > 10)) Or ((h = 4 Or h = 8) And (v < 7 Or v > 9)) Or (h >= 5 And h <= 7)
+                    Select area = girder.deltax(v, h) * girder.deltay(v, h), fc = strength(v, h, last)
+        Assert.Equal(nodes.Sum(Function(n) n.area * n.fc) / nodes.Sum(Function(n) n.area), series(control(girder, "chtcompstrength"), 2).Last(), 6)
     End Sub
 
     <Fact>
