@@ -1612,6 +1612,7 @@ Public Class formpavementfinite
         Dim multiplier, addvalue As Single
         maximum = 0
         minimum = 1000
+        maxdiff = 0
         i = 0
         j = 0
 
@@ -1667,6 +1668,7 @@ Public Class formpavementfinite
             ' The gradient is concrete-only, nodes 2 to pavementbottomnode. The export reads it.
             Gradient(j) = maxtp - mintp
             If Math.Abs(maxtp - mintp) > maxdiff Then
+                maxdiff = Math.Abs(maxtp - mintp)
             End If
             maxtp = -1000
             mintp = 1000000

@@ -340,6 +340,8 @@ Public Class DeckPrecastPavementTests
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
+        ' The largest difference of the concrete temperatures is kept, in °C.
+        Assert.Equal(series(control(pavement, "chttemp"), 2).Max(), pavement.maxdiff * 1.8, 3)
         animatesonitsthread(pavement)
         Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
