@@ -1974,7 +1974,8 @@ Public Class formpavementfinite
 
         'SUBROUTINEGETTING X Y COORDS DISTANCE AND TEMPERATURE
         With chtanimatetemp
-            .ChartAreas(0).AxisX.Maximum = pavementthickness
+            ' pavementthickness is in metres; the axis is in inches or millimetres, as titled below.
+            .ChartAreas(0).AxisX.Maximum = pavementthickness / If(formtoc.frmGeneral.unittype = 1, 0.0254, 0.001)
             .ChartAreas(0).AxisX.Minimum = 0
         End With
         tempanimationsteps = CInt(totaltime * 24 * 3600 / 300)
@@ -2135,7 +2136,7 @@ Public Class formpavementfinite
             .Series.Add(0)
             For l = 2 To maxcolornodeindex
                 ' Tick n draws sample 3n, which is 15 simulated minutes per 100 ms tick.
-                .Series(0).Points.AddXY(ylocation(l), T(l, temptimertime * 3) * unit1 + unit2)
+                .Series(0).Points.AddXY(ylocation(l) / If(formtoc.frmGeneral.unittype = 1, 0.0254, 0.001), T(l, temptimertime * 3) * unit1 + unit2)
             Next
         End With
         showtempanimations()

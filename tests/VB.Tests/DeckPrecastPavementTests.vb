@@ -343,6 +343,9 @@ Public Class DeckPrecastPavementTests
         ' The largest difference of the concrete temperatures is kept, in °C.
         Assert.Equal(series(control(pavement, "chttemp"), 2).Max(), pavement.maxdiff * 1.8, 3)
         animatesonitsthread(pavement)
+        ' The animation's depth axis is in inches, as titled: the bottom concrete node is at the slab thickness.
+        Dim depth = CType(control(pavement, "chtanimatetemp"), DataVisualization.Charting.Chart)
+        Assert.Equal(CDbl(control(HeatGeneration.formtoc.frmpavementdimensions, "nudpavementthickness").Value), depth.Series(0).Points.Last().XValue, 6)
         Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
         ' The strongest and the weakest strengths are in psi: a + b log10(M) of the strongest and
