@@ -1512,7 +1512,7 @@ Public Class formpavementfinite
     End Sub
     Public Sub backgroundCalculator_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
         ' showdata must run first. It sets maximum and minimum for the animation axes, maxtemp for
-        ' the summary, and Gradient for the export.
+        ' the comparison chart, and Gradient for the summary and the export.
         showdata()
         showmaturity()
         If formtoc.frmmechanicalproperties.radnursesaul.Checked Then
@@ -1871,7 +1871,7 @@ Public Class formpavementfinite
         ' Each postprocessor call writes rows from index i and returns the next free row, so the
         ' call order sets the list order.
         i = results.listPlasticShrinkagePotential(Listresults, i, maxEvaporation, silica / Wc, boldlistfont)
-        i = results.listtemps(Listresults, i, maxdiff, maximum, cement, Wc, False, maxtemp)
+        i = results.listtemps(Listresults, i, maxdiff, maximum, cement, Wc, False, Gradient)
         passedasr = results.passasrspec(cement, flyf, flyc, slag, silica, ultrafine)
         specused = results.specname()
         i = results.listasr(Listresults, i, cement, flyf, flyc, slag, silica, ultrafine)

@@ -238,7 +238,7 @@ Partial Public Class formprecasttypeIV
         ' Each postprocessor call appends rows and returns the next counter value, so the calls
         ' must run in this order. This method keeps its own counter and never updates c, so
         ' questionablevalues cannot target rows added here.
-        rowcount = postprocess.listtemps(Listresults, rowcount, maxdiff, maximum, cement, Wc, False, maxtemp)
+        rowcount = postprocess.listtemps(Listresults, rowcount, maxdiff, maximum, cement, Wc, False, Gradient)
         passedasr = postprocess.passasrspec(cement, flyf, flyc, slag, silica, ultrafine)
         specused = postprocess.specname
         rowcount = postprocess.listasr(Listresults, rowcount, cement, flyf, flyc, slag, silica, ultrafine)

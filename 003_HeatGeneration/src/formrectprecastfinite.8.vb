@@ -237,7 +237,7 @@ Partial Public Class formrectprecastfinite
         c += 1
         ' Each listing call returns the next row index, so c must be threaded through them in this
         ' order.
-        c = dlg.listtemps(Listresults, c, maxdiff, maximum, cement, Wc, False, maxtemp)
+        c = dlg.listtemps(Listresults, c, maxdiff, maximum, cement, Wc, False, Gradient)
         ' passedasr is kept on the form so listasr can read it later.
         passedasr = dlg.passasrspec(cement, flyf, flyc, slag, silica, ultrafine)
         specused = dlg.specname

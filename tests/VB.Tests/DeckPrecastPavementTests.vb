@@ -354,6 +354,11 @@ Public Class DeckPrecastPavementTests
             Dim maturity = series(control(pavement, "chtmaturity"), extreme)
             Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(pavement, "chtcompressivestrength"), extreme).Last(), 3)
         Next
+        ' The Iowa DOT 2018 limits are on the temperature difference (here below 20 °F), not on the
+        ' temperature (here above 73 °F).
+        toc.GetType().GetMethod("mnuIDOT2018_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        pavement.listshowresults()
+        Assert.Equal("not exceeded", CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith("Iowa DOT temperature limits")).SubItems(1).Text)
         ' A blanket laid at 4 h and taken off at 24 h no longer links the concrete surface to its node.
         newanalysis("radpavement", 15)
         control(HeatGeneration.formtoc.frmconstructioninputs, "cbopavementcure").Text = "Blanket"
