@@ -147,7 +147,7 @@ Partial Public Class formrectfootingfinite
                 ElseIf i = bottomcorner And j = N Then 'corner between steel form and footing (form+footing under slab)
                     hricterm = emm * 0.27820808696020616 * (((Ts + oldT(i, j)) / 2 + 17.8) ^ (-0.181)) * ((Math.Abs(oldT(i, j) - Ts)) ^ (0.266)) * ((1 + 2.8566 * wind) ^ (0.5))
                     hricterm = hricterm * toproughness
-                    qs1 = hricterm * Ts + alphaform * bolt * (airemmisivity + 0) * (Tsapp + 273) ^ 4 + topblanketabs * solar
+                    qs1 = hricterm * Ts + alphaform * bolt * (airemmisivity + 0) * (Tsapp + 273) ^ 4 + alphaform * solar
                     qs2 = hricterm * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4
                     qs3 = hricterm * Ts + alphaform * (airemmisivity + groundemmisivity) * bolt * (Tsapp + 273) ^ 4 + alphaform * solar * solarshadedornot
                     qs4 = hricterm * oldT(i, j) + emmform * bolt * (oldT(i, j) + 273) ^ 4

@@ -201,6 +201,12 @@ Public Class RectFootingTests
         Assert.True(sidesun(steel, 2, CInt(footing.topcorner) - 1) > 0, "the footing's corner takes no sun on its side")
         Assert.True(sidesun(steel, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
         Assert.True(sidesun(timber, bottomcorner + 1, CInt(footing.N) - 1) > 0, "the slab's corner takes no sun on its side")
+        ' Under the slab's blanket in timber forms, the corner's top is the form's, for its sun as for its sky.
+        Dim cornersun = Function(absorptivity As Double)
+                            footing.topblanketabs = absorptivity : footing.calcq2dbeforefootingafterblanket()
+                            Return footing.q(bottomcorner, CInt(footing.N))
+                        End Function
+        Assert.Equal(cornersun(0.1), cornersun(0.9), 9)
         ' Black plastic under the slab's blanket smooths its top, in timber forms as in steel.
         Dim rough = T(bottomcorner + 1, 1, placed - 12)
         analyse("seal", True)
