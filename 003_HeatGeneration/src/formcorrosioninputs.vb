@@ -25,9 +25,9 @@ Partial Public Class formcorrosioninputs
     Public buildupconstant As Double
     Private Sub formcorrosioninputs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any exception while sizing the profile is swallowed, so the checkbox toggles below
-        ' always run.
+        ' always run. A manual profile (opened from a file or ticked by the defaults) is kept.
         Try
-            If formtoc.frmGeneral.filebeenopened Then
+            If formtoc.frmGeneral.filebeenopened And Not chkmanualinitialCl.Checked Then
 
 
                 ' There is one row per interval plus the top surface. Example: an 8 in deck with a
@@ -49,22 +49,20 @@ Partial Public Class formcorrosioninputs
         Finally
 
         End Try
-        ' Each box is set True and then False so that its CheckedChanged handler runs even when
-        ' the box was already unchecked. This puts the dependent controls into their unchecked
-        ' state.
-        chkmanualinitialCl.Checked = True
-        chkmanualinitialCl.Checked = False
-        chkexistingstructure.Checked = True
-        chkexistingstructure.Checked = False
-        ' Checking the three radios in turn fires each handler. The last one leaves No Barrier
-        ' selected, with the membrane and sealer inputs hidden.
+        ' Each unchecked box is set True and then False so that its CheckedChanged handler runs.
+        ' This puts the dependent controls into their unchecked state. A box already checked (by
+        ' an opened file or the defaults) ran its handler then, and keeps its inputs.
+        If Not chkmanualinitialCl.Checked Then chkmanualinitialCl.Checked = True : chkmanualinitialCl.Checked = False
+        If Not chkexistingstructure.Checked Then chkexistingstructure.Checked = True : chkexistingstructure.Checked = False
+        ' Checking the three radios in turn fires each handler. The barrier selected before (No
+        ' Barrier on a form never set) is then selected again, with only its inputs shown.
+        Dim barrier As RadioButton = If(radmembrane.Checked, radmembrane, If(radsealer.Checked, radsealer, radnobarrier))
         radmembrane.Checked = True
         radsealer.Checked = True
         radnobarrier.Checked = True
-        chkmanualchloridesurface.Checked = True
-        chkmanualchloridesurface.Checked = False
-        chkmanualClthresshold.Checked = True
-        chkmanualClthresshold.Checked = False
+        barrier.Checked = True
+        If Not chkmanualchloridesurface.Checked Then chkmanualchloridesurface.Checked = True : chkmanualchloridesurface.Checked = False
+        If Not chkmanualClthresshold.Checked Then chkmanualClthresshold.Checked = True : chkmanualClthresshold.Checked = False
 
     End Sub
     Private Sub cmdback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdback.Click
@@ -145,7 +143,13 @@ Partial Public Class formcorrosioninputs
             nudbottomClthresshold.Enabled = True
         Else
             formtoc.frmcorrosioninputs.nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CNIused, radaminesandesters.Checked)
-            formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            ' As in the inhibitor handlers, a bottom mat in a precast panel gets the no-inhibitor
+            ' threshold.
+            If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, 0, False)
+            Else
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            End If
             nudtopClthresshold.Enabled = False
             nudbottomClthresshold.Enabled = False
         End If
@@ -259,16 +263,23 @@ Partial Public Class formcorrosioninputs
     End Function
     Private Sub cbotypebottommatsteel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbotypebottommatsteel.SelectedIndexChanged
         Dim CNIused As Integer
+        Dim amines As Boolean = radaminesandesters.Checked
         If radCNI.Checked Then
             CNIused = nudCNIdose.Value
         Else
             CNIused = 0
         End If
+        ' As in the inhibitor handlers, a bottom mat in a precast panel gets the no-inhibitor
+        ' threshold.
+        If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+            CNIused = 0
+            amines = False
+        End If
 
 
         If chkmanualClthresshold.Checked = False Then
-            If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
-                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, radaminesandesters.Checked)
+            If getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, amines) < CType(formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum, Double) Then
+                formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CNIused, amines)
             Else
                 formtoc.frmcorrosioninputs.nudbottomClthresshold.Value = formtoc.frmcorrosioninputs.nudbottomClthresshold.Maximum
 
@@ -506,7 +517,13 @@ Partial Public Class formcorrosioninputs
             lblCNIdoseunits.Visible = True
             If chkmanualClthresshold.Checked = False Then
                 nudtopClthresshold.Value = getsteelClthresshold(cbotypetopmatsteel.Text, CType(nudCNIdose.Value, Integer), False)
-                nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CType(nudCNIdose.Value, Integer), False)
+                ' As in radCNI_CheckedChanged, a bottom mat in a precast panel gets the
+                ' no-inhibitor threshold.
+                If frmshape.Choice = 7 Or frmshape.Choice = 10 And frmdeckdimensions.chkprecastpanel.Checked = True Then
+                    nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, 0, False)
+                Else
+                    nudbottomClthresshold.Value = getsteelClthresshold(cbotypebottommatsteel.Text, CType(nudCNIdose.Value, Integer), False)
+                End If
             End If
 
         End If
@@ -698,7 +715,8 @@ Partial Public Class formcorrosioninputs
 
         Dim dv As DataView = CType(cminitialCl.List, DataView)
         dv.AllowNew = False
-        dginitialCl.Columns(1).ReadOnly = True
+        ' The depths follow the interval; only the concentrations (column 1) are typed.
+        dginitialCl.Columns(0).ReadOnly = True
 
     End Sub
 
@@ -999,11 +1017,11 @@ Partial Public Class formcorrosioninputs
 
 
                 Case "Within 0.8km of Ocean"
-                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.16
+                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.06
                     maxCs = 0.006
 
                 Case "Within 1.5km  of Ocean"
-                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.06
+                    formtoc.frmcorrosioninputs.nudbuildupconstant.Value = 0.03
                     maxCs = 0.006
 
             End Select
@@ -1047,8 +1065,8 @@ Partial Public Class formcorrosioninputs
         If marineexposure = True Then
             cboexposureclass.Items.Add("Splash Zone")
             cboexposureclass.Items.Add("Spray Zone")
-            ' The marine distance labels follow the length unit, and each label has its own Case
-            ' with its own constants.
+            ' The marine distance labels follow the length unit. Each label has its own Case, and
+            ' 0.8 km and 1.5 km carry the constants of the 0.5 and 1 mile classes they stand for.
             If formtoc.frmGeneral.unittype = 1 Then
                 cboexposureclass.Items.Add("Within 0.5 miles of Ocean")
                 cboexposureclass.Items.Add("Within 1 mile of Ocean")

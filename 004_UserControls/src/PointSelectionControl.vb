@@ -41,10 +41,10 @@ Public Class PointSelectionControl
     Public undo As Stack(Of PictureBox)
 
     ''' <summary>
-    ''' Member dimensions are held in the currently displayed units, since engmet rescales them.
-    ''' They must be set before a member type is chosen, because ComboBox1_SelectedIndexChanged
-    ''' derives the spinner maxima from them. At 0 every clicked distance comes out 0 and typed
-    ''' points divide by zero.
+    ''' Member dimensions are held in metres whichever units are displayed; only the spinners
+    ''' show feet. They must be set before a member type is chosen, because
+    ''' ComboBox1_SelectedIndexChanged derives the spinner maxima from them. At 0 every clicked
+    ''' distance comes out 0 and typed points divide by zero.
     ''' </summary>
     Private _columnWidthLarge As Double = 0.0                             'diameter for circular column (meters)
     Public _columnHeightLarge As Double                           'height of column (meters)
@@ -385,8 +385,7 @@ Public Class PointSelectionControl
 
     End Sub
     ''' <summary>
-    ''' Uses the same frame as the rectangular footing. Here the spinners are set without unit
-    ''' scaling, and the event carries the values read back from them.
+    ''' Uses the same frame as the rectangular footing.
     ''' </summary>
     Private Sub PointDrawPSRF(ByVal xpoint As Single, ByVal ypoint As Single)
         Dim picleftedge As Integer = 151
@@ -397,6 +396,12 @@ Public Class PointSelectionControl
         Dim rectheight As Integer = picbottomedge - pictopedge
         Dim picmid As Integer = rectwidth / 2 + picleftedge
         Dim picmidy As Integer = rectheight / 2 + pictopedge
+        Dim unitconvert As Double
+        If metric = True Then
+            unitconvert = 1
+        Else
+            unitconvert = 3.28083989501
+        End If
 
 
         If xpoint >= picleftedge And xpoint <= picrightedge And ypoint >= pictopedge And ypoint <= picbottomedge Then    'point must be within width and length if pic
@@ -412,10 +417,10 @@ Public Class PointSelectionControl
                 lblcoreY.Text = "down"
                 drawncore = True
                 core = New Point(xpoint, ypoint)
-                uxCoreX.Value = displayWidth
-                uxCoreY.Value = displayHeight
+                uxCoreX.Value = displayWidth * unitconvert
+                uxCoreY.Value = displayHeight * unitconvert
                 selectcore = False
-                RaiseEvent UpdatePoint(Convert.ToDouble(uxCoreX.Value), Convert.ToDouble(uxCoreY.Value), True, metric)                'Send values from import interface
+                RaiseEvent UpdatePoint(displayWidth, displayHeight, True, metric)                'Send values from import interface
             End If
 
             If selectedge = True Then                                            'marks the edge temperature location
@@ -430,10 +435,10 @@ Public Class PointSelectionControl
                 lbledgeY.Text = "down"
                 drawnedge = True
                 edge = New Point(xpoint, ypoint)
-                uxEdgeX.Value = displayWidth
-                uxEdgeY.Value = displayHeight
+                uxEdgeX.Value = displayWidth * unitconvert
+                uxEdgeY.Value = displayHeight * unitconvert
                 selectedge = False
-                RaiseEvent UpdatePoint(Convert.ToDouble(uxEdgeX.Value), Convert.ToDouble(uxEdgeY.Value), False, metric)                'Send values from import interface
+                RaiseEvent UpdatePoint(displayWidth, displayHeight, False, metric)                'Send values from import interface
             End If
 
             imgmember.Refresh()
@@ -674,8 +679,9 @@ Public Class PointSelectionControl
 
     ''' <summary>
     ''' Inverse of the rectangular click mapping: "right" counts from the left edge, "left" from the
-    ''' right edge, "down" from the top and "up" from the bottom. Example: _columnWidthLarge = 2.62
-    ''' and 0.46 "right" give 46 pixels from x = 154, so x = 200.
+    ''' right edge, "from center" or "from middle" from the middle (x = 285), "down" from the top
+    ''' and "up" from the bottom. Example: _columnWidthLarge = 2.62 and 0.46 "right" give 46
+    ''' pixels from x = 154, so x = 200.
     ''' </summary>
     Private Sub pointenteredDrawRC(ByVal xval As Single, ByVal yval As Single, ByVal widthtext As String, ByVal heighttext As String, ByVal drawedge As Boolean)
 
@@ -717,6 +723,9 @@ Public Class PointSelectionControl
             End If
             If widthtext = "left" Then
                 imagexval = picrightedge - xval / (_columnWidthLarge / rectwidth)
+            End If
+            If widthtext = "from center" Or widthtext = "from middle" Then
+                imagexval = xval / (_columnWidthLarge / rectwidth) + picmid
             End If
             imageyval = yval / (_columnHeightLarge / rectheight) + pictopedge
         End If
@@ -999,8 +1008,9 @@ Public Class PointSelectionControl
 
 
     ''' <summary>
-    ''' Swaps the unit system and rescales spinner values, maxima and the stored member dimensions
-    ''' together. The list always holds only the other unit, so choosing it acts as the toggle.
+    ''' Swaps the unit system and rescales spinner values and maxima together; the member
+    ''' dimensions stay in metres. The list always holds only the other unit, so choosing it
+    ''' acts as the toggle.
     ''' </summary>
     Private Sub engmet_SelectedIndexChanged(sender As Object, e As EventArgs) Handles engmet.SelectedIndexChanged
         If engmet.Text = "Metric" Then                                                     'switch to metric scale
@@ -1024,13 +1034,6 @@ Public Class PointSelectionControl
             uxCoreY.Maximum = uxCoreY.Maximum / 3.28083989501
             uxEdgeX.Maximum = uxEdgeX.Maximum / 3.28083989501
             uxEdgeY.Maximum = uxEdgeY.Maximum / 3.28083989501
-
-            ' The Coeff properties read back in the new units after a switch; for example, a 2.0
-            ' ft width becomes about 0.61 m.
-            _columnWidthLarge = _columnWidthLarge / 3.28083989501                                'convert to meters for analysis
-            _columnHeightLarge = _columnHeightLarge / 3.28083989501
-            _columnWidthSmall = _columnWidthSmall / 3.28083989501
-            _columnHeightSmall = _columnHeightSmall / 3.28083989501
 
 
         End If
@@ -1057,16 +1060,11 @@ Public Class PointSelectionControl
             uxEdgeX.Value = uxEdgeX.Value * 3.28083989501
             uxEdgeY.Value = uxEdgeY.Value * 3.28083989501
 
-            _columnWidthLarge = _columnWidthLarge * 3.28083989501                                'convert to feet
-            _columnHeightLarge = _columnHeightLarge * 3.28083989501
-            _columnWidthSmall = _columnWidthSmall * 3.28083989501
-            _columnHeightSmall = _columnHeightSmall * 3.28083989501
-
         End If
     End Sub
     ''' <summary>
-    ''' Takes the value as given, in the displayed units. The spinner maxima only follow after a
-    ''' member type is selected or reloadanalysis runs.
+    ''' Takes the value in metres, whichever units are displayed. The spinner maxima only follow
+    ''' after a member type is selected or reloadanalysis runs.
     ''' </summary>
     Public Property Coeff_columnWidthLarge As Double
         Get
@@ -1163,8 +1161,8 @@ Public Class PointSelectionControl
         Next
         ' The output goes to the first sheet of the new workbook.
         sheet2 = sheet1.worksheets(1)
-        sheet2.Cells(1, 1).value = "Core Location: " & Math.Round(uxCoreX.Value, 2) & " m " & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & " m " & lblcoreY.Text   'put in header
-        sheet2.Cells(2, 1).value = "Edge Location: " & Math.Round(uxEdgeX.Value, 2) & " m " & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & " m " & lbledgeY.Text   'put in header
+        sheet2.Cells(1, 1).value = "Core Location: " & Math.Round(uxCoreX.Value, 2) & If(metric, " m ", " ft ") & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & If(metric, " m ", " ft ") & lblcoreY.Text   'put in header
+        sheet2.Cells(2, 1).value = "Edge Location: " & Math.Round(uxEdgeX.Value, 2) & If(metric, " m ", " ft ") & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & If(metric, " m ", " ft ") & lbledgeY.Text   'put in header
         sheet2.Cells(3, 1).value = "Time" 'put column titles
         sheet2.Cells(3, 2).value = "Core Temperature (°C)"
         sheet2.Cells(3, 3).value = "Edge Temperature (°C)"
@@ -1183,8 +1181,8 @@ Public Class PointSelectionControl
     ''' </summary>
     Public Sub exportthermocoupletext(coretemps() As Double, edgetemps() As Double, filenamerectcol As String)
         Dim lines As New List(Of String)
-        lines.Add("Core Location: " & Math.Round(uxCoreX.Value, 2) & " m " & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & " m " & lblcoreY.Text)
-        lines.Add("Edge Location: " & Math.Round(uxEdgeX.Value, 2) & " m " & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & " m " & lbledgeY.Text)
+        lines.Add("Core Location: " & Math.Round(uxCoreX.Value, 2) & If(metric, " m ", " ft ") & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & If(metric, " m ", " ft ") & lblcoreY.Text)
+        lines.Add("Edge Location: " & Math.Round(uxEdgeX.Value, 2) & If(metric, " m ", " ft ") & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & If(metric, " m ", " ft ") & lbledgeY.Text)
         lines.Add("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)")
         For index = 1 To coretemps.GetLength(0) - 2
             lines.Add(Math.Round(index * 300 / 3600, 2) & vbTab & Math.Round(coretemps(index), 2) & vbTab & Math.Round(edgetemps(index), 2) & vbTab & Math.Round(coretemps(index) - edgetemps(index), 2))

@@ -213,6 +213,12 @@ Public Class DeckPrecastPavementTests
         Assert.InRange(maturity.Last(), 72 * series(control(girder, "chttemp"), 1).Min(), 72 * temperature.Max())
         ' The strength is in psi: a + b log10(M) of the maturity one sample earlier.
         Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(girder, "chtcompstrength"), 0).Last(), 3)
+        ' The average strength weighs each node of the section once, by its area.
+        Dim strength = girder.compressstrength, last = strength.GetUpperBound(2)
+        Dim nodes = From v In Enumerable.Range(2, CInt(girder.concbottom) - 1) From h In Enumerable.Range(2, CInt(girder.N) - 3)
+                    Where v >= 12 Or ((h = 3 Or h = 9) And (v < 6 Or v > 10)) Or ((h = 4 Or h = 8) And (v < 7 Or v > 9)) Or (h >= 5 And h <= 7)
+                    Select area = girder.deltax(v, h) * girder.deltay(v, h), fc = strength(v, h, last)
+        Assert.Equal(nodes.Sum(Function(n) n.area * n.fc) / nodes.Sum(Function(n) n.area), series(control(girder, "chtcompstrength"), 2).Last(), 6)
     End Sub
 
     <Fact>
@@ -334,7 +340,12 @@ Public Class DeckPrecastPavementTests
         newanalysis("radpavement", 15)
         Dim pavement = analyse(HeatGeneration.formtoc.frmpavementfinite)
         heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
+        ' The largest difference of the concrete temperatures is kept, in °C.
+        Assert.Equal(series(control(pavement, "chttemp"), 2).Max(), pavement.maxdiff * 1.8, 3)
         animatesonitsthread(pavement)
+        ' The animation's depth axis is in inches, as titled: the bottom concrete node is at the slab thickness.
+        Dim depth = CType(control(pavement, "chtanimatetemp"), DataVisualization.Charting.Chart)
+        Assert.Equal(CDbl(control(HeatGeneration.formtoc.frmpavementdimensions, "nudpavementthickness").Value), depth.Series(0).Points.Last().XValue, 6)
         Dim evaporation = CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Maximum Evaporation Rate")
         Assert.True(Val(evaporation.SubItems(1).Text) > 0)
         ' The strongest and the weakest strengths are in psi: a + b log10(M) of the strongest and
@@ -343,6 +354,11 @@ Public Class DeckPrecastPavementTests
             Dim maturity = series(control(pavement, "chtmaturity"), extreme)
             Assert.Equal(-8000 + 3500 * Math.Log10(maturity(maturity.Length - 2)), series(control(pavement, "chtcompressivestrength"), extreme).Last(), 3)
         Next
+        ' The Iowa DOT 2018 limits are on the temperature difference (here below 20 °F), not on the
+        ' temperature (here above 73 °F).
+        toc.GetType().GetMethod("mnuIDOT2018_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        pavement.listshowresults()
+        Assert.Equal("not exceeded", CType(control(pavement, "Listresults"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith("Iowa DOT temperature limits")).SubItems(1).Text)
         ' A blanket laid at 4 h and taken off at 24 h no longer links the concrete surface to its node.
         newanalysis("radpavement", 15)
         control(HeatGeneration.formtoc.frmconstructioninputs, "cbopavementcure").Text = "Blanket"

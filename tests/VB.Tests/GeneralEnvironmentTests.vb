@@ -265,4 +265,88 @@ Public Class GeneralEnvironmentTests
             general.changeunitlabelstoenglish()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CircularColumnChlorideDiffusionAgesAnExistingStructure()
+        ' A circular column that is an existing 10-year-old structure, one year at 20 °C: the
+        ' diffusion coefficient at the year's end is that of 11-year-old concrete.
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkexistingstructure").Checked = True
+        control(corrosion, "nudexistingstructureage").Value = 10
+        Try
+            Dim circ As New HeatGeneration.formcircularfinite
+            GetType(HeatGeneration.formcircularfinite).GetProperty("backgroundCalculator", nonpublic).SetValue(circ, New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True})
+            Dim Tconc(,) As Double = {{0, 182, 365}, {20, 20, 20}}
+            circ.calc1Ddiffusion(1, 0.3, 0.05, 0.3, 70 * 0.0000000000001, 28, 0.001, Tconc, 20, 180, False, 0, 0, 28, 28, Nothing)
+            Dim D As Double() = GetType(HeatGeneration.formcircularfinite).GetField("D1D", nonpublic).GetValue(circ)
+            Dim expected = New HeatGeneration.generalcalcs().getDiffusion(70 * 0.0000000000001, 0.3, 11 * 365, 20, 20)
+            Assert.Equal(1.0, D(1) / expected, 9)
+        Finally
+            control(corrosion, "chkexistingstructure").Checked = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MarineDistanceClassesBuildUpAlikeInMilesAndKilometres()
+        ' File > New, mass concrete at Houston, a marine station: 0.8 km and 1.5 km from the ocean
+        ' are the 0.5 and 1 mile classes.
+        newmassconcrete()
+        control(general, "cboprojectlocation").Text = "TX, Houston"
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        corrosion.getcorrosioninputsfromfile()
+        control(corrosion, "chkmanualchloridesurface").Checked = False
+        Dim units As Integer = general.unittype
+        Dim rate = Function(unit As Integer, exposure As String) As Decimal
+                       general.unittype = unit
+                       corrosion.addmarineinputs()
+                       control(corrosion, "cboexposureclass").Text = exposure
+                       Return control(corrosion, "nudbuildupconstant").Value
+                   End Function
+        Try
+            Assert.Equal(rate(1, "Within 0.5 miles of Ocean"), rate(0, "Within 0.8km of Ocean"))
+            Assert.Equal(rate(1, "Within 1 mile of Ocean"), rate(0, "Within 1.5km  of Ocean"))
+        Finally
+            general.unittype = units
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelDeckBottomMatTakesNoInhibitorThreshold()
+        ' File > New, mass concrete, a deck on precast panels with calcium nitrite; the dose
+        ' changed, the bottom steel changed and back, amines with manual thresholds unticked.
+        newmassconcrete()
+        HeatGeneration.formtoc.frmshape.optshape(7)
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "Black Steel"
+        Dim plain As Decimal = CDec(corrosion.getsteelClthresshold("Black Steel", 0, False))
+        control(corrosion, "radCNI").Checked = True
+        control(corrosion, "nudCNIdose").Value = If(control(corrosion, "nudCNIdose").Value = 4, 5, 4)
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "316 Stainless Steel"
+        control(corrosion, "cbotypebottommatsteel").SelectedItem = "Black Steel"
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+        control(corrosion, "radaminesandesters").Checked = True
+        control(corrosion, "chkmanualClthresshold").Checked = True
+        control(corrosion, "chkmanualClthresshold").Checked = False
+        Assert.Equal(plain, control(corrosion, "nudbottomClthresshold").Value)
+    End Sub
+
+    <Fact>
+    Public Sub ManualInitialChlorideProfileTakesTypedConcentrations()
+        ' File > New, bridge deck; the corrosion inputs entered for the first time and the initial
+        ' profile ticked to be typed: depths are fixed, concentrations are typed.
+        newmassconcrete()
+        GetType(HeatGeneration.formtoc).GetMethod("mnunew_Click", nonpublic).Invoke(HeatGeneration.My.MyProject.Forms.formtoc, New Object() {HeatGeneration.My.MyProject.Forms.formtoc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radbridgedeck.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        Dim corrosion = HeatGeneration.formtoc.frmcorrosioninputs
+        corrosion.dataloaded = False
+        GetType(Control).GetMethod("OnEnter", nonpublic).Invoke(corrosion, New Object() {EventArgs.Empty})
+        control(corrosion, "chkmanualinitialCl").Checked = True
+        Dim grid As DataGridView = control(corrosion, "dginitialCl")
+        Assert.False(grid.Columns(1).ReadOnly)
+        Assert.True(grid.Columns(0).ReadOnly)
+        control(corrosion, "chkmanualinitialCl").Checked = False
+    End Sub
 End Class

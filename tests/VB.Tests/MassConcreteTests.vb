@@ -167,6 +167,14 @@ Public Class MassConcreteTests
             Assert.False(stressed(1))
             Assert.True(stressed(CInt(footing.concbottom)))
         End If
+        ' New loads the footing's black plastic with blanket default into the footing's own box.
+        general.deffrmconstructioninputschkblackplasticwithtopblanket = True
+        toc.GetType().GetMethod("mnunew_Click", members).Invoke(toc, New Object() {toc, EventArgs.Empty})
+        HeatGeneration.formtoc.frmmembertype.radmassconcrete.Checked = True
+        HeatGeneration.formtoc.frmmembertype.cmdok.PerformClick()
+        general.deffrmconstructioninputschkblackplasticwithtopblanket = False
+        Dim construction = HeatGeneration.formtoc.frmconstructioninputs
+        Assert.Equal({False, True}, {CBool(control(construction, "chkblackplastic").Checked), CBool(control(construction, "chkfootblackplastic").Checked)})
     End Sub
 
     <Fact>
@@ -210,6 +218,16 @@ Public Class MassConcreteTests
                            Return cap.solar
                        End Function
         Assert.InRange(sunlight(hour * 100 + 1), 0.9 * sunlight(hour * 100 - 1), sunlight(hour * 100 - 1))
+        ' Under the top blanket with steel side forms (no side form cells), a side concrete node keeps its generated heat.
+        cap.GetType().GetField("usewidthform", members).SetValue(cap, False)
+        Dim sideflux = Function()
+                           cap.calcqafterblanket()
+                           Return cap.q(3, cap.N - 1)
+                       End Function
+        Dim sideheat = cap.s(3, cap.N - 1) * cap.deltax(3, cap.N - 1) * cap.deltay(3, cap.N - 1), withsideheat = sideflux()
+        Assert.True(sideheat > 0)
+        cap.s(3, cap.N - 1) = 0
+        Assert.Equal(sideheat, withsideheat - sideflux(), 9)
     End Sub
 
     ''' <summary>
@@ -252,6 +270,23 @@ Public Class MassConcreteTests
         cap.compressivestrength()
         Dim strength = field(Of Double(,,))(cap, "compressstrength"), maturity = field(Of Double(,,))(cap, "maturity")
         Assert.Equal((Math.Log10(maturity(2, 1, 1)) * 2000 - 2000) * If(general.unittype = 1, 145.038, 1), strength(2, 1, 1), 6)
+        ' With steel side forms, the side concrete nodes of the web and of the ledge (row, column) keep
+        ' their generated heat before the blanket and under it.
+        cap.GetType().GetField("usewidthform", members).SetValue(cap, False)
+        cap.GetType().GetField("steelformsonside", members).SetValue(cap, True)
+        cap.calca0()
+        For Each node In {New Point(3, cap.topcorner - 1), New Point(cap.M - 2, cap.N - 1)}
+            Dim generation = cap.s(node.X, node.Y), heat = generation * cap.deltax(node.X, node.Y) * cap.deltay(node.X, node.Y)
+            Assert.True(heat > 0)
+            For Each stage In {New Action(AddressOf cap.calcqbeforeblanket), New Action(AddressOf cap.calcqafterblanket)}
+                Dim flux = Function(g As Double)
+                               cap.s(node.X, node.Y) = g
+                               stage()
+                               Return cap.q(node.X, node.Y)
+                           End Function
+                Assert.Equal(heat, flux(generation) - flux(0), 9)
+            Next
+        Next
     End Sub
 
     <Fact>

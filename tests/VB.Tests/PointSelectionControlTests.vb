@@ -38,6 +38,8 @@ Public Class PointSelectionControlTests
         Assert.Equal(0.5, raised(0)(1), 5)
         Assert.False(raised(0)(2))
         Assert.False(raised(0)(3))
+        control.valueentered(3.28083989501, 1.64041994751, control.lblcoreX.Text, "down", False)
+        Assert.Equal(New Point(385, 136), control.core)     ' 1 m from the middle, as a click measures it
     End Sub
 
     <Fact>
@@ -50,6 +52,38 @@ Public Class PointSelectionControlTests
         Assert.Single(raised)
         Assert.Equal(0.5, raised(0)(0), 6)
         Assert.False(raised(0)(1))
+    End Sub
+
+    <Fact>
+    Public Sub EnglishChosenAfterTheSizesScalesPointsOnce()
+        Dim circle As New PointSelectionControl With {.Coeff_columnWidthLarge = 1.03}
+        circle.selectComboBox("Circular Column")
+        circle.selectunits("English")
+        AddHandler circle.UpdatePointCircle, Sub(r, core, metric) raised.Add({r, core})
+        circle.selectedge = True
+        circle.imageClicked(303 - 50, 211)      ' 50 px from the centre: 0.5 m
+        Assert.Equal(0.5, raised(0)(0), 6)
+        Assert.Equal(0.5 * 3.28083989501, CDbl(circle.uxEdgeX.Value), 6)
+        Dim cap As New PointSelectionControl With {.Coeff_columnWidthLarge = 2.62, .Coeff_columnHeightLarge = 1.88}
+        cap.selectunits("English")
+        cap.selectComboBox("Rectangular Bent Cap")
+        cap.valueentered(3.28083989501, 1.64041994751, "right", "down", True)
+        Assert.Equal(New Point(254, 136), cap.edge)     ' 1 m right of x = 154, 0.5 m down from y = 86
+    End Sub
+
+    <Fact>
+    Public Sub ClickOnThePartlySubmergedFootingShowsFeet()
+        Dim control As New PointSelectionControl
+        control.selectunits("English")
+        control.Coeff_columnWidthLarge = 2.46
+        control.Coeff_columnHeightLarge = 1.22
+        control.selectComboBox("Partially Submerged Rectangular Footing")
+        AddHandler control.UpdatePoint, Sub(x, y, core, metric) raised.Add({x, y, core})
+        control.selectcore = True
+        control.imageClicked(324, 197)          ' 50 px right of the middle, 61 px down
+        Assert.Equal(0.61 * 3.28083989501, CDbl(control.uxCoreY.Value), 6)
+        Assert.Equal(0.5, raised(0)(0), 6)
+        Assert.Equal(0.61, raised(0)(1), 6)
     End Sub
 
     <Fact>
@@ -80,5 +114,12 @@ Public Class PointSelectionControlTests
         Assert.Equal("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)", lines(2))
         Assert.Equal({"0.08", "30", "20", "10"}, lines(3).Split(vbTab))
         Assert.Equal({"0.17", "31.46", "22", "9.46"}, lines(4).Split(vbTab))
+        Dim english = BentCap("English")
+        english.selectcore = True
+        english.imageClicked(385, 180)          ' 1 m from the middle, 0.94 m down
+        english.exportthermocoupletext({0, 30.0, 0}, {0, 20.0, 0}, file)
+        lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.Equal("Core Location: 3.28 ft from middle, 3.08 ft down", lines(0))
     End Sub
 End Class
