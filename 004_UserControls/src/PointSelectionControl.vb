@@ -1161,8 +1161,9 @@ Public Class PointSelectionControl
         Next
         ' The output goes to the first sheet of the new workbook.
         sheet2 = sheet1.worksheets(1)
-        sheet2.Cells(1, 1).value = "Core Location: " & Math.Round(uxCoreX.Value, 2) & If(metric, " m ", " ft ") & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & If(metric, " m ", " ft ") & lblcoreY.Text   'put in header
-        sheet2.Cells(2, 1).value = "Edge Location: " & Math.Round(uxEdgeX.Value, 2) & If(metric, " m ", " ft ") & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & If(metric, " m ", " ft ") & lbledgeY.Text   'put in header
+        Dim locations = thermocouplelocations()
+        sheet2.Cells(1, 1).value = locations(0)   'put in header
+        sheet2.Cells(2, 1).value = locations(1)   'put in header
         sheet2.Cells(3, 1).value = "Time" 'put column titles
         sheet2.Cells(3, 2).value = "Core Temperature (°C)"
         sheet2.Cells(3, 3).value = "Edge Temperature (°C)"
@@ -1181,14 +1182,23 @@ Public Class PointSelectionControl
     ''' </summary>
     Public Sub exportthermocoupletext(coretemps() As Double, edgetemps() As Double, filenamerectcol As String)
         Dim lines As New List(Of String)
-        lines.Add("Core Location: " & Math.Round(uxCoreX.Value, 2) & If(metric, " m ", " ft ") & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & If(metric, " m ", " ft ") & lblcoreY.Text)
-        lines.Add("Edge Location: " & Math.Round(uxEdgeX.Value, 2) & If(metric, " m ", " ft ") & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & If(metric, " m ", " ft ") & lbledgeY.Text)
+        lines.AddRange(thermocouplelocations())
         lines.Add("Time" & vbTab & "Core Temperature (°C)" & vbTab & "Edge Temperature (°C)" & vbTab & "Temperature Difference (°C)")
         For index = 1 To coretemps.GetLength(0) - 2
             lines.Add(Math.Round(index * 300 / 3600, 2) & vbTab & Math.Round(coretemps(index), 2) & vbTab & Math.Round(edgetemps(index), 2) & vbTab & Math.Round(coretemps(index) - edgetemps(index), 2))
         Next
         IO.File.WriteAllLines(filenamerectcol, lines)
     End Sub
+
+    ''' <summary>
+    ''' The two header lines of both thermocouple exports: the core and edge points as the
+    ''' spinners show them, in the displayed units, with their labels.
+    ''' </summary>
+    Private Function thermocouplelocations() As String()
+        Dim unit As String = If(metric, " m ", " ft ")
+        Return {"Core Location: " & Math.Round(uxCoreX.Value, 2) & unit & lblcoreX.Text & ", " & Math.Round(uxCoreY.Value, 2) & unit & lblcoreY.Text,
+                "Edge Location: " & Math.Round(uxEdgeX.Value, 2) & unit & lbledgeX.Text & ", " & Math.Round(uxEdgeY.Value, 2) & unit & lbledgeY.Text}
+    End Function
 
     Private Sub radclickposition_CheckedChanged(sender As Object, e As EventArgs) Handles radclickposition.CheckedChanged
         Dim clickpos = radclickposition.Checked
