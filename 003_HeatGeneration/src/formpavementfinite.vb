@@ -902,7 +902,9 @@ Public Class formpavementfinite
         ' One column per 300 s sample: 14 simulated days give 14·24·12 = 4032. T, maturity and
         ' compressstrength also use column 0 for the state at placement.
         timesteps = totaltime * 24 * 3600 / 300
-        ReDim deltay(M), dy(M), k(M), Cp(M), a0(M + 1), ap(M + 1), ap1(M + 1), te(M), sumte(M), oldte(M), alpha(M), Qtotal(M), Qlast(M), s(M), q(M), T(M + 1, timesteps), oldT(M + 1), newT(M + 1), baseoldT(M + 1), basenewT(M + 1), Tinf(timesteps), Gradient(timesteps), ylocation(M), maturity(M + 1, timesteps), compressstrength(M + 1, timesteps)
+        ' Tinf also takes the base spin-up's samples, up to (24 + starttime)·12, which is more
+        ' than a one-day run holds; the main run writes over them.
+        ReDim deltay(M), dy(M), k(M), Cp(M), a0(M + 1), ap(M + 1), ap1(M + 1), te(M), sumte(M), oldte(M), alpha(M), Qtotal(M), Qlast(M), s(M), q(M), T(M + 1, timesteps), oldT(M + 1), newT(M + 1), baseoldT(M + 1), basenewT(M + 1), Tinf(Math.Max(timesteps, (24 + starttime) * 12)), Gradient(timesteps), ylocation(M), maturity(M + 1, timesteps), compressstrength(M + 1, timesteps)
     End Sub
     Sub constantarrays()
         Dim ii As Integer
@@ -1511,6 +1513,14 @@ Public Class formpavementfinite
         backgroundCalculator.CancelAsync()
     End Sub
     Public Sub backgroundCalculator_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+        ' A run that stopped on an error left its arrays part filled, so it is reported and nothing
+        ' is drawn.
+        If e.Error IsNot Nothing Then
+            lblcalculating.Visible = False
+            prgcalculating.Visible = False
+            MsgBox("The calculation stopped: " & e.Error.Message)
+            Exit Sub
+        End If
         ' showdata must run first. It sets maximum and minimum for the animation axes, maxtemp for
         ' the comparison chart, and Gradient for the summary and the export.
         showdata()

@@ -365,6 +365,28 @@ Public Class DeckPrecastPavementTests
         control(HeatGeneration.formtoc.frmconstructioninputs, "nudtimedelay").Value = 4
         control(HeatGeneration.formtoc.frmconstructioninputs, "nudcureremoval").Value = 24
         Assert.Equal(0.0, field(Of Double())(analyse(pavement), "a0")(1))
+        ' A one-day run holds its base spin-up and is drawn. Placed at 11 pm, the spin-up reads past
+        ' the weather record: the run says it stopped and draws nothing.
+        For Each placement In {"8 am", "11 pm"}
+            newanalysis("radpavement", 15)
+            control(general, "nudtempduration").Value = 1
+            control(general, "cboplacementtime").Text = placement
+            HeatGeneration.formtoc.frmenvironment.calcweather()
+            Dim shown As Boolean = False
+            Dim answer As New Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                            shown = True
+                                            box.Close()
+                                        Next
+                                    End Sub
+            answer.Start()
+            analyse(pavement)
+            answer.Stop()
+            Assert.Equal(placement = "11 pm", shown)
+            If Not shown Then heatsandgains(pavement, "chttemp", "chtmaturity", "chtcompressivestrength")
+            Assert.Equal(Not shown, CType(control(pavement, "cmdanimatetemp"), Button).Enabled)
+        Next
     End Sub
 
     <Fact>
